@@ -1,0 +1,51 @@
+Partial Class pPatternDesign
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents btnSend As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnReports As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PopReadSendPattern As Syncfusion.Windows.Forms.PopupControlContainer
+    Friend WithEvents btnPlus10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPlus1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnMinus1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblReadClose As System.Windows.Forms.Label
+    Friend WithEvents lblPatternNumber As System.Windows.Forms.Label
+    Friend WithEvents lblReadWrite As System.Windows.Forms.Label
+    Friend WithEvents btnReadPattern As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnCancelReadSend As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTrack As System.Windows.Forms.Label
+    Friend WithEvents lblArrow As System.Windows.Forms.Label
+    Friend WithEvents grdTrackZone As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents grdTrackZone_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grdArrowZone As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents grdArrowZone_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Chart As C1.Win.C1Chart.C1Chart
+    Friend WithEvents FpLane As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents FpLane_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents lbl55 As System.Windows.Forms.Label
+    Friend WithEvents lbl50 As System.Windows.Forms.Label
+    Friend WithEvents lbl45 As System.Windows.Forms.Label
+    Friend WithEvents lbl40 As System.Windows.Forms.Label
+    Friend WithEvents lbl35 As System.Windows.Forms.Label
+    Friend WithEvents lbl30 As System.Windows.Forms.Label
+    Friend WithEvents lbl25 As System.Windows.Forms.Label
+    Friend WithEvents lbl20 As System.Windows.Forms.Label
+    Friend WithEvents lbl15 As System.Windows.Forms.Label
+    Friend WithEvents lbl10 As System.Windows.Forms.Label
+    Friend WithEvents lbl5 As System.Windows.Forms.Label
+    Friend WithEvents txtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents mnuGridReverse As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents EditRowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertRowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowsToTheEndToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGridForward As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents EditRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowsToTheEndToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblPatternName As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lblFBufferSpeed As System.Windows.Forms.Label
+    Friend WithEvents lblRBufferSpeed As System.Windows.Forms.Label
+End Class
