@@ -46,6 +46,10 @@ Public Module MachineFunctions
         WalkerF27 = 128
         WalkerF44 = 129
         WalkerF26D = 130
+        WalkerF44A = 131
+        WalkerF27A = 132
+        WalkerF45 = 133
+        WalkerF45A = 134
         FLEXF14 = 200
         FLEXF15 = 201
         FLEXF15A = 202
@@ -76,6 +80,10 @@ Public Module MachineFunctions
         FLEXF27 = 228
         FLEXF44 = 229
         FLEXF26D = 230
+        FLEXF44A = 231
+        FLEXF27A = 232
+        FLEXF45 = 233
+        FLEXF45A = 234
     End Enum
 
     ''' <summary>

@@ -74,9 +74,10 @@ Public Class MultiPort
             SerialPort.Open()
         End If
         If tcpClient IsNot Nothing Then
-            ' The port is fixed at 5000. Receiving starts only after the blocking connect
-            ' succeeds.
-            tcpClient.Connect(hostname, 5000)
+            ' The port is 5000 unless the name ends in ":port", as in "127.0.0.1:5001". Receiving
+            ' starts only after the blocking connect succeeds.
+            Dim hostAndPort = hostname.Split(":"c)
+            tcpClient.Connect(hostAndPort(0), If(hostAndPort.Length > 1, CInt(hostAndPort(1)), 5000))
             tcpClient.Client.BeginReceive(buffer, 0, buffer.Length, SocketFlags.None, New AsyncCallback(AddressOf tcp_Receive), Me)
         End If
     End Sub
@@ -130,8 +131,9 @@ Public Class MultiPort
         If tcpClient.Client Is Nothing Then
             Exit Sub
         End If
+        Dim bytesRead As Integer
         Try
-            Dim bytesRead = tcpClient.Client.EndReceive(ar)
+            bytesRead = tcpClient.Client.EndReceive(ar)
             If bytesRead > 0 Then
                 sb.Append(ASCIIEncoding.ASCII.GetString(buffer, 0, bytesRead))
                 Debug.WriteLine(ASCIIEncoding.ASCII.GetString(buffer, 0, bytesRead))
@@ -145,7 +147,9 @@ Public Class MultiPort
             RaiseEvent ErrorReceived(ex.ToString())
         Finally
             Try
-                If tcpClient.Client IsNot Nothing And tcpClient.Connected Then
+                ' No bytes means the other end closed the connection: receiving again would
+                ' return at once, over and over.
+                If bytesRead > 0 AndAlso tcpClient.Client IsNot Nothing And tcpClient.Connected Then
                     tcpClient.Client.BeginReceive(buffer, 0, buffer.Length, SocketFlags.None, New AsyncCallback(AddressOf tcp_Receive), Me)
                 End If
             Catch ex As Exception

@@ -315,6 +315,8 @@ Public Class PLCTC
             mMessage = ""
             ' Set before writing so the reply is treated as a read reply.
             mAction = CurrentAction.Reading
+            ' Stopped first so the 10 s start again: a write leaves the timer running.
+            mTimeOut.Enabled = False
             mTimeOut.Enabled = True
             StartTime = DateAndTime.Timer
             'write to the serial port
@@ -507,6 +509,8 @@ Public Class PLCTC
         mCType = type
         mMessage = ""
         mAction = CurrentAction.Writing
+        ' Stopped first so the 10 s start again: the previous write left the timer running.
+        mTimeOut.Enabled = False
         mTimeOut.Enabled = True
         Thread.Sleep(10)
         SerialPort.Write(cmd)
@@ -574,6 +578,8 @@ Public Class PLCTC
         mCType = type
         mMessage = ""
         mAction = CurrentAction.Writing
+        ' Stopped first so the 10 s start again: the previous write left the timer running.
+        mTimeOut.Enabled = False
         mTimeOut.Enabled = True
         Thread.Sleep(10)
         SerialPort.Write(cmd)
@@ -592,15 +598,14 @@ Public Class PLCTC
 
         Try
             Dim M As Integer = SerialPort.BytesToRead()
-            ' Bytes are collected only while reading. In any other state the message passed on
-            ' stays "".
-            If mAction = CurrentAction.Reading Then
+            ' Bytes are collected while reading or writing. In any other state the message
+            ' passed on stays "".
+            If mAction = CurrentAction.Reading OrElse mAction = CurrentAction.Writing Then
                 If SerialPort.BytesToRead > 0 Then
                     ' Reads byte by byte until the first "*" plus carriage return. ReadByte waits
                     ' for further bytes until the terminator arrives.
                     Do Until InStr(serialmsg, "*" & vbCr) <> 0
                         serialmsg += Chr(SerialPort.ReadByte())
-                        mAction = CurrentAction.Reading
                     Loop
 
                 End If
@@ -626,6 +631,23 @@ Public Class PLCTC
     End Sub
     Private Sub PLCTC_AfterWriteDone(ByVal type As MemoryType, ByVal Initial As String) Handles Me.AfterWriteDone
 
+    End Sub
+    ''' <summary>
+    ''' An operation with no complete reply within the 10 s of mTimeOut ends with ReadError or
+    ''' WriteError, so the next command is not rejected as busy.
+    ''' </summary>
+    Private Sub mTimeOut_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles mTimeOut.Elapsed
+        mTimeOut.Enabled = False
+        Select Case mAction
+            Case CurrentAction.Reading
+                mAction = CurrentAction.None
+                mMessage = ""
+                RaiseEvent ReadError(mCType, mInitial)
+            Case CurrentAction.Writing
+                mAction = CurrentAction.None
+                mMessage = ""
+                RaiseEvent WriteError(mCType, mInitial)
+        End Select
     End Sub
 #End Region
 #End Region

@@ -92,6 +92,7 @@ Public Class ReadWrite
     Public Event GotError(ByVal Message As String) Implements CommonData.MachinePatternConnectionTC.GotError
 
     Public Sub New(ByVal commPort As String, ByVal model As MachineFunctions.MachineAndModel, UseMicsPerLoad As Boolean, DefaultMicroliters As String, DefaultCleanerratio As String, TankA As String, TankB As String, MT As String, ByVal PortStatus As Integer)
+        My.Settings.MT = MT
         mPLCTC = New PLCTC(commPort, PortStatus)
         mAction = CurrentAction.None
         mModel = model
@@ -438,6 +439,15 @@ Public Class ReadWrite
         ElseIf Initial = mTankB_Volume.ToString Then
             RaiseEvent PatternSent(mSlot)
         End If
+    End Sub
+    ''' <summary>
+    ''' PLCTC reports a block with no reply in time (or refused while busy) as ReadError or WriteError.
+    ''' </summary>
+    Private Sub mPLCTC_ReadError(ByVal type As PLCTC.MemoryType, ByVal Initial As String) Handles mPLCTC.ReadError
+        RaiseEvent PatternTimedOut("No reply reading slot " & mSlot, CommonData.MachinePatternConnectionTC.PatternTimeoutType.Read)
+    End Sub
+    Private Sub mPLCTC_WriteError(ByVal type As PLCTC.MemoryType, ByVal Initial As String) Handles mPLCTC.WriteError
+        RaiseEvent PatternTimedOut("No reply writing slot " & mSlot, CommonData.MachinePatternConnectionTC.PatternTimeoutType.Write)
     End Sub
     Private Function ForwardStartStopDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0

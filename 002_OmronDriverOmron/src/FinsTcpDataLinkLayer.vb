@@ -126,9 +126,15 @@ Friend Class FinsTcpDataLinkLayer
     ''' </summary>
     Private Sub SendQueProcessor()
         ThreadStarted = True
-        ' A PlcDriverException from connect ends this thread and leaves ThreadStarted set.
+        ' A failed connect is reported as ComError and ends this thread.
         If Me.TCPSocket Is Nothing OrElse Not Me.TCPSocket.Connected Then
-            Me.connect()
+            Try
+                Me.connect()
+            Catch ex As Exception
+                ThreadStarted = False
+                RaiseEvent ComError(Me, New Common.PlcComErrorEventArgs(-1, ex.Message))
+                Exit Sub
+            End Try
         End If
         While Not StopThread
             If SendQue.Count > 0 Then
@@ -152,7 +158,7 @@ Friend Class FinsTcpDataLinkLayer
                     Me.TCPSocket.SendBufferSize = 1
                     Me.TCPSocket.Send(data, data.Length, SocketFlags.None)
                 Catch ex As Exception
-                    Me.TCPSocket.Close()
+                    Me.Disconnect()
                     Me.TCPSocket = Nothing
                     RaiseEvent ConnectionClosed(Me, EventArgs.Empty)
                 End Try
@@ -272,7 +278,12 @@ Friend Class FinsTcpDataLinkLayer
         Dim so As Common.TcpStateObject = ar.AsyncState
         Dim GetSckt As Socket = so.WorkSocket
         Try
-            so.CurrentIndex += GetSckt.EndReceive(ar)
+            Dim received As Integer = GetSckt.EndReceive(ar)
+            If received = 0 Then 'the peer closed the connection
+                RaiseEvent ConnectionClosed(Me, EventArgs.Empty)
+                Exit Sub
+            End If
+            so.CurrentIndex += received
         Catch ex As Exception
             Dim myEx As New Common.PlcComErrorEventArgs(-1, "Failed data receive")
             RaiseEvent ComError(Me, myEx)

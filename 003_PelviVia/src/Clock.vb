@@ -264,13 +264,13 @@ Public Class Clock
     End Sub
     Private Sub Clock_AfterWriteDone(ByVal Initial As String) Handles Me.AfterWriteDone
         mOmron.WriteData("22.09", "0")
-        Common.doBalloon("Clock Set Successful", Common.BalloonType.Info)
+        Common.doBalloon("Clock Set Successful", 3)
 
         mOmron.ReadAny("D12014", 4)
     End Sub
 
     Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As PlcComErrorEventArgs) Handles mOmron.ComError
-        Common.doBalloon("No Connection", Common.BalloonType.Info)
+        Common.doBalloon("No Connection", 3)
     End Sub
 
 

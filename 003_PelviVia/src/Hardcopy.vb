@@ -27,28 +27,20 @@ Public Class Hardcopy
     ''' Returns a new bitmap the caller owns, sized to the control's outer Width and Height.
     ''' </summary>
     Public Shared Function CreateBitmap(ByVal Control As Control) As Bitmap
-        Dim hDCSrc As Integer
-        Dim hDestDC As Integer
-
-        Dim lhwnd As Integer
-        Dim bitmap As Bitmap
-        Dim graph As Graphics
-        Dim hDC As IntPtr
-
-        lhwnd = Control.Handle.ToInt32
-        bitmap = New Bitmap(Control.Width, Control.Height)
-        graph = Graphics.FromImage(bitmap)
-        ' The window DC covers the whole window, non-client area included, so the copy starts at
-        ' its top-left corner.
-        hDCSrc = Win32.GetWindowDC(lhwnd)
-        ' While its HDC is held the Graphics cannot be used, so ReleaseHdc must come before any
-        ' other use of graph.
-        hDC = graph.GetHdc()
-        hDestDC = hDC.ToInt32
-        Win32.BitBlt(hDestDC, 0, 0, Control.Width, Control.Height, hDCSrc, 0, 0, Win32.SRCCOPY)
-        graph.ReleaseHdc(hDC)
-        ' Each GetWindowDC needs a matching ReleaseDC on the same window handle.
-        Win32.ReleaseDC(lhwnd, hDCSrc)
+        Dim bitmap As New Bitmap(Control.Width, Control.Height)
+        Control.DrawToBitmap(bitmap, New Rectangle(0, 0, Control.Width, Control.Height))
+        ' Mono's DrawToBitmap paints only the control itself, so its visible children are drawn over
+        ' it, back to front.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For i As Integer = Control.Controls.Count - 1 To 0 Step -1
+                Dim child As Control = Control.Controls(i)
+                If child.Visible AndAlso child.Width > 0 AndAlso child.Height > 0 Then
+                    Using part As Bitmap = CreateBitmap(child), graph As Graphics = Graphics.FromImage(bitmap)
+                        graph.DrawImage(part, child.Left, child.Top, child.Width, child.Height)
+                    End Using
+                End If
+            Next
+        End If
 
         Return bitmap
 

@@ -37,7 +37,7 @@ Public Class Help
     Private Sub Help_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any selection without a case keeps the designer text "Help" and "Label1".
         Select Case mHelp
-            Case Common.HelpSelection._BluetoothConnect
+            Case Common.HelpSelection.ConnectBlue
                 Title.Text = "How to connect to the Bluetooth device."
                 Note.Text = "1. Plug device into the Bradatix port on the PLC(if not already done so)" & Chr(13) &
                         "Skip #2 if your computer already has Bluetooth capability" & Chr(13) &

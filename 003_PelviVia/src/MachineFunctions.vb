@@ -10,6 +10,11 @@ Public Module MachineFunctions
         None = -1
         Walker = 0
         FLEX = 1
+        ' Families that some pages name; GetMachine never returns them, so those cases stay idle.
+        PRO = 2
+        Standard = 3
+        FlexCoating = 4
+        WalkerCoating = 5
     End Enum
 
     ''' <summary>
@@ -250,6 +255,9 @@ Public Module MachineFunctions
         A
         B
         AB
+        ' Named by PatternMicsPerLoad's oil totals; no load screen uses them (tanks are 0-2).
+        Lube = 3
+        Pump = 4
     End Enum
 
     ''' <summary>

@@ -635,15 +635,12 @@ Public Class PLCTC
             Try
                 SerialPort.BytesToRead()
 
-                ' Bytes are read only while a read is pending. During a write nothing is read
-                ' here, so ProcessWriting gets an empty string and the reply is thrown away by
-                ' DiscardInBuffer below.
-                If mAction = CurrentAction.Reading AndAlso SerialPort.BytesToRead() > 0 Then
+                ' Bytes are read while a read or a write is pending.
+                If (mAction = CurrentAction.Reading OrElse mAction = CurrentAction.Writing) AndAlso SerialPort.BytesToRead() > 0 Then
                     ' The loop runs until "*" + CR, so one call consumes one framed reply.
                     ' Anything after it is discarded below.
                     While InStr(str, "*" & vbCr) = 0
                         str = str & Chr(SerialPort.ReadByte())
-                        mAction = CurrentAction.Reading
                     End While
                 End If
             Catch ex As Exception

@@ -1211,7 +1211,7 @@ Public Class PatternMicsPerLoad
             ' Eleven graph points, indexes 0 to 10, matching mPoints and the file slots 227 to
             ' 237.
             For index = 0 To 10
-                mPoints(index) = file(index)
+                mPoints(index) = file.Points(index)
             Next
             mDistanceToEndOfLane = file.DistanceToEndOfLane
             mNoOilNearFouline = file.NoOilNearFouline

@@ -111,7 +111,7 @@ Public Class pChangePasswords
         ' load builds a new one.
         If IsNothing(mOmron) Then
             mOmron = New FINSHostLinkCom
-            mOmron.BaudRate = BaudRate.rate115200
+            mOmron.BaudRate = 115200
             ' 0 selects 7 data bits, even parity and two stop bits; 1 selects 8 data bits, no
             ' parity and one stop bit. Any other value leaves the driver's own framing.
             Select Case My.Settings.PortStatus

@@ -101,11 +101,11 @@ Public Class pDataMemories
             mOmron.BaudRate = 115200
             ' Any other PortStatus leaves the driver's own framing settings unchanged.
             Select Case My.Settings.PortStatus
-                Case DefaultPortSetting.NonHL500
+                Case ePortStatus.Standard
                     mOmron.DataBits = 7
                     mOmron.Parity = IO.Ports.Parity.Even
                     mOmron.StopBits = IO.Ports.StopBits.Two
-                Case DefaultPortSetting.HL500
+                Case ePortStatus.Blue
                     mOmron.DataBits = 8
                     mOmron.Parity = IO.Ports.Parity.None
                     mOmron.StopBits = IO.Ports.StopBits.One

@@ -9,10 +9,10 @@ Partial Public Class pPatternDesign
     Inherits DevExpress.XtraEditors.XtraUserControl
 #Region "Delegates"
     Public Delegate Sub delLoadIntialSettings()
-    Private Delegate Sub LoadCompleteEventHandler()
+    Public Delegate Sub LoadCompleteEventHandler()
     Public Delegate Sub LoadCompletedEventHandler()
     Private Delegate Sub deloadLastPattern()
-    Private Delegate Sub After_grdSettings_CellClickEventHandler()
+    Public Delegate Sub After_grdSettings_CellClickEventHandler()
 
 #End Region
 

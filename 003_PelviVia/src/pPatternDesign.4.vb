@@ -10,8 +10,6 @@ Imports Syncfusion.Windows.Forms
 Partial Public Class pPatternDesign
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Property mPattern As PatternMicsPerLoad
-
     ''' <summary>
     ''' Rebuilds the DM value arrays from mPattern before a send. Every array is sized first, then
     ''' every Add call runs. Forward arrays take the forward step count and reverse arrays the

@@ -39,8 +39,6 @@ Partial Public Class pPatternDesign
 
 #Region "  Old Script-delete asap"
 
-    Private index As Integer
-
     ''' <summary>
     ''' Because this field is WithEvents, assigning a new reader/writer detaches the Handles
     ''' subscriptions from the previous instance and attaches them to the new one. Setting it to

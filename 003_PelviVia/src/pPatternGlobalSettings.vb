@@ -390,7 +390,7 @@ Public Class pPatternGlobalSettings
             Case 11
                 Dim frm As New TankSelection(CInt(grd.ActiveSheet.GetText(row, 1)))
                 frm.ShowDialog()
-                Dim Selection As Integer = frm.mTankSelection
+                Dim Selection As Integer = frm.gh
                 If Selection = 0 Then Exit Sub
                 grd.ActiveSheet.SetText(row, 1, Selection.ToString)
                 grd.ActiveSheet.SetText(row, 2, SetTankSelectionText(Selection))
@@ -511,7 +511,7 @@ Public Class pPatternGlobalSettings
             Case 15
                 Dim frm As New TankSelection(CInt(grd.ActiveSheet.GetText(row, 1)))
                 frm.ShowDialog()
-                Dim Selection As Integer = frm.mTankSelection
+                Dim Selection As Integer = frm.gh
                 If Selection = 0 Then Exit Sub
                 grd.ActiveSheet.SetText(row, 1, Selection.ToString)
                 grd.ActiveSheet.SetText(row, 2, SetTankSelectionText(Selection))

@@ -13,12 +13,12 @@ Public Class pReadWriteAllPatterns2
     Dim ds As DataSet = Nothing
     Dim mDS As DataSet
     Dim PatternArray(385) As String
-    Dim P As PatternMicsPerLoad
+    Dim P As Manage30Patterns.PatternMicsPerLoad
     Dim PortStatus As Integer = My.Settings.PortStatus
 
     Private Sub Header_BackRequest(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Header.BackRequest
         ' Closes the port before leaving the page.
-        If Not IsNothing(mSender) Then mSender.PLCTC.ClosePort()
+        If Not IsNothing(mSender) Then mSender.PLC.ClosePort()
         P = Nothing
         mSender = Nothing
         mMain.LoadPage(mMain.States.Tools, Me)
@@ -66,7 +66,7 @@ Public Class pReadWriteAllPatterns2
         ' Closes any port left open by an earlier visit.
         HelpText()
         If Not mSender Is Nothing Then
-            mSender.PLCTC.ClosePort()
+            mSender.PLC.ClosePort()
             mSender = Nothing
         End If
     End Sub
@@ -120,7 +120,7 @@ Public Class pReadWriteAllPatterns2
         If Not mSender Is Nothing Then
             ' The old instance's port is closed before a new instance is built with the same Comm
             ' setting.
-            mSender.PLCTC.ClosePort()
+            mSender.PLC.ClosePort()
             mSender = Nothing
             Threading.Thread.Sleep(250)
             mSender = New Manage30Patterns.ReadWrite(My.Settings.Comm, mModel, My.Settings.UseMicsPerLoad, My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB, My.Settings.MT, PortStatus)
@@ -139,7 +139,7 @@ Public Class pReadWriteAllPatterns2
 
         mModel = My.Settings.MT
         If Not mSender Is Nothing Then
-            mSender.PLCTC.ClosePort()
+            mSender.PLC.ClosePort()
             mSender = Nothing
             Threading.Thread.Sleep(250)
             mSender = New Manage30Patterns.ReadWrite(My.Settings.Comm, mModel, My.Settings.UseMicsPerLoad, My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB, My.Settings.MT, PortStatus)
@@ -151,7 +151,7 @@ Public Class pReadWriteAllPatterns2
         ' opened.
         LoadPatternArray(1)
 
-        P = New PatternMicsPerLoad(My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB)
+        P = New Manage30Patterns.PatternMicsPerLoad(My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB)
         P.OpenPatternFromFile(PatternArray)
         ' Only pattern 1 is sent here. Patterns 2 to 30 are each sent from mSender_PatternSent
         ' after the previous one is reported.
@@ -172,7 +172,7 @@ Public Class pReadWriteAllPatterns2
         P = Nothing
         ' A new PatternMicsPerLoad is built for every pattern, using the settings current at the
         ' time.
-        P = New PatternMicsPerLoad(My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB)
+        P = New Manage30Patterns.PatternMicsPerLoad(My.Settings.DefaultMicroLiters, My.Settings.DefaultCleanerRatio, My.Settings.TankA, My.Settings.TankB)
         P.OpenPatternFromFile(PatternArray)
         mSender.SendPattern(PN, P)
 

@@ -122,9 +122,9 @@ Partial Public Class pStandardSkipping
 
     End Sub
 
-    Private Delegate Sub LoadCompletedEventHandler()
-    Private Delegate Sub ReadDoneEventHandler(ByVal Address As String)
-    Private Delegate Sub WriteDoneEventHandler(ByVal Address As String)
+    Public Delegate Sub LoadCompletedEventHandler()
+    Public Delegate Sub ReadDoneEventHandler(ByVal Address As String)
+    Public Delegate Sub WriteDoneEventHandler(ByVal Address As String)
 
     ''' <summary>
     ''' This method and btnRightToLeft_Click are mirror images. A change to one side's enabling

@@ -229,9 +229,96 @@ namespace JalveVex.Windows.Forms.Magnetic
 					myPath.AddLines(pt);
 					myPath.CloseFigure();
 					return myPath;
+				case ShapeKinds.Arrow:
+					myPath.StartFigure();
+					myPath.AddLines(Arrow(rectangle, ShapeKinds.RightArrow));
+					myPath.CloseFigure();
+					return myPath;
+				case ShapeKinds.ArrowLeft:
+				case ShapeKinds.ArrowRight:
+				case ShapeKinds.Arrow2Left:
+				case ShapeKinds.Arrow2Right:
+				case ShapeKinds.Arrow90CW:
+				case ShapeKinds.Arrow90CCW:
+					myPath.StartFigure();
+					myPath.AddLines(PointedShape(rectangle, shape));
+					myPath.CloseFigure();
+					return myPath;
+				case ShapeKinds.Right:
+					// A half ellipse, at most half the width deep, closes the right end.
+					float r = Math.Min(rect.Width / 2, rect.Height / 2);
+					myPath.StartFigure();
+					myPath.AddLine(rect.Left, rect.Top, rect.Right - r, rect.Top);
+					myPath.AddArc(rect.Right - 2 * r, rect.Top, 2 * r, rect.Height, -90, 180);
+					myPath.AddLine(rect.Right - r, rect.Bottom, rect.Left, rect.Bottom);
+					myPath.CloseFigure();
+					return myPath;
+				case ShapeKinds.Left:
+					r = Math.Min(rect.Width / 2, rect.Height / 2);
+					myPath.StartFigure();
+					myPath.AddLine(rect.Right, rect.Bottom, rect.Left + r, rect.Bottom);
+					myPath.AddArc(rect.Left, rect.Top, 2 * r, rect.Height, 90, 180);
+					myPath.AddLine(rect.Left + r, rect.Top, rect.Right, rect.Top);
+					myPath.CloseFigure();
+					return myPath;
 				default:
 				return myPath;
 			}
+		}
+		/// <summary>
+		/// Outlines of the tag, chevron and bent arrows. Each is built pointing right (the bent
+		/// arrow rising from the lower left) and mirrored across the rectangle for the left and
+		/// counter-clockwise kinds.
+		/// </summary>
+		static PointF[] PointedShape(Rectangle rectangle, ShapeKinds shape)
+		{
+			RectangleF rect = rectangle;
+			float L = rect.Left, T = rect.Top, R = rect.Right, B = rect.Bottom;
+			float midY = T + rect.Height / 2;
+			PointF[] pts;
+			switch (shape)
+			{
+				case ShapeKinds.ArrowLeft:
+				case ShapeKinds.ArrowRight:
+					// Tag: the point is a third of the height deep. For 90 x 60 it starts at x + 70.
+					float tip = Math.Min(rect.Height / 3, rect.Width / 2);
+					pts = new PointF[] { new PointF(L, T), new PointF(R - tip, T), new PointF(R, midY), new PointF(R - tip, B), new PointF(L, B) };
+					break;
+				case ShapeKinds.Arrow2Left:
+				case ShapeKinds.Arrow2Right:
+					// Chevron: point and notch are the same depth, so the band has a constant width.
+					float depth = Math.Min(rect.Height / 2, rect.Width / 3);
+					pts = new PointF[] { new PointF(L, T), new PointF(R - depth, T), new PointF(R, midY), new PointF(R - depth, B), new PointF(L, B), new PointF(L + depth, midY) };
+					break;
+				default:
+					// Bent arrow: the head spans the top 60% of the height and points right; its
+					// shaft, 30% of the height thick, turns down at the left to the bottom edge as a
+					// leg 30% of the width wide.
+					float headHalf = rect.Height * 0.3F;
+					float head = Math.Min(2 * headHalf, rect.Width / 2);
+					float bar = rect.Height * 0.15F;
+					float leg = rect.Width * 0.3F;
+					float barY = T + headHalf;
+					pts = new PointF[]
+						{
+							new PointF(L, B),
+							new PointF(L, barY - bar),
+							new PointF(R - head, barY - bar),
+							new PointF(R - head, T),
+							new PointF(R, barY),
+							new PointF(R - head, barY + headHalf),
+							new PointF(R - head, barY + bar),
+							new PointF(L + leg, barY + bar),
+							new PointF(L + leg, B)
+						};
+					break;
+			}
+			if (shape == ShapeKinds.ArrowLeft || shape == ShapeKinds.Arrow2Left || shape == ShapeKinds.Arrow90CCW)
+			{
+				for (int i = 0; i < pts.Length; i++)
+					pts[i].X = L + R - pts[i].X;
+			}
+			return pts;
 		}
 		/// <summary>
 		/// Five-point arrow whose body is the full width of the rectangle, with no narrowed shaft.

@@ -444,6 +444,90 @@ Namespace My
                 Me("HideOverheadGraphLines") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property EmailAddress() As String
+            Get
+                Return CType(Me("EmailAddress"),String)
+            End Get
+            Set
+                Me("EmailAddress") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property Password() As String
+            Get
+                Return CType(Me("Password"),String)
+            End Get
+            Set
+                Me("Password") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property MailAgent() As String
+            Get
+                Return CType(Me("MailAgent"),String)
+            End Get
+            Set
+                Me("MailAgent") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property BluePort() As String
+            Get
+                Return CType(Me("BluePort"),String)
+            End Get
+            Set
+                Me("BluePort") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property DownLoadSlot() As String
+            Get
+                Return CType(Me("DownLoadSlot"),String)
+            End Get
+            Set
+                Me("DownLoadSlot") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property First() As Boolean
+            Get
+                Return CType(Me("First"),Boolean)
+            End Get
+            Set
+                Me("First") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property EmailAddress1() As String
+            Get
+                Return CType(Me("EmailAddress1"),String)
+            End Get
+            Set
+                Me("EmailAddress1") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,21 @@
+// Stand-in for DevExpress.XtraEditors.XtraUserControl and XtraForm: a UserControl and a Form whose
+// Appearance sets their own BackColor, ForeColor and Font.
+using System.Windows.Forms;
+using DevExpress.Utils;
+
+namespace DevExpress.XtraEditors
+{
+    public class XtraUserControl : UserControl
+    {
+        public XtraUserControl() { Appearance = new AppearanceObject(this); }
+
+        public AppearanceObject Appearance { get; }
+    }
+
+    public class XtraForm : Form
+    {
+        public XtraForm() { Appearance = new AppearanceObject(this); }
+
+        public AppearanceObject Appearance { get; }
+    }
+}

@@ -1,0 +1,27 @@
+#!/usr/bin/env bash
+# Builds every part of the solution and runs all tests under Mono in a virtual display.
+# Installs what a fresh Debian machine lacks first (Mono, Xvfb, socat for the pseudo-terminal tests).
+set -euo pipefail
+cd "$(dirname "$0")"
+need=""
+for p in mono-complete xvfb xauth socat fonts-dejavu-core; do
+  dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
+done
+if [ -n "$need" ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+export MONO_IOMAP=all
+# Parts still left out of the build (see README): their projects and test folders are skipped.
+SKIP="-p:Skip001=true -p:Skip003=true"
+TESTS="tests/WidgetsTests tests/VBTests"
+passed=0; failed=0; rc=0
+for t in $TESTS; do
+  dotnet build "$t" -nologo -v q $SKIP
+  out=$(xvfb-run -a dotnet test "$t" --no-build -nologo $SKIP 2>&1) || rc=1
+  echo "$out"
+  p=$(echo "$out" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p' | tail -1); f=$(echo "$out" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p' | tail -1)
+  passed=$((passed + ${p:-0})); failed=$((failed + ${f:-0}))
+done
+echo "$passed passed, $failed failed"
+exit $rc

@@ -1,0 +1,134 @@
+Imports System.Data
+Imports System.Threading
+Imports Manage30Patterns
+Imports PlcStandIn
+
+''' <summary>
+''' "Read/Write All Patterns" (pReadWriteAllPatterns2) against the PLC stand-in over MultiPort's TCP
+''' path, driven the way the page drives ReadWrite: SendPattern(1), then the next slot from each
+''' PatternSent; Read30(1), then the next slot from each GotPattern until GotPatternDataset.
+''' </summary>
+Public Class ReadWriteTests
+
+    ' The program's default settings: mics per load on, 50 µl, ratio 4, tanks ICE/FIRE, machine 100.
+    Private Shared Function NewReadWrite(port As Integer) As ReadWrite
+        Return New ReadWrite("127.0.0.1:" & port, CType(100, MachineFunctions.MachineAndModel), True, "50", "4", "ICE", "FIRE", "100", 0)
+    End Function
+
+    ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward and one reverse screen
+    ' per slot, with the slot number in the name and in the loads so a slot mix-up shows.
+    Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 136, 75, 90, 105, 120, 211}
+
+    Private Shared Function SlotValue(row As Integer, slot As Integer) As String
+        Select Case row
+            Case 0 : Return "0"
+            Case 1 : Return ("Slot " & slot).PadRight(20)
+            Case 10 : Return "45"
+            Case 12 : Return "40"
+            Case 14 : Return "5"
+            Case 29 : Return "35"
+            Case 44 : Return slot.ToString()
+            Case 59 : Return "14"
+            Case 136 : Return "20"
+            Case 75 : Return "3"
+            Case 90 : Return "37"
+            Case 105 : Return (31 - slot).ToString()
+            Case 120 : Return "12"
+            Case 211 : Return "15"
+            ' A blank speed ends the screens of a direction; notes and texts stay blank.
+            Case 2, 60 To 73, 121 To 134, 151 To 225, 356 To 385 : Return ""
+        End Select
+        Return "0"
+    End Function
+
+    Private Shared Function MakePattFile() As String
+        Dim ds As New DataSet
+        Dim t = ds.Tables.Add("Data")
+        t.Columns.Add("ItemName")
+        For s = 1 To 30
+            t.Columns.Add("Slot" & s)
+        Next
+        For i = 0 To 385
+            Dim r = t.NewRow()
+            For s = 1 To 30
+                r("Slot" & s) = SlotValue(i, s)
+            Next
+            t.Rows.Add(r)
+        Next
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".patt")
+        ds.WriteXml(path)
+        Return path
+    End Function
+
+    ' As pReadWriteAllPatterns2.LoadPatternArray and btnWrite_Click build the pattern of a slot.
+    Private Shared Function PatternOfSlot(file As DataSet, slot As Integer) As PatternMicsPerLoad
+        Dim arr(385) As String
+        For i = 0 To 385
+            arr(i) = file.Tables(0).Rows(i).Item(slot).ToString
+        Next
+        Dim p As New PatternMicsPerLoad("50", "4", "ICE", "FIRE")
+        p.OpenPatternFromFile(arr)
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub WritesAll30SlotsFromPattFileAndReadsThemBackEqual()
+        Dim plc As New PlcServer(0, "")
+        plc.Start()
+        Dim path = MakePattFile()
+        Try
+            Dim file As New DataSet
+            file.ReadXml(path)
+
+            Dim writer = NewReadWrite(plc.Port)
+            Dim sent As New ManualResetEventSlim
+            AddHandler writer.PatternSent, Sub(n)
+                                               If n = 30 Then sent.Set() : Return
+                                               writer.SendPattern(n + 1, PatternOfSlot(file, n + 1))
+                                           End Sub
+            writer.SendPattern(1, PatternOfSlot(file, 1))
+            Assert.True(sent.Wait(TimeSpan.FromMinutes(4)), "not all 30 slots were sent")
+            writer.PLC.ClosePort()
+
+            Dim reader = NewReadWrite(plc.Port)
+            Dim got As DataSet = Nothing
+            Dim done As New ManualResetEventSlim
+            AddHandler reader.GotPattern, Sub(n) reader.ReadPattern(n + 1)
+            AddHandler reader.GotPatternDataset, Sub(d)
+                                                     got = d
+                                                     done.Set()
+                                                 End Sub
+            reader.Read30(1)
+            Assert.True(done.Wait(TimeSpan.FromMinutes(3)), "not all 30 slots were read")
+            reader.PLC.ClosePort()
+
+            For s = 1 To 30
+                For Each row In CheckedRows
+                    Assert.Equal(file.Tables(0).Rows(row)("Slot" & s).ToString, got.Tables("Data").Rows(row)("Slot" & s).ToString)
+                Next
+            Next
+        Finally
+            plc.Stop()
+            IO.File.Delete(path)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SlotReadWithStandInDownEndsInTimeout()
+        Dim plc As New PlcServer(0, "")
+        plc.Start()
+        Dim rw = NewReadWrite(plc.Port)
+        plc.Stop()
+        Dim timedOut As New ManualResetEventSlim
+        Dim kind As CommonData.MachinePatternConnectionTC.PatternTimeoutType
+        AddHandler rw.PatternTimedOut, Sub(m, t)
+                                           kind = t
+                                           timedOut.Set()
+                                       End Sub
+        rw.Read30(1)
+        Assert.True(timedOut.Wait(TimeSpan.FromSeconds(15)))
+        Assert.Equal(CommonData.MachinePatternConnectionTC.PatternTimeoutType.Read, kind)
+        rw.PLC.ClosePort()
+    End Sub
+
+End Class
