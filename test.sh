@@ -4,13 +4,14 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 need=""
-for p in mono-complete xvfb xauth socat fonts-dejavu-core; do
+for p in mono-complete xvfb xauth socat fonts-dejavu-core xdotool; do
   dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
+[ "${1:-}" = "--install-only" ] && exit 0
 export MONO_IOMAP=all
 # Parts still left out of the build (see README): their projects and test folders are skipped.
 SKIP="-p:Skip001=true -p:Skip003=true"

@@ -846,7 +846,6 @@ Partial Public Class pPatternDesign
         Me.grdArrowZone_Sheet1.ColumnCount = 9
         Me.grdArrowZone_Sheet1.RowCount = 2
         Me.grdArrowZone_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.[ReadOnly]
-        Me.grdArrowZone_Sheet1.ColumnHeader.Visible = False
         Me.grdArrowZone_Sheet1.Columns.Get(0).Width = 100.0!
         Me.grdArrowZone_Sheet1.Columns.Get(1).Width = 90.0!
         Me.grdArrowZone_Sheet1.Columns.Get(2).Width = 90.0!
@@ -1734,9 +1733,9 @@ Partial Public Class pPatternDesign
         Me.Appearance.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Appearance.Options.UseBackColor = True
         Me.Appearance.Options.UseFont = True
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.Controls.Add(Me.PopReadSendPattern)
+        Me.Controls.Add(Me.C1Tab)
         Me.Controls.Add(Me.lblMachine)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.lblPatternName)
@@ -1787,7 +1786,6 @@ Partial Public Class pPatternDesign
         Me.Controls.Add(Me.cmdRCancel)
         Me.Controls.Add(Me.fpForward)
         Me.Controls.Add(Me.FpReverse)
-        Me.Controls.Add(Me.C1Tab)
         Me.Controls.Add(Me.Header)
         Me.DoubleBuffered = True
         Me.Name = "pPatternDesign"

@@ -65,9 +65,13 @@ namespace FarPoint.Win.Spread
         {
             var x = new XElement("Sheet", new XAttribute("name", SheetName ?? ""), new XAttribute("rows", DataRowCount), new XAttribute("columns", ColumnCount));
             if (!dataOnly)
+            {
+                foreach (var (name, g) in new[] { ("Horizontal", HorizontalGridLine), ("Vertical", VerticalGridLine) })
+                    x.Add(new XElement("GridLine", new XAttribute("orientation", name), new XAttribute("type", g.Type), new XAttribute("color", ColorTranslator.ToHtml(g.Color))));
                 for (int c = 0; c < ColumnCount; c++)
                     x.Add(new XElement("Column", new XAttribute("index", c), new XAttribute("label", Columns[c].Label),
                         new XAttribute("width", (PeekColumn(c)?.width ?? Columns.Default.Width).ToString(CultureInfo.InvariantCulture))));
+            }
             for (int r = 0; r < DataRowCount; r++)
                 for (int c = 0; c < ColumnCount; c++)
                 {
@@ -89,6 +93,11 @@ namespace FarPoint.Win.Spread
                 SheetName = (string)x.Attribute("name");
                 rowCount = (int)x.Attribute("rows");
                 columnCount = (int)x.Attribute("columns");
+                foreach (XElement g in x.Elements("GridLine"))
+                {
+                    var line = new GridLine((GridLineType)Enum.Parse(typeof(GridLineType), (string)g.Attribute("type")), ColorTranslator.FromHtml((string)g.Attribute("color")));
+                    if ((string)g.Attribute("orientation") == "Horizontal") hGrid = line; else vGrid = line;
+                }
                 foreach (XElement col in x.Elements("Column"))
                 {
                     Column c = Columns[(int)col.Attribute("index")];

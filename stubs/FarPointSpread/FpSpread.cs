@@ -62,6 +62,7 @@ namespace FarPoint.Win.Spread
 
         public FpSpread()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             Sheets = new SheetCollection(this);
             grid = new Grid
             {
@@ -115,6 +116,8 @@ namespace FarPoint.Win.Spread
 
         public void BeginInit() { initDepth++; }
         public void EndInit() { if (initDepth > 0 && --initDepth == 0) SyncAll(); }
+
+        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); SyncLook(); }
 
         public BorderStyle BorderStyle { get => borderStyle; set { borderStyle = value; grid.BorderStyle = value; } }
         public bool AllowColumnMove { get => allowColumnMove; set { allowColumnMove = value; grid.AllowUserToOrderColumns = value; } }
@@ -211,8 +214,9 @@ namespace FarPoint.Win.Spread
             SheetView s = active;
             DataGridViewColumn gc = grid.Columns[c];
             Column col = s.PeekColumn(c);
-            gc.Width = Math.Max(2, (int)(col?.width ?? s.Columns.Default.width ?? 60f));
-            gc.Visible = col?.visible ?? true;
+            float width = col?.width ?? s.Columns.Default.width ?? 60f;
+            gc.Width = Math.Max(gc.MinimumWidth, (int)width);
+            gc.Visible = (col?.visible ?? true) && width > 0;
             gc.Frozen = c < s.FrozenColumnCount;
             gc.HeaderText = HeaderText(s, c);
             gc.HeaderCell.SortGlyphDirection = s.sortColumn == c ? (s.sortAscending ? SortOrder.Ascending : SortOrder.Descending) : SortOrder.None;
@@ -240,7 +244,7 @@ namespace FarPoint.Win.Spread
             suppress++;
             try
             {
-                grid.BackgroundColor = Or(s.GrayAreaBackColor, SystemColors.AppWorkspace);
+                grid.BackgroundColor = Opaque(Or(s.GrayAreaBackColor, SystemColors.AppWorkspace));
                 StyleInfo d = s.DefaultStyle;
                 DataGridViewCellStyle cs = grid.DefaultCellStyle;
                 cs.BackColor = Or(d.BackColor, Color.White);
@@ -286,6 +290,13 @@ namespace FarPoint.Win.Spread
         }
 
         private static Color Or(Color c, Color fallback) => c.IsEmpty ? fallback : c;
+
+        /// <summary>The grid can't show a see-through colour, so the first solid colour behind it stands in.</summary>
+        private Color Opaque(Color c)
+        {
+            for (Control p = this; c.A < 255 && p != null; p = p.Parent) c = p.BackColor;
+            return c.A < 255 ? SystemColors.Control : c;
+        }
 
         private static DataGridViewContentAlignment Align(StyleInfo st, bool header, object value = null)
         {

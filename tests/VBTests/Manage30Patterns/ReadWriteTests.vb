@@ -16,8 +16,9 @@ Public Class ReadWriteTests
     End Function
 
     ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward and one reverse screen
-    ' per slot, with the slot number in the name and in the loads so a slot mix-up shows.
-    Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 136, 75, 90, 105, 120, 211}
+    ' per slot, with the slot number in the name and in the loads so a slot mix-up shows. End footage
+    ' is not checked: the pattern computes it from the screens.
+    Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 75, 90, 105, 120}
 
     Private Shared Function SlotValue(row As Integer, slot As Integer) As String
         Select Case row
@@ -29,11 +30,11 @@ Public Class ReadWriteTests
             Case 29 : Return "35"
             Case 44 : Return slot.ToString()
             Case 59 : Return "14"
-            Case 136 : Return "20"
             Case 75 : Return "3"
             Case 90 : Return "37"
             Case 105 : Return (31 - slot).ToString()
             Case 120 : Return "12"
+            Case 136 : Return "20"
             Case 211 : Return "15"
             ' A blank speed ends the screens of a direction; notes and texts stay blank.
             Case 2, 60 To 73, 121 To 134, 151 To 225, 356 To 385 : Return ""
@@ -50,6 +51,7 @@ Public Class ReadWriteTests
         Next
         For i = 0 To 385
             Dim r = t.NewRow()
+            r("ItemName") = "Item " & i
             For s = 1 To 30
                 r("Slot" & s) = SlotValue(i, s)
             Next

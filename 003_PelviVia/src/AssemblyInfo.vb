@@ -1,0 +1,2 @@
+' The tests (VBTests) reach the program's Friend members: My.Settings, Common and the designers' controls.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("VBTests")>
