@@ -12,11 +12,13 @@ mono stubs/PlcStandIn/bin/Debug/net48/PlcStandIn.exe 5000 > /tmp/plcstandin.log 
 plc=$!
 trap 'kill $plc 2>/dev/null' EXIT
 # Points the program's Comm setting at the stand-in through the user.config My.Settings reads
-# (Mono keeps it under a folder named after the SHA-1 of the program's file URL).
+# (Mono keeps it under a folder named after the SHA-1 of the program's file URL). Mono's settings
+# Save writes the settings still at their defaults as empty values: those are dropped, so the
+# shipped defaults apply again and what the user changed is kept.
 exe=$PWD/003_PelviVia/src/bin/Debug/net48/PelviVia.exe
 cfg="${XDG_DATA_HOME:-$HOME/.local/share}/PelviVia/PelviVia.exe_Url_$(printf 'file://%s' "$exe" | sha1sum | cut -c1-40)"
 mkdir -p "$cfg"
-cat > "$cfg/user.config" <<'XML'
+[ -f "$cfg/user.config" ] || cat > "$cfg/user.config" <<'XML'
 <?xml version="1.0" encoding="utf-8"?>
 <configuration>
   <configSections>
@@ -26,12 +28,13 @@ cat > "$cfg/user.config" <<'XML'
   </configSections>
   <userSettings>
     <PelviVia.My.MySettings>
-      <setting name="Comm" serializeAs="String"><value>127.0.0.1</value></setting>
-      <setting name="VersionUpgrade" serializeAs="String"><value>False</value></setting>
     </PelviVia.My.MySettings>
   </userSettings>
 </configuration>
 XML
+perl -0pi -e 's#\s*<setting name="[^"]*" serializeAs="String">\s*<value>\s*</value>\s*</setting>##g;
+  s#\s*<setting name="(Comm|VersionUpgrade)" serializeAs="String">.*?</setting>##gs;
+  s#<PelviVia.My.MySettings>#<PelviVia.My.MySettings>\n      <setting name="Comm" serializeAs="String"><value>127.0.0.1</value></setting>\n      <setting name="VersionUpgrade" serializeAs="String"><value>False</value></setting>#' "$cfg/user.config"
 if [ "${1:-}" != "--check" ]; then
   if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a -s "-screen 0 1366x768x24" mono "$exe"; fi
   exit
