@@ -7,6 +7,10 @@ set -euo pipefail
 cd "$(dirname "$0")"
 bash test.sh --install-only
 export MONO_IOMAP=all
+# The stand-ins' settings: PLC scan, e-mail and update checks reach only this machine.
+export MULTIPORT_SCAN_HOSTS=${MULTIPORT_SCAN_HOSTS:-127.0.0.1}
+export EASENDMAIL_SMTP=${EASENDMAIL_SMTP:-127.0.0.1:2525}
+export UPDATECONTROLLER_LOCATION=${UPDATECONTROLLER_LOCATION:-http://127.0.0.1:2526/}
 [ -f 003_PelviVia/src/bin/Debug/net48/PelviVia.exe ] || dotnet build PelviVia.sln -nologo -v q
 mono stubs/PlcStandIn/bin/Debug/net48/PlcStandIn.exe 5000 > /tmp/plcstandin.log 2>&1 &
 plc=$!

@@ -12,14 +12,11 @@ if [ -n "$need" ]; then
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 [ "${1:-}" = "--install-only" ] && exit 0
-export MONO_IOMAP=all
-# Parts still left out of the build (see README): their projects and test folders are skipped.
-SKIP="-p:Skip001=true -p:Skip003=true"
-TESTS="tests/WidgetsTests tests/VBTests"
+export MONO_IOMAP=all MULTIPORT_SCAN_HOSTS=127.0.0.1 UPDATECONTROLLER_LOCATION=http://127.0.0.1:2526/
+dotnet build PelviVia.sln -nologo -v q
 passed=0; failed=0; rc=0
-for t in $TESTS; do
-  dotnet build "$t" -nologo -v q $SKIP
-  out=$(xvfb-run -a dotnet test "$t" --no-build -nologo $SKIP 2>&1) || rc=1
+for t in tests/WidgetsTests tests/VBTests; do
+  out=$(xvfb-run -a dotnet test "$t" --no-build -nologo --blame-hang-timeout 10m 2>&1) || rc=1
   echo "$out"
   p=$(echo "$out" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p' | tail -1); f=$(echo "$out" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p' | tail -1)
   passed=$((passed + ${p:-0})); failed=$((failed + ${f:-0}))

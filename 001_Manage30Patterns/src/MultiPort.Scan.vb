@@ -7,7 +7,7 @@ Partial Public Class MultiPort
 
     ''' <summary>
     ''' Looks for PLCs on the network: every host that accepts a TCP connection on the port MultiPort
-    ''' uses (5000) within a second is listed in LastScanResults.
+    ''' uses (5000) within three seconds is listed in LastScanResults.
     ''' </summary>
     Public Class Scan
 
@@ -27,7 +27,7 @@ Partial Public Class MultiPort
                 tries(host) = clients(host).ConnectAsync(hostAndPort(0), If(hostAndPort.Length > 1, CInt(hostAndPort(1)), 5000))
             Next
             Try
-                Task.WaitAll(tries.Values.ToArray(), 1000)
+                Task.WaitAll(tries.Values.ToArray(), 3000)
             Catch ex As AggregateException
                 ' Refused hosts fault their task; they are simply not listed.
             End Try

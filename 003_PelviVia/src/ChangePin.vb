@@ -51,9 +51,8 @@ Public Class ChangePin
         SerialPort.Parity = IO.Ports.Parity.None
         SerialPort.DataBits = 8
         SerialPort.StopBits = IO.Ports.StopBits.One
-        ' DataReceived fires as soon as one byte is buffered, so one reply can be split across
-        ' several events.
-        SerialPort.ReceivedBytesThreshold = 1
+        ' ReceivedBytesThreshold keeps its default of 1 (Mono has no setter for it): DataReceived
+        ' fires as soon as one byte is buffered, so one reply can be split across several events.
 
         Dim str As String = "1. Remove the Bluetooth module from the lane machine and plug in the power cable included with your module." & vbCr
         str += "2. Set power switch on side of module from DB9-Pin9 to USB/Battery" & vbCr

@@ -208,7 +208,7 @@ Public Module Common
     End Sub
 
     Public Function AppPath() As String
-        Return System.Windows.Forms.Application.StartupPath & "\"
+        Return System.Windows.Forms.Application.StartupPath & IO.Path.DirectorySeparatorChar
     End Function
     Public Sub CloseBradatix()
         ' Every result except No, including closing the box, runs End. End stops the process at

@@ -429,7 +429,7 @@ Public Class PLCData
                 Next
                 Dim oAddress As OmronPlcAddress
                 oAddress = DirectCast(New OmronPlcAddress("D" & ctr.ToString, Vals.Length), OmronPlcAddress)
-                mOmron.WriteData(oAddress, Vals)
+                mOmron.WriteData(oAddress, Vals.Take(60).ToArray)
 
                 Threading.Thread.Sleep(200)
                 RaiseEvent WriteDone(DM)
@@ -442,7 +442,7 @@ Public Class PLCData
                 Next
                 Dim oAddress As OmronPlcAddress
                 oAddress = DirectCast(New OmronPlcAddress("D" & ctr.ToString, Vals.Length), OmronPlcAddress)
-                mOmron.WriteData(oAddress, Vals)
+                mOmron.WriteData(oAddress, Vals.Take(8).ToArray)
                 Threading.Thread.Sleep(100)
                 'End Write
                 PBar.Visible = False

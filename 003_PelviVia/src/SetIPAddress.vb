@@ -121,7 +121,7 @@ Public Class SetIPAddress
 
 
         ' Saved exactly as typed, empty text included. lblIP then shows what was stored.
-        Common.WriteSettings("COMM", txtIP.Text)
+        Common.WriteSettings("Comm", txtIP.Text)
         lblIP.Text = txtIP.Text
 
     End Sub

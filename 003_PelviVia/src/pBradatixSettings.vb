@@ -295,8 +295,12 @@ Public Class pBradatixSettings
     End Sub
 
     Private Sub btnCheckPort_Click(sender As Object, e As EventArgs) Handles btnCheckPort.Click
-        ' Opens Device Manager so staff can look up the COM number of the machine's port.
-        System.Diagnostics.Process.Start("devmgmt.msc")
+        ' Opens Device Manager so staff can look up the COM number of the machine's port, where
+        ' the system has one.
+        Try
+            System.Diagnostics.Process.Start("devmgmt.msc")
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>
@@ -417,7 +421,7 @@ Public Class pBradatixSettings
             comNumber -= 1
             lblCom.Text = "COM" & comNumber.ToString
             lblCommunicationPort.Text = "COM" & comNumber.ToString
-            WriteSettings("COMM", "COM" & comNumber.ToString)
+            WriteSettings("Comm", "COM" & comNumber.ToString)
             Com = "COM" & comNumber.ToString
         End If
     End Sub
@@ -441,7 +445,7 @@ Public Class pBradatixSettings
             comNumber -= 10
             lblCom.Text = "COM" & comNumber.ToString
             lblCommunicationPort.Text = "COM" & comNumber.ToString
-            WriteSettings("COMM", "COM" & comNumber.ToString)
+            WriteSettings("Comm", "COM" & comNumber.ToString)
             Com = "COM" & comNumber.ToString
         End If
 
@@ -466,7 +470,7 @@ Public Class pBradatixSettings
             comNumber += 1
             lblCom.Text = "COM" & comNumber.ToString
             lblCommunicationPort.Text = "COM" & comNumber.ToString
-            WriteSettings("COMM", "COM" & comNumber.ToString)
+            WriteSettings("Comm", "COM" & comNumber.ToString)
             Com = "COM" & comNumber.ToString
         End If
     End Sub
@@ -490,7 +494,7 @@ Public Class pBradatixSettings
             comNumber += 10
             lblCom.Text = "COM" & comNumber.ToString
             lblCommunicationPort.Text = "COM" & comNumber.ToString
-            WriteSettings("COMM", "COM" & comNumber.ToString)
+            WriteSettings("Comm", "COM" & comNumber.ToString)
             Com = "COM" & comNumber.ToString
         End If
     End Sub

@@ -155,7 +155,10 @@ Public Class pMain
 
     Private Sub lblApplicationVersion_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblApplicationVersion.LinkClicked
         'Shows the version text file
-        Process.Start(Common.AppPath() & "VersionText.txt")
+        Try
+            Process.Start(Common.AppPath() & "VersionText.txt")
+        Catch ex As Exception
+        End Try
 
     End Sub
 End Class

@@ -571,6 +571,7 @@ Partial Public Class pPatternDesign
         settings.ExportQualityImage = True
 
         pdfDocument = pdfConverter.Convert(settings)
+        Directory.CreateDirectory(AppPath() & "Reports")
         ' Only the delete is guarded. If an open viewer locks the old PDF, the method exits after
         ' conversion without saving a new file.
         Try
@@ -585,8 +586,12 @@ Partial Public Class pPatternDesign
 
         pdfDocument.Save(AppPath() & "Reports\MyReport.pdf")
 
-        ' The finished PDF opens in the application associated with .pdf files.
-        Process.Start(AppPath() & "Reports\MyReport.pdf")
+        ' The finished PDF opens in the application associated with .pdf files, when there is one.
+        Try
+            Process.Start(AppPath() & "Reports\MyReport.pdf")
+        Catch ex As System.ComponentModel.Win32Exception
+            Common.doBalloon("No viewer could open " & AppPath() & "Reports\MyReport.pdf", 5)
+        End Try
 
 
     End Sub

@@ -233,10 +233,9 @@ Partial Public Class pPatternDesign
         ' LoadInitialSettings must be assigned before the control finishes loading, because it is
         ' invoked unconditionally here.
         Invoke(LoadInitialSettings)
-        ' The last or chosen pattern opens on its own thread, so LoadForm goes on laying out the
-        ' form without waiting for it.
-        Dim tPrimeCats As New Thread(AddressOf LoadPatternOnFormOpen)
-        tPrimeCats.Start()
+        ' The last or chosen pattern opens once the UI thread is free again, so LoadForm goes on
+        ' laying out the form without waiting for it.
+        BeginInvoke(LoadLastPattern)
         lblPatternNumber.Text = mSlot.ToString
         Application.DoEvents()
         Select Case mMachine

@@ -503,7 +503,7 @@ Partial Public Class pPatternDesign
             Case 0
                 'Volume per board
                 mPattern.FVPB = tempVPB
-                Common.WriteSettings("DefaultMicroliters", CStr(tempVPB))
+                Common.WriteSettings("DefaultMicroLiters", CStr(tempVPB))
                 If tempEndFoot <> -1 Then EnableLoadScreenCombos(0)
                 If tempADBD <> -1 Then EnableLoadScreenCombos(1)
                 SetGrid(fpForward, mPattern.Forwards)

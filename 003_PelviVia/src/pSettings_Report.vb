@@ -123,7 +123,11 @@ Public Class pSettings_Report
         link.Margins.Top = 0
         link.Margins.Bottom = 0
 
-        link.Print(DefaultPrinterName())
+        Try
+            link.Print(DefaultPrinterName())
+        Catch ex As Exception
+            doBalloon(ex.Message, 3)
+        End Try
     End Sub
 
     Private Sub btnPDF_Click(sender As Object, e As EventArgs) Handles btnPDF.Click
@@ -135,7 +139,10 @@ Public Class pSettings_Report
         ' Every report is written to this one file name, so each export replaces the previous PDF.
         Spread.ExportToPdf(AppPath() & "Reports\LanesMilesHours.pdf", options)
         ' Opens the file in whatever viewer the shell associates with PDF.
-        Process.Start(AppPath() & "Reports\LanesMilesHours.pdf")
+        Try
+            Process.Start(AppPath() & "Reports\LanesMilesHours.pdf")
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub PlusMinusButtons_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.MouseEnter, btnPDF.MouseEnter

@@ -156,6 +156,9 @@ Public Class pTools
     End Sub
 
     Private Sub btnProductCalculatorOnline_LabelClicked() Handles btnProductCalculatorOnline.LabelClicked
-        System.Diagnostics.Process.Start("http://www.vendor.example/productcalculator")
+        Try
+            System.Diagnostics.Process.Start("http://www.vendor.example/productcalculator")
+        Catch ex As Exception
+        End Try
     End Sub
 End Class

@@ -69,6 +69,9 @@ namespace JalveVex.Windows.Forms.Magnetic
 		
 	    public static void FillShapeButton(Graphics g, Rectangle rect, ButtonFaceStyle style, ShapeKinds shape, Color color, bool invert)
 		{	
+			// An empty face has nothing to fill (GDI+ refuses gradients on it); Mono paints
+			// zero-width buttons where Windows does not.
+			if(rect.Width <= 0 || rect.Height <= 0) return;
 			switch(style)
 			{
 				case ButtonFaceStyle.Flat:

@@ -98,6 +98,8 @@ namespace JalveVex.Windows.Forms.Magnetic
 			// rectangle is still passed to AddRectangle and AddEllipse.
 			RectangleF rect = rectangle;
 			GraphicsPath myPath = new GraphicsPath();
+			// An empty rectangle gives an empty path (GDI+ refuses arcs of no size).
+			if (rectangle.Width <= 0 || rectangle.Height <= 0) return myPath;
 			switch (shape)
 			{
 				case ShapeKinds.Rectangle:

@@ -175,6 +175,8 @@ namespace FarPoint.Win.Spread
                 int height = Math.Max(2, (int)s.Rows.Default.Height);
                 if (syncedGeneration != s.Generation || grid.RowTemplate.Height != height || grid.ColumnCount != cols)
                 {
+                    // Left set, Mono keeps the old current row through the clear and fails on it later.
+                    grid.CurrentCell = null;
                     grid.RowCount = 0;
                     grid.RowTemplate.Height = height;
                     syncedGeneration = s.Generation;

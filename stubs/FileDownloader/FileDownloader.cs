@@ -43,8 +43,8 @@ namespace Pantheon.Software.Networking
                     if (percent != lastPercent) DownloadProgressChanged?.Invoke(this, new FileDownloadProgressChangedEventArgs(percent));
                     lastPercent = percent;
                 }
+                if (lastPercent != 100) DownloadProgressChanged?.Invoke(this, new FileDownloadProgressChangedEventArgs(100));
             }
-            DownloadProgressChanged?.Invoke(this, new FileDownloadProgressChangedEventArgs(100));
             DownloadCompleted?.Invoke(this, new FileDownloadCompletedEventArgs());
         }
     }

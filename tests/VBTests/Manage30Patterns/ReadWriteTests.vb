@@ -15,10 +15,11 @@ Public Class ReadWriteTests
         Return New ReadWrite("127.0.0.1:" & port, CType(100, MachineFunctions.MachineAndModel), True, "50", "4", "ICE", "FIRE", "100", 0)
     End Function
 
-    ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward and one reverse screen
-    ' per slot, with the slot number in the name and in the loads so a slot mix-up shows. End footage
-    ' is not checked: the pattern computes it from the screens.
-    Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 75, 90, 105, 120}
+    ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward screen and two reverse
+    ' screens per slot (the first reverse screen is always boards 2-38 with no loads), loads small
+    ' enough to stay inside the lane, the slot number in the name and loads so a slot mix-up shows.
+    ' End footage is not checked: the pattern computes it from the screens.
+    Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 75, 76, 90, 91, 105, 106, 120, 121}
 
     Private Shared Function SlotValue(row As Integer, slot As Integer) As String
         Select Case row
@@ -28,16 +29,20 @@ Public Class ReadWriteTests
             Case 12 : Return "40"
             Case 14 : Return "5"
             Case 29 : Return "35"
-            Case 44 : Return slot.ToString()
+            Case 44 : Return (1 + slot Mod 10).ToString()
             Case 59 : Return "14"
-            Case 75 : Return "3"
-            Case 90 : Return "37"
-            Case 105 : Return (31 - slot).ToString()
-            Case 120 : Return "12"
             Case 136 : Return "20"
-            Case 211 : Return "15"
+            Case 75 : Return "2"
+            Case 90 : Return "38"
+            Case 105 : Return "0"
+            Case 120, 121 : Return "12"
+            Case 211 : Return "35"
+            Case 76 : Return "3"
+            Case 91 : Return "37"
+            Case 106 : Return (1 + slot Mod 3).ToString()
+            Case 212 : Return "30"
             ' A blank speed ends the screens of a direction; notes and texts stay blank.
-            Case 2, 60 To 73, 121 To 134, 151 To 225, 356 To 385 : Return ""
+            Case 2, 60 To 73, 122 To 134, 151 To 225, 356 To 385 : Return ""
         End Select
         Return "0"
     End Function

@@ -71,6 +71,7 @@ Public Class SendEmailTests
             Assert.Contains(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("PATTERN FILE CONTENT")), mail)
         Finally
             watchdog.Dispose()
+            Environment.SetEnvironmentVariable("EASENDMAIL_SMTP", Nothing)
             listener.Stop()
             IO.File.Delete(pattern)
         End Try
