@@ -16,7 +16,7 @@ export MONO_IOMAP=all MULTIPORT_SCAN_HOSTS=127.0.0.1 UPDATECONTROLLER_LOCATION=h
 dotnet build PelviVia.sln -nologo -v q
 passed=0; failed=0; rc=0
 for t in tests/WidgetsTests tests/VBTests; do
-  out=$(xvfb-run -a dotnet test "$t" --no-build -nologo --blame-hang-timeout 10m 2>&1) || rc=1
+  out=$(timeout 1800 xvfb-run -a dotnet test "$t" --no-build -nologo 2>&1) || rc=1
   echo "$out"
   p=$(echo "$out" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p' | tail -1); f=$(echo "$out" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p' | tail -1)
   passed=$((passed + ${p:-0})); failed=$((failed + ${f:-0}))

@@ -122,10 +122,10 @@ Public Class ReadWriteTests
 
     <Fact>
     Public Sub SlotReadWithStandInDownEndsInTimeout()
-        Dim plc As New PlcServer(0, "")
-        plc.Start()
-        Dim rw = NewReadWrite(plc.Port)
-        plc.Stop()
+        ' A PLC that takes the link but never answers: sends go out, no reply comes back.
+        Dim silent As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        silent.Start()
+        Dim rw = NewReadWrite(CType(silent.LocalEndpoint, Net.IPEndPoint).Port)
         Dim timedOut As New ManualResetEventSlim
         Dim kind As CommonData.MachinePatternConnectionTC.PatternTimeoutType
         AddHandler rw.PatternTimedOut, Sub(m, t)
@@ -136,6 +136,7 @@ Public Class ReadWriteTests
         Assert.True(timedOut.Wait(TimeSpan.FromSeconds(15)))
         Assert.Equal(CommonData.MachinePatternConnectionTC.PatternTimeoutType.Read, kind)
         rw.PLC.ClosePort()
+        silent.Stop()
     End Sub
 
 End Class
