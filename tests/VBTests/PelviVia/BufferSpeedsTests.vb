@@ -21,7 +21,7 @@ Public Class BufferSpeedsTests
         Try
             Using page As New pBradatixSettings
                 answer.Start()
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page.btnSetBufferSpeeds, {EventArgs.Empty})
+                Click(page.btnSetBufferSpeeds)
                 Assert.Equal({110, 220, 330, 440}, {settings.BufferSpeed1, settings.BufferSpeed2, settings.BufferSpeed3, settings.BufferSpeed4})
                 Assert.Equal("Buffer 4 Speed: 440", page.lblBufferSpeed4.Text)
             End Using

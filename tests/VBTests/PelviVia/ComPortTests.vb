@@ -12,7 +12,7 @@ Public Class ComPortTests
         Try
             Using page As New pBradatixSettings
                 page.lblCom.Text = "COM3"
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page.btnPlus1, {EventArgs.Empty})
+                Click(page.btnPlus1)
                 Assert.Equal("COM4", settings.Comm)
             End Using
         Finally

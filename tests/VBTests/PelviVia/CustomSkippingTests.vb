@@ -63,37 +63,15 @@ Public Class CustomSkippingTests
     End Sub
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
-        For Each f In Application.OpenForms.Cast(Of Form).ToList
-            If TypeOf f Is MyMessageBox Then
-                f.DialogResult = DialogResult.Yes
-            ElseIf TypeOf f Is SaveBox Then
-                CType(f, SaveBox).txtFileName.Text = fileName
-                Click(CType(f, SaveBox).btnOK)
-            ElseIf TypeOf f Is PatternList Then
-                Dim list = CType(f, PatternList).lstPatterns
-                For i = 0 To list.Items.Count - 1
-                    If list.Items(i).ToString.Contains(fileName) Then list.SelectedIndex = i
-                Next
-                Click(If(list.SelectedIndex = -1, CType(f, PatternList).btnCancel, CType(f, PatternList).btnOpen))
-            End If
-        Next
+        PageDriver.AnswerDialogs(fileName)
     End Sub
 
     Private Sub KeepError(sender As Object, e As Threading.ThreadExceptionEventArgs)
         uiErrors.Add(e.Exception.Message)
     End Sub
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Sub WaitFor(ByVal done As Func(Of Boolean))
-        Dim sw = Stopwatch.StartNew
-        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Thread.Sleep(10)
-        End While
-        Assert.True(done(), String.Join("; ", uiErrors))
+        PageDriver.WaitFor(done, uiErrors:=uiErrors)
     End Sub
 
     Private Function Grid(ByVal column As Integer) As String()

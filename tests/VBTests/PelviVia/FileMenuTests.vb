@@ -47,7 +47,7 @@ Public Class FileMenuTests
                     Application.DoEvents()
                     Thread.Sleep(10)
                 End While
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page.btnFile, {EventArgs.Empty})
+                Click(page.btnFile)
                 Assert.Equal("Tested Pattern", page.lblPatternName.Text)
             End Using
         Finally

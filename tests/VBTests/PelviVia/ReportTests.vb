@@ -43,10 +43,6 @@ Public Class ReportTests
         added.ForEach(AddressOf File.Delete)
     End Sub
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub MachineErrorsReportHoldsTheCountsRead()
         Dim settings = PelviVia.My.MySettingsProperty.Settings

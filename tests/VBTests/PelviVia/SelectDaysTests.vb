@@ -11,19 +11,6 @@ Imports PlcStandIn
 <Collection("PelviVia settings")>
 Public Class SelectDaysTests
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
-        Dim sw = Stopwatch.StartNew
-        While Not done() AndAlso sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Thread.Sleep(10)
-        End While
-        Assert.True(done())
-    End Sub
-
     <Fact>
     Public Sub ChosenDaysGetTheProgramsSent()
         Dim seed = Path.GetTempFileName()

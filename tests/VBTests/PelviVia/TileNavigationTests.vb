@@ -7,10 +7,6 @@ Imports PelviVia
 <Collection("PelviVia settings")>
 Public Class TileNavigationTests
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub TileClickNavigatesMainToItsPage()
         Dim main = PelviVia.My.MyProject.Forms.mMain
