@@ -150,10 +150,10 @@ Public Class ReadWrite
     End Function
     ''' <summary>
     ''' Keeps only letters, whitespace and digits, so "Lane-1" becomes "Lane1". If nothing is kept
-    ''' the result is Nothing, not an empty string.
+    ''' the result is an empty string.
     ''' </summary>
     Private Function CheckForLettersNumberSpaces(ByVal StringToCheck As String) As String
-        Dim NewString As String
+        Dim NewString As String = ""
         ' Check Pattern Name For Letters, White Spaces And Numbers
         For N As Integer = 0 To StringToCheck.Length - 1
             If Char.IsLetter(StringToCheck.Chars(N)) = True Then
@@ -1576,9 +1576,11 @@ Public Class ReadWrite
     End Function
     ''' <summary>
     ''' Each index here must hold the value whose label sits at the same index in LoadItenNameArray,
-    ''' since both fill the same row. Only the screens the pattern has are written.
+    ''' since both fill the same row. Only the screens the pattern has are written; the rest are
+    ''' cleared, so no screen of the slot before is kept.
     ''' </summary>
     Private Sub LoadPatternVals()
+        Array.Clear(PatternVals, 0, PatternVals.Length)
         PatternVals(0) = mPattern.ID.ToString
         PatternVals(1) = mPattern.Pattern
         PatternVals(2) = mPattern.Notes

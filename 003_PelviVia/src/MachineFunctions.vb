@@ -24,9 +24,9 @@ Public Module MachineFunctions
     ''' <returns>Machine Enum. Walker or FLEX</returns>
     Public Function GetMachine(ByVal laneMachine As Integer) As Machine
         'Return the machine type 
-        If laneMachine > 0 And laneMachine <= 200 Then
+        If laneMachine > 0 And laneMachine < 200 Then
             Return Machine.Walker
-        ElseIf laneMachine > 200 Then
+        ElseIf laneMachine >= 200 Then
             Return Machine.FLEX
         Else
             Return Machine.None

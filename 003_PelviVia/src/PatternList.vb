@@ -54,7 +54,7 @@ Public Class PatternList
                 ' next file. Index only advances on a match, which keeps Patterns(i) the path of
                 ' list item i.
                 Patterns(index) = dir
-                Dim lastIndexSlash As Integer = dir.LastIndexOf("\") + 1
+                Dim lastIndexSlash As Integer = dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
                 ' The extension is compared without its dot and case-sensitively, e.g.
                 ' "C:\p\a.pat" gives "pat". A name with no dot yields the whole path.
                 Dim lastIndexDOT As Integer = dir.LastIndexOf(".") + 1

@@ -737,6 +737,7 @@ Public Class PatternReadWritePLCTC
                     Else
                         mPattern.Forwards((mPattern.Forwards.Count - 1)).BufferSpeed = values(0)
                     End If
+                    mPattern.Forwards((mPattern.Forwards.Count - 1)).TankText = Common.GetTankText(mPattern.Forwards((mPattern.Forwards.Count - 1)).Tank)
 
                 Case Else
                     ' Other models pack tank and buffer speed into one word; see
@@ -758,6 +759,7 @@ Public Class PatternReadWritePLCTC
                     Else
                         mPattern.Reverses((mPattern.Reverses.Count - 1)).BufferSpeed = values(0)
                     End If
+                    mPattern.Reverses((mPattern.Reverses.Count - 1)).TankText = Common.GetTankText(mPattern.Reverses((mPattern.Reverses.Count - 1)).Tank)
 
                 Case Else
                     Dim tank As String = TankOrBufferSpeed(TankOrBufferSpeedDM.Tank, values(0).ToString)

@@ -44,7 +44,7 @@ Public Class PopPatternList
             ' Every path lands in the current slot, but only .txt files advance it, so skipped
             ' files get overwritten and slots match list items.
             strArray(index) = fileName ' store the path
-            Dim nameStart As Integer = fileName.LastIndexOf("\") + 1
+            Dim nameStart As Integer = fileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
             Dim extStart As Integer = fileName.LastIndexOf(".") + 1
             Dim txt As String = ""
             ' Case-sensitive: .TXT files are not listed.

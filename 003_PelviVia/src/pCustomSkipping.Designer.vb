@@ -732,7 +732,7 @@ Partial Class pCustomSkipping
         Me.btnPrevious.Location = New System.Drawing.Point(405, 303)
         Me.btnPrevious.Name = "btnPrevious"
         Me.btnPrevious.Shape = JalveVex.Windows.Forms.Magnetic.ShapeKinds.Left
-        Me.btnPrevious.Size = New System.Drawing.Size(0, 58)
+        Me.btnPrevious.Size = New System.Drawing.Size(72, 58)
         Me.btnPrevious.TabIndex = 178
         Me.btnPrevious.Text = "Previous"
         Me.btnPrevious.Text3D = New JalveVex.Windows.Forms.Magnetic.Text3D(False, False, System.Drawing.Color.DarkGray, System.Drawing.Color.White)

@@ -279,7 +279,7 @@ Partial Public Class pPatternDesign
             ' index-1 line up with the list items. strArray still needs one spare slot when the
             ' last file is skipped.
             strArray(index) = sFile
-            Dim sIndex As Integer = sFile.LastIndexOf("\") + 1
+            Dim sIndex As Integer = sFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
             Dim eIndex As Integer = sFile.LastIndexOf(".") + 1
             ' The comparison is case-sensitive, so ".TXT" files are not listed.
             If sFile.Substring(eIndex) = "txt" Then
@@ -295,7 +295,7 @@ Partial Public Class pPatternDesign
     ''' file name with no period makes Remove(-1) throw ArgumentOutOfRangeException.
     ''' </summary>
     Private Function GetOnlyPatternNameFromFilePath(FilePath As String) As String 'Jan 11, 2016
-        Dim space As Integer = FilePath.LastIndexOf("\") + 1
+        Dim space As Integer = FilePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
         Dim period As Integer = FilePath.LastIndexOf(".") + 1
         Dim ext As String = FilePath.Substring(period)
         Dim pName As String = FilePath.Substring(space)

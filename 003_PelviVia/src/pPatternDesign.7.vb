@@ -420,8 +420,8 @@ Partial Public Class pPatternDesign
                                 doBalloon("Patterns can't be saved in the Preloaded Patterns folder", 3)
                                 Return False
                             End If
-                            ' The pattern is saved under the name taken from the chosen file path.
-                            mPattern.SaveAsTC(Trim(GetOnlyPatternNameFromFilePath(mSave.FileName)))
+                            ' The pattern is saved to the chosen file path, as Save As does.
+                            mPattern.SaveAsTC(Trim(mSave.FileName))
                             mChanged = False
                             My.Settings.LastPatternOpened = mSave.FileName
                             My.Settings.Save()

@@ -29,9 +29,9 @@ Partial Public Class pPatternDesign
                 Dim p As New PatternMicsPerLoad
                 p.OpenPatternFromFile(dlg.FileName)
                 ' Only the folder part is remembered for the next open, e.g.
-                ' "C:\Patterns\House.txt" gives "C:\Patterns". A name with no backslash makes
+                ' "C:\Patterns\House.txt" gives "C:\Patterns". A name with no separator makes
                 ' Substring throw, which is reported as an invalid pattern file.
-                Dim lat As Integer = dlg.FileName.LastIndexOf("\")
+                Dim lat As Integer = dlg.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar)
                 Dim int As String = dlg.FileName.Substring(0, lat)
                 My.Settings.InitialDirectory = int
                 My.Settings.LastPatternOpened = dlg.FileName

@@ -543,7 +543,7 @@ Partial Class pStandardSkipping
         Me.btnPrevious.Location = New System.Drawing.Point(323, 403)
         Me.btnPrevious.Name = "btnPrevious"
         Me.btnPrevious.Shape = JalveVex.Windows.Forms.Magnetic.ShapeKinds.Arrow2Left
-        Me.btnPrevious.Size = New System.Drawing.Size(0, 64)
+        Me.btnPrevious.Size = New System.Drawing.Size(76, 64)
         Me.btnPrevious.TabIndex = 67
         Me.btnPrevious.Text = "Previous"
         Me.btnPrevious.Text3D = New JalveVex.Windows.Forms.Magnetic.Text3D(False, False, System.Drawing.Color.DarkGray, System.Drawing.Color.White)

@@ -120,6 +120,7 @@ Public Class pWalkSettings
             mOmron.PortName = My.Settings.Comm
             mOmron.TreatDataAsHex = True            ' This MUST be sent in as true or the Omron conversion will fail
             mOmron.AsyncMode = True
+            mOmron.SynchronizingObject = Me
         End If
     End Sub
     Private Sub ReadMaster1Password()
