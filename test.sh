@@ -14,6 +14,9 @@ fi
 [ "${1:-}" = "--install-only" ] && exit 0
 export MONO_IOMAP=all MULTIPORT_SCAN_HOSTS=127.0.0.1 UPDATECONTROLLER_LOCATION=http://127.0.0.1:2526/
 dotnet build PelviVia.sln -nologo -v q
+# Mono's settings Save writes the settings still at their defaults as empty values into the test host's
+# user.config: each run starts from the shipped settings again.
+rm -rf "${XDG_DATA_HOME:-$HOME/.local/share}/Mono development team"/VBTests_*
 passed=0; failed=0; rc=0
 for t in tests/WidgetsTests tests/VBTests; do
   out=$(timeout 1800 xvfb-run -a dotnet test "$t" --no-build -nologo 2>&1) || rc=1

@@ -148,12 +148,8 @@ Public Class PLCTC
             Dim D As String = ""
             While (Data.Length > 0)
                 C = Convert.ToChar(Convert.ToUInt32(Data.Substring(0, 2), 16)).ToString()
-                ' A NUL character discards the text decoded so far. The NUL itself is kept, and
-                ' later characters follow it, so "4100" gives just a NUL.
-                If C = vbNullChar Then
-                    D = ""
-                End If
-                D += C
+                ' A NUL character is the padding of a name and is left out, so "4100" gives "A".
+                If C <> vbNullChar Then D += C
                 Data = Data.Substring(2, Data.Length - 2)
             End While
             Return D

@@ -18,19 +18,25 @@ Public Class ReadWriteTests
     ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward screen and two reverse
     ' screens per slot (the first reverse screen is always boards 2-38 with no loads), loads small
     ' enough to stay inside the lane, the slot number in the name and loads so a slot mix-up shows.
+    ' Slot 5 has no name; slot 7 has a second forward screen that slot 8, read after it, must not keep.
     ' End footage is not checked: the pattern computes it from the screens.
     Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 75, 76, 90, 91, 105, 106, 120, 121}
 
     Private Shared Function SlotValue(row As Integer, slot As Integer) As String
         Select Case row
             Case 0 : Return "0"
-            Case 1 : Return ("Slot " & slot).PadRight(20)
+            Case 1 : Return If(slot = 5, "", ("Slot " & slot).PadRight(20))
             Case 10 : Return "45"
             Case 12 : Return "40"
             Case 14 : Return "5"
             Case 29 : Return "35"
             Case 44 : Return (1 + slot Mod 10).ToString()
             Case 59 : Return "14"
+            Case 15 : Return If(slot = 7, "5", "0")
+            Case 30 : Return If(slot = 7, "35", "0")
+            Case 45 : Return If(slot = 7, "2", "0")
+            Case 60 : Return If(slot = 7, "14", "")
+            Case 137 : Return If(slot = 7, "30", "0")
             Case 136 : Return "20"
             Case 75 : Return "2"
             Case 90 : Return "38"
@@ -42,7 +48,7 @@ Public Class ReadWriteTests
             Case 106 : Return (1 + slot Mod 3).ToString()
             Case 212 : Return "30"
             ' A blank speed ends the screens of a direction; notes and texts stay blank.
-            Case 2, 60 To 73, 122 To 134, 151 To 225, 356 To 385 : Return ""
+            Case 2, 61 To 73, 122 To 134, 151 To 225, 356 To 385 : Return ""
         End Select
         Return "0"
     End Function
@@ -111,9 +117,15 @@ Public Class ReadWriteTests
 
             For s = 1 To 30
                 For Each row In CheckedRows
-                    Assert.Equal(file.Tables(0).Rows(row)("Slot" & s).ToString, got.Tables("Data").Rows(row)("Slot" & s).ToString)
+                    ' A name is read back padded with spaces.
+                    Assert.Equal(file.Tables(0).Rows(row)("Slot" & s).ToString.TrimEnd, got.Tables("Data").Rows(row)("Slot" & s).ToString.TrimEnd)
                 Next
             Next
+            For Each row In {15, 30, 45}
+                Assert.Equal(file.Tables(0).Rows(row)("Slot7").ToString, got.Tables("Data").Rows(row)("Slot7").ToString)
+            Next
+            ' Slot 8 ends with its padding screen at index 1; index 2 is slot 7's padding screen.
+            Assert.Equal("", got.Tables("Data").Rows(16)("Slot8").ToString)
         Finally
             plc.Stop()
             IO.File.Delete(path)

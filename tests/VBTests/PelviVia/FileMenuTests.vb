@@ -1,15 +1,18 @@
 Imports System.Threading
 Imports System.Windows.Forms
 Imports PelviVia
+Imports PlcStandIn
 
 ''' <summary>
-''' The File button of the pattern page opens FileMenu; the choice made there runs on the page.
+''' The pattern page's jobs on a pattern without a file: the File button opens FileMenu and the choice
+''' made there runs on the page; a pattern sent to a slot reads back from it into the page; Save writes
+''' a pattern without a file to the file chosen in the save dialog, which opens again at the next start.
 ''' </summary>
 <Collection("PelviVia settings")>
 Public Class FileMenuTests
 
     <Fact>
-    Public Sub NewChosenInFileMenuStartsANewPattern()
+    Public Sub SlotReadIntoANewPatternShowsItsLoadsAndSaveWritesItForTheNextStart()
         ' The page reads its chart and settings files from the program's folder (AppPath), which
         ' under the test host is not the test's own folder: copies go there for the test's length.
         Dim added As New List(Of String)
@@ -21,39 +24,74 @@ Public Class FileMenuTests
                 added.Add(Common.AppPath() & f)
             End If
         Next
+        ' Questions are answered Yes but for the one to save the changes; the balloons are kept.
         Dim answer As New Windows.Forms.Timer With {.Interval = 50}
+        Dim choice As String = "btnNew"
+        Dim balloons As New List(Of String)
         AddHandler answer.Tick, Sub()
                                     For Each f In Application.OpenForms.Cast(Of Form).ToList
-                                        If TypeOf f Is FileMenu Then CType(f, FileMenu).btnNew.PerformClick()
+                                        If TypeOf f Is FileMenu Then CType(f.Controls.Find(choice, True)(0), Button).PerformClick()
+                                        ' Mono's save dialog keeps the name it suggests, in the folder it starts in.
+                                        If f.Text = "Save As" Then f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
                                         If TypeOf f Is PelviVia.InputBox Then
                                             CType(f, PelviVia.InputBox).txtResult.Text = "Tested Pattern"
                                             CType(f, PelviVia.InputBox).btnOK.PerformClick()
                                         End If
-                                        If TypeOf f Is MyMessageBox Then f.DialogResult = DialogResult.No
+                                        If TypeOf f Is MyPatternMessageBox Then f.DialogResult = DialogResult.Yes
+                                        If TypeOf f Is MyMessageBox Then
+                                            balloons.Add(CType(f, MyMessageBox).lblAlert.Text)
+                                            f.DialogResult = If(balloons.Last.StartsWith("Pattern has changed"), DialogResult.No, DialogResult.Yes)
+                                        End If
                                     Next
                                 End Sub
-        ' The page opens the last pattern on load: a saved one is given.
-        Dim start As New PatternMicsPerLoad With {.Pattern = "Start Pattern"}
+        ' The page opens the last pattern on load: a saved one with loads is given.
+        Dim start As New PatternMicsPerLoad With {.Pattern = "Start Pattern", .Travel = 40}
+        Assert.Equal("", start.Forwards.Add(2, 38, 2, 14, 0, 40, 4, 0, "A") & start.Forwards.Add(2, 38, 0, 14, 40, 40, 4, 0, "A") & start.Reverses.Add(2, 38, 0, 14, 0, 40, 4, 0, "A"))
         Dim startFile = Path.GetTempFileName()
         start.SaveAsTC(startFile)
-        PelviVia.My.MySettingsProperty.Settings.LastPatternOpened = startFile
+        Dim settings = PelviVia.My.MySettingsProperty.Settings
+        settings.LastPatternOpened = startFile
+        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        settings.InitialDirectory = folder
+        Dim plc As New PlcServer(0)
+        plc.Start()
+        settings.Comm = "127.0.0.1:" & plc.Port
         Try
             Using host As New Form, page As New pPatternDesign
                 answer.Start()
                 host.Controls.Add(page)
                 host.Show()
-                Dim sw = Stopwatch.StartNew
-                While page.lblPatternName.Text <> "Start Pattern" AndAlso sw.ElapsedMilliseconds < 10000
-                    Application.DoEvents()
-                    Thread.Sleep(10)
-                End While
+                WaitFor(Function() page.lblPatternName.Text = "Start Pattern")
+                Click(page.btnSend)
+                Click(page.btnReadPattern)
+                WaitFor(Function() balloons.Contains("Download Complete!"), 60)
+
                 Click(page.btnFile)
                 Assert.Equal("Tested Pattern", page.lblPatternName.Text)
+                Click(page.btnRead)
+                Click(page.btnReadPattern)
+                WaitFor(Function() balloons.Contains("Read Successful"), 60)
+                Assert.Equal("Start Pattern", page.lblPatternName.Text)
+                Assert.Equal("2", page.fpForward.Sheets(0).GetText(0, 2))
+
+                choice = "btnSave"
+                Click(page.btnFile)
+            End Using
+            Dim saved = Path.Combine(folder, "Start Pattern.txt")
+            Assert.True(File.Exists(saved))
+            Assert.Equal(saved, settings.LastPatternOpened)
+            Using host As New Form, page As New pPatternDesign
+                host.Controls.Add(page)
+                host.Show()
+                WaitFor(Function() page.lblPatternName.Text = "Start Pattern" AndAlso page.fpForward.Sheets(0).GetText(0, 2) = "2")
             End Using
         Finally
             answer.Dispose()
+            plc.Stop()
             added.ForEach(AddressOf File.Delete)
             File.Delete(startFile)
+            Directory.Delete(folder, True)
         End Try
     End Sub
 End Class

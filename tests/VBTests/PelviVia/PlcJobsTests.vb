@@ -235,4 +235,55 @@ Public Class PlcJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RightPinOpensSuperAdvancedSkipping()
+        ' User level 3 must give a PIN; 123 is the advanced skipping password.
+        PlcWrite("D9999", "0003", "D16003", "0123", "D16020", "0456", "D16022", "0789")
+        Global.PelviVia.My.MySettingsProperty.Settings.Comm = link
+        Dim pin As EventHandler = Sub()
+                                      For Each f In Application.OpenForms.OfType(Of PasswordBox).ToList
+                                          f.txtPin.Text = "123"
+                                          Click(f.btnOK)
+                                      Next
+                                  End Sub
+        AddHandler answer.Tick, pin
+        Dim main = PelviVia.My.MyProject.Forms.mMain
+        Try
+            Using host As New Form, page As New pWalkSettings
+                host.Controls.Add(page)
+                host.Show()
+                Click(page.btnAdvancedAdjustments.lblTitle)
+                WaitFor(Function() main.Controls.OfType(Of pAdvancedLaneToLane).Any)
+            End Using
+        Finally
+            RemoveHandler answer.Tick, pin
+            main.Controls.Clear()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StandardSkippingStepEditIsSentToThePLC()
+        ' Four lanes: three lane pairs, their step 2 words at D7980.
+        PlcWrite("D23304", "0004", "D7980", "0131", "D7981", "0132", "D7982", "0133")
+        Global.PelviVia.My.MySettingsProperty.Settings.Comm = link
+        Using host As New Form, page As New pStandardSkipping
+            host.Controls.Add(page)
+            host.Show()
+            Try
+                Click(page.btnLeftToRight)
+                page.mnuReadLeftToRight.PerformClick()
+                WaitFor(Function() page.grdLeftToRight.Enabled)
+                Click(page.lblStep2)
+                Click(page.btnNext)
+                Click(page.btnPlus10)
+                Assert.Equal("142", page.lblStep2Value.Text)
+
+                page.mnuSendLeftToRight.PerformClick()
+                WaitFor(Function() PlcWords("D7980", 3).SequenceEqual({"0131", "0142", "0133"}))
+            Finally
+                GetType(pStandardSkipping).GetMethod("KillOmron", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, Nothing)
+            End Try
+        End Using
+    End Sub
+
 End Class
