@@ -89,6 +89,8 @@ Public Class FileMenuTests
         Finally
             answer.Dispose()
             plc.Stop()
+            ' The send added a row to the download history the program keeps in memory.
+            Common.PatternsDataset.Clear()
             added.ForEach(AddressOf File.Delete)
             File.Delete(startFile)
             Directory.Delete(folder, True)

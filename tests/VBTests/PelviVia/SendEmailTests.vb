@@ -8,6 +8,7 @@ Imports System.Windows.Forms
 ''' "Email pattern": the SendEmail dialog sends the pattern file through the EASendMail stand-in, which
 ''' EASENDMAIL_SMTP points at an SMTP sink on 127.0.0.1.
 ''' </summary>
+<Collection("PelviVia settings")>
 Public Class SendEmailTests
 
     ' A minimal SMTP server for one message: returns what came after DATA.
