@@ -12,6 +12,8 @@ if [ -n "$need" ]; then
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 [ "${1:-}" = "--install-only" ] && exit 0
+# One virtual display for the whole run (a test project started under a second xvfb-run once found no display).
+[ -n "${TEST_SH_XVFB:-}" ] || TEST_SH_XVFB=1 exec xvfb-run -a bash ./test.sh "$@"
 export MONO_IOMAP=all MULTIPORT_SCAN_HOSTS=127.0.0.1 UPDATECONTROLLER_LOCATION=http://127.0.0.1:2526/
 dotnet build PelviVia.sln -nologo -v q
 # Mono's settings Save writes the settings still at their defaults as empty values into the test host's
@@ -19,7 +21,7 @@ dotnet build PelviVia.sln -nologo -v q
 rm -rf "${XDG_DATA_HOME:-$HOME/.local/share}/Mono development team"/VBTests_*
 passed=0; failed=0; rc=0
 for t in tests/WidgetsTests tests/VBTests; do
-  out=$(timeout 1800 xvfb-run -a dotnet test "$t" --no-build -nologo 2>&1) || rc=1
+  out=$(timeout 1800 dotnet test "$t" --no-build -nologo 2>&1) || rc=1
   echo "$out"
   p=$(echo "$out" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p' | tail -1); f=$(echo "$out" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p' | tail -1)
   passed=$((passed + ${p:-0})); failed=$((failed + ${f:-0}))

@@ -143,6 +143,9 @@ Public Class MultiPort
             End If
         Catch e As ObjectDisposedException
             Exit Sub
+        Catch e As SocketException When e.SocketErrorCode = SocketError.Interrupted
+            ' Mono ends a receive that Close cuts off so, where .NET throws ObjectDisposedException.
+            Exit Sub
         Catch ex As Exception
             RaiseEvent ErrorReceived(ex.ToString())
         Finally
