@@ -225,10 +225,10 @@ Partial Public Class pPatternDesign
     Private Sub btnEmailPattern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmailPattern.Click
 
         ' The email form opens only when SavePattern returns True. A failed save sends nothing.
-        ' The form receives mPatternPath as it stands after that call.
+        ' The form receives the path the pattern was just saved to.
         If SavePattern(False) = True Then
 
-            Dim SendEmailF As New SendEmail(mPatternPath)
+            Dim SendEmailF As New SendEmail(mPattern.Path)
             SendEmailF.ShowDialog()
         End If
 

@@ -151,20 +151,24 @@ Partial Public Class pStandardSkipping
 #Region " Open and Delete Files"
 
     Private Sub mnuOpenLeftToRightFile_Click(sender As Object, e As EventArgs) Handles mnuOpenLeftToRightFile.Click
-        Dim objPatterns As New PatternList(Common.AppPath & "LaneToLaneLR", "xml")
-        objPatterns.ShowDialog()
-        If objPatterns.FilePath = "" Then Exit Sub
-        ' OpenPatternFromFile selects row 0 and shows its values; as after a read, only the
-        ' left-to-right commands stay enabled.
-        OpenPatternFromFile(objPatterns.FilePath, "L")
-        grdLeftToRight.Enabled = True
-        btnNext.Enabled = True
-        btnPrevious.Enabled = True
-        mnuSendLeftToRight.Enabled = True
-        mnuSendRightToLeft.Enabled = False
-        mnuSaveLeftToRight.Enabled = True
-        mnuSaveRightToLeft.Enabled = False
-        grdLeftToRight.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Top)
+        Try
+            Dim objPatterns As New PatternList(Common.AppPath & "LaneToLaneLR", "xml")
+            objPatterns.ShowDialog()
+            If objPatterns.FilePath = "" Then Exit Sub
+            ' OpenPatternFromFile selects row 0 and shows its values; as after a read, only the
+            ' left-to-right commands stay enabled.
+            OpenPatternFromFile(objPatterns.FilePath, "L")
+            grdLeftToRight.Enabled = True
+            btnNext.Enabled = True
+            btnPrevious.Enabled = True
+            mnuSendLeftToRight.Enabled = True
+            mnuSendRightToLeft.Enabled = False
+            mnuSaveLeftToRight.Enabled = True
+            mnuSaveRightToLeft.Enabled = False
+            grdLeftToRight.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Top)
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub mnuDeleteLeftToRight_Click(sender As Object, e As EventArgs) Handles mnuDeleteLeftToRight.Click

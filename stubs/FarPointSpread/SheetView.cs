@@ -110,7 +110,7 @@ namespace FarPoint.Win.Spread
 
         internal int DataRowCount => list != null ? list.Count : rowCount;
 
-        /// <summary>A DataTable, DataView or list; each column shows the field named by its DataField.</summary>
+        /// <summary>A DataTable, DataView, list or DataSet (its first table); each column shows the field named by its DataField.</summary>
         public object DataSource
         {
             get => dataSource;
@@ -128,8 +128,9 @@ namespace FarPoint.Win.Spread
                 else
                 {
                     dataSource = value;
-                    list = ListBindingHelper.GetList(value) as IList;
-                    props = ListBindingHelper.GetListItemProperties(value);
+                    object source = value is System.Data.DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0] : value;
+                    list = ListBindingHelper.GetList(source) as IList;
+                    props = ListBindingHelper.GetListItemProperties(source);
                     if (list is IBindingList bl) bl.ListChanged += ListChanged;
                     cells.Clear();
                     columnCount = props.Count;

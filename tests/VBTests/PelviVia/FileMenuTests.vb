@@ -13,17 +13,7 @@ Public Class FileMenuTests
 
     <Fact>
     Public Sub SlotReadIntoANewPatternShowsItsLoadsAndSaveWritesItForTheNextStart()
-        ' The page reads its chart and settings files from the program's folder (AppPath), which
-        ' under the test host is not the test's own folder: copies go there for the test's length.
-        Dim added As New List(Of String)
-        Dim here = Path.GetDirectoryName(New Uri(GetType(FileMenuTests).Assembly.CodeBase).LocalPath) & "\"
-        For Each f In {"OverheadChartWithLInes.xml", "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml"}
-            If Not File.Exists(Common.AppPath() & f) Then
-                Directory.CreateDirectory(Path.GetDirectoryName(Common.AppPath() & f))
-                If File.Exists(here & f) Then File.Copy(here & f, Common.AppPath() & f)
-                added.Add(Common.AppPath() & f)
-            End If
-        Next
+        Dim added = CopyToAppPath("OverheadChartWithLInes.xml", "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml")
         ' Questions are answered Yes but for the one to save the changes; the balloons are kept.
         Dim answer As New Windows.Forms.Timer With {.Interval = 50}
         Dim choice As String = "btnNew"
@@ -44,16 +34,9 @@ Public Class FileMenuTests
                                         End If
                                     Next
                                 End Sub
-        ' The page opens the last pattern on load: a saved one with loads is given.
-        Dim start As New PatternMicsPerLoad With {.Pattern = "Start Pattern", .Travel = 40}
-        Assert.Equal("", start.Forwards.Add(2, 38, 2, 14, 0, 40, 4, 0, "A") & start.Forwards.Add(2, 38, 0, 14, 40, 40, 4, 0, "A") & start.Reverses.Add(2, 38, 0, 14, 0, 40, 4, 0, "A"))
-        Dim startFile = Path.GetTempFileName()
-        start.SaveAsTC(startFile)
+        Dim startFile As String = Nothing, folder As String = Nothing
+        GiveStartPattern(startFile, folder)
         Dim settings = PelviVia.My.MySettingsProperty.Settings
-        settings.LastPatternOpened = startFile
-        Dim folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(folder)
-        settings.InitialDirectory = folder
         Dim plc As New PlcServer(0)
         plc.Start()
         settings.Comm = "127.0.0.1:" & plc.Port

@@ -16,18 +16,9 @@ Public Class ReportTests
     Private ReadOnly answer As New Windows.Forms.Timer With {.Interval = 50}
 
     Public Sub New()
-        ' The pages read their data files from the program's folder (AppPath), which under the test
-        ' host is not the test's own folder: copies go there for the test's length (Patterns.xml,
-        ' which the pattern page makes, is removed after it too).
-        Dim here = Path.GetDirectoryName(New Uri(GetType(ReportTests).Assembly.CodeBase).LocalPath) & "\"
-        For Each f In {"dsMachineErrorsTC.xml", "SettingsTemplate.xlsx", "StandardReport.xlsx", "OverheadChartWithLInes.xml",
-                       "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml"}
-            If Not File.Exists(AppPath() & f) Then
-                Directory.CreateDirectory(Path.GetDirectoryName((AppPath() & f).Replace("\", "/")))
-                If File.Exists(here & f) Then File.Copy(here & f, AppPath() & f)
-                added.Add(AppPath() & f)
-            End If
-        Next
+        ' Patterns.xml, which the pattern page makes, is removed after the test too.
+        added.AddRange(CopyToAppPath("dsMachineErrorsTC.xml", "SettingsTemplate.xlsx", "StandardReport.xlsx", "OverheadChartWithLInes.xml",
+                                     "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml"))
         ' Balloons are answered OK (the report question's OK runs the report; with no PDF viewer here
         ' the pattern report tells so in one).
         AddHandler answer.Tick, Sub()

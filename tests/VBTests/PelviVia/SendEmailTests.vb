@@ -1,12 +1,12 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Threading.Tasks
 Imports System.Windows.Forms
+Imports PelviVia
 
 ''' <summary>
-''' "Email pattern": the SendEmail dialog sends the pattern file through the EASendMail stand-in, which
-''' EASENDMAIL_SMTP points at an SMTP sink on 127.0.0.1.
+''' The pattern page's EMAIL: the pattern is saved and the SendEmail dialog sends that file through the
+''' EASendMail stand-in, which EASENDMAIL_SMTP points at an SMTP sink on 127.0.0.1.
 ''' </summary>
 <Collection("PelviVia settings")>
 Public Class SendEmailTests
@@ -43,38 +43,62 @@ Public Class SendEmailTests
     End Function
 
     <Fact>
-    Public Sub SendReachesSmtpSinkWithPatternAttached()
+    Public Sub EmailOfAPatternSavedUnderANewNameSendsThatFile()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Environment.SetEnvironmentVariable("EASENDMAIL_SMTP", "127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port)
         Dim sink = Task.Run(Function() ReceiveOneMail(listener))
-        Dim pattern = IO.Path.Combine(IO.Path.GetTempPath(), "House Shot.txt")
-        IO.File.WriteAllText(pattern, "PATTERN FILE CONTENT")
-        ' The dialogs the send shows ("Email Sent" closes itself after 4 s; an error stays) are closed
-        ' after 20 s so a failure can't hang the test.
-        Dim watchdog As New Threading.Timer(Sub()
-                                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                                    f.BeginInvoke(Sub() f.Close())
-                                                Next
-                                            End Sub, Nothing, 20000, Threading.Timeout.Infinite)
+        Dim added = CopyToAppPath("OverheadChartWithLInes.xml", "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml")
+        ' The page opens the last pattern, which is saved under a new name with File > Save As and then
+        ' e-mailed. The dialogs are answered as a user would: the file menu's Save As with the new name,
+        ' Mono's save dialog (it keeps the name it suggests, in the folder it starts in), the e-mail form
+        ' filled in and sent, and each balloon.
+        Dim answer As New Windows.Forms.Timer With {.Interval = 50}
+        Dim sent = False
+        AddHandler answer.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                        If TypeOf f Is FileMenu Then
+                                            CType(f, FileMenu).txtPatternName.Text = "Emailed Pattern"
+                                            CType(f, FileMenu).btnSaveAs.PerformClick()
+                                        End If
+                                        If f.Text = "Save As" Then f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                        If TypeOf f Is MyMessageBox Then f.DialogResult = DialogResult.OK
+                                        If TypeOf f Is SendEmail AndAlso Not sent Then
+                                            sent = True
+                                            Dim mail = CType(f, SendEmail)
+                                            mail.txtTo.Text = "lanes@club.example"
+                                            mail.txtFrom.Text = "owner@club.example"
+                                            mail.txtSubject.Text = "House"
+                                            Click(mail.btnSend)
+                                            mail.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Dim startFile As String = Nothing, folder As String = Nothing
+        GiveStartPattern(startFile, folder)
+        Dim saved = Path.Combine(folder, "Emailed Pattern.txt")
         Try
-            Dim dialog As New SendEmail(pattern)
-            dialog.Controls.Find("txtTo", True)(0).Text = "lanes@club.example"
-            dialog.Controls.Find("txtFrom", True)(0).Text = "owner@club.example"
-            dialog.Controls.Find("txtSubject", True)(0).Text = "House"
-            dialog.Controls.Find("txtBody", True)(0).Text = "Our house shot"
-            GetType(SendEmail).GetMethod("btnSend_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {Nothing, EventArgs.Empty})
-
+            Using host As New Form, page As New pPatternDesign
+                answer.Start()
+                host.Controls.Add(page)
+                host.Show()
+                WaitFor(Function() page.lblPatternName.Text = "Start Pattern")
+                Click(page.btnFile)
+                Assert.True(File.Exists(saved))
+                Click(page.btnEmailPattern)
+            End Using
             Assert.True(sink.Wait(5000), "no mail reached the sink")
             Dim mail = sink.Result
             Assert.Contains("DO NOT REPLY House", mail)
-            Assert.Contains("House Shot.txt", mail)
-            Assert.Contains(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("PATTERN FILE CONTENT")), mail)
+            Assert.Contains("Emailed Pattern.txt", mail)
+            Assert.Contains(Convert.ToBase64String(File.ReadAllBytes(saved)), mail.Replace(vbLf, ""))
         Finally
-            watchdog.Dispose()
+            answer.Dispose()
             Environment.SetEnvironmentVariable("EASENDMAIL_SMTP", Nothing)
             listener.Stop()
-            IO.File.Delete(pattern)
+            added.ForEach(AddressOf File.Delete)
+            File.Delete(startFile)
+            Directory.Delete(folder, True)
         End Try
     End Sub
 
