@@ -259,7 +259,7 @@ namespace JalveVex.Win.Widgets
 
                 if (this.Behaviour == ButtonBehaviour.CheckBox)
 
-                    _checked = !_checked;
+                    Checked = !Checked;
 
                 // radio
 
@@ -267,7 +267,7 @@ namespace JalveVex.Win.Widgets
 
                 {
 
-                    _checked = true;
+                    Checked = true;
 
 
 
