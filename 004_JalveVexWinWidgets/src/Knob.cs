@@ -61,10 +61,10 @@ namespace JalveVex.Win.Widgets
 			int numberRadius	= tickRadius+3;
 			int textRadius		= numberRadius+5;
 
-			if (showTicks)
+			if (showTicks && smallTickFrequency > 0)
 			{
-				// Ticks step by SmallTickFrequency from Minimum. A value of zero or less would
-				// keep the loop from ever ending.
+				// Ticks step by SmallTickFrequency from Minimum. A value of zero or less draws
+				// no ticks.
 				for ( int n=Minimum; n<=Maximum; n+=smallTickFrequency )
 				{
 					percent			= (float)( n - Minimum) / (Maximum - Minimum);
@@ -77,9 +77,9 @@ namespace JalveVex.Win.Widgets
 					double tickLength	= numberRadius;
 					// Large ticks are chosen by the value itself being a multiple, not by the
 					// offset from Minimum. With Minimum 1 and steps of 2, no value is a multiple
-					// of 10, so none is marked large. A LargeTickFrequency of zero throws
-					// DivideByZeroException.
-					if ( n % largeTickFrequency == 0 )
+					// of 10, so none is marked large. A LargeTickFrequency of zero marks no
+					// tick large.
+					if ( largeTickFrequency != 0 && n % largeTickFrequency == 0 )
 					{
 						tickLength = textRadius;
 
