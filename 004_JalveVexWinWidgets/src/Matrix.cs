@@ -138,6 +138,10 @@ namespace JalveVex.Win.Widgets
 
             int h = rect.Height / 3;
 
+            if (w <= 0 || h <= 0)
+
+                return;
+
 
 
             Bitmap bmp = new Bitmap(w, h);
