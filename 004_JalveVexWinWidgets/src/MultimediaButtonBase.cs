@@ -159,9 +159,8 @@ namespace JalveVex.Win.Widgets
             // moved by the full total at the end.
             int lockupOffset = 0;
 
-            // Only the upper bound of the index is checked, so an index past the last image draws
-            // no image and adds no offset.
-            if (this.ImageList != null && this.ImageIndex < ImageList.Images.Count)
+            // An index below zero or past the last image draws no image and adds no offset.
+            if (this.ImageList != null && this.ImageIndex >= 0 && this.ImageIndex < ImageList.Images.Count)
             {
                 int imageX = captionRect.X + captionRect.Width / 2 - ImageList.ImageSize.Width / 2 - (int)textSize.Width / 2;
                 int imageY = captionRect.Y + captionRect.Height / 2 - ImageList.ImageSize.Height / 2;
