@@ -117,7 +117,10 @@ namespace JalveVex.Win.Widgets
 				format = format + "0";
 			}
 
-			string str = Math.Floor(value).ToString(format);
+			// Only the lowest count digits are shown; a negative value wraps as on a real counter.
+			double whole = Math.Floor(value) % Math.Pow(10, count);
+			if (whole < 0) whole += Math.Pow(10, count);
+			string str = whole.ToString(format);
 			for (int i = 0; i < count; i++)
 			{
 				digits[i] = short.Parse(str[i].ToString());
@@ -207,7 +210,7 @@ namespace JalveVex.Win.Widgets
 
 		[Description("Gets or sets whether control should use gradient background")]
 		[Category("Appearance")]
-		[DefaultValue(false)]
+		[DefaultValue(true)]
 		public bool ShowGradient
 		{
 			get
