@@ -104,7 +104,7 @@ namespace JalveVex.Win.Widgets
 				// A button can take a master only if it is not itself and only if the master it
 				// has now is not chained to another master. Assigning null counts as a change like
 				// any other.
-				if (masterButton != value && value != this && (masterButton == null || masterButton.MasterButton == null))
+				if (masterButton != value && value != this && !IsInMasterChain(value) && (masterButton == null || masterButton.MasterButton == null))
 				{
 					masterButton = value;
 					this.Invalidate();
@@ -192,6 +192,16 @@ namespace JalveVex.Win.Widgets
 			}
 		}
 		#endregion
+
+		private bool IsInMasterChain(SkinButton button)
+		{
+			for (SkinButton b = button; b != null; b = b.masterButton)
+			{
+				if (b == this)
+					return true;
+			}
+			return false;
+		}
 
 		#region Paint utils
 		private void PaintSkinnedButton(Graphics g, Rectangle rect)
