@@ -40,9 +40,10 @@ namespace JalveVex.Win.Widgets
             if (Image != null)
             {
                 int frameCount = Image.GetFrameCount(FrameDimension.Time);
-                // Maps Value 0..100 onto the first to last frame, truncating. For example, Value
-                // 50 with 11 frames selects frame 5.
-                int index = (int)(Value / 100.0f * (frameCount - 1));
+                // Maps Value Minimum..Maximum onto the first to last frame, truncating. For example,
+                // Value 50 in 0..100 with 11 frames selects frame 5.
+                float range = Maximum - Minimum;
+                int index = range > 0 ? (int)((Value - Minimum) / range * (frameCount - 1)) : 0;
                 Image.SelectActiveFrame(FrameDimension.Time, index);
                 if (ImageMode == ImageMode.Stretch)
                 {
