@@ -17,7 +17,7 @@ namespace JalveVex.Windows.Forms.Magnetic {
         [Description("Occurs when the PressShadowDepth property changed")]
         [Category("Property Changed")]
         public event EventHandler PressShadowDepthChanged;
-        [DefaultValue(5)]
+        [DefaultValue(3)]
         [Description("Gets and sets the depth of the shadow for press state.")]
         [Category("Appearance")]
         public int PressShadowDepth {
