@@ -270,7 +270,7 @@ namespace JalveVex.Win.Widgets
 			int backTick = (int)(tickRadius * 0.7f);
 
 			int lenLargeTick = backTick + 3; int lenSmallTick = lenLargeTick + 6;
-			for (int i = Minimum; i <= Maximum; i += smallTickFrequency)
+			for (int i = Minimum; smallTickFrequency > 0 && i <= Maximum; i += smallTickFrequency)
 			{
 				persent = (i - Minimum) / (float)(Maximum - Minimum);
 				float p = persent * this.totalAngle;
@@ -288,7 +288,7 @@ namespace JalveVex.Win.Widgets
 				int currentTick = lenLargeTick;
 				// Values that are multiples of LargeTickFrequency get the longer tick
 				// (lenSmallTick, 6 px longer); all others get lenLargeTick.
-				if (i % this.largeTickFrequency == 0) currentTick = lenSmallTick;
+				if (this.largeTickFrequency != 0 && i % this.largeTickFrequency == 0) currentTick = lenSmallTick;
 
 				if (this.showNumbers && i % this.numberFrequency == 0)
 				{

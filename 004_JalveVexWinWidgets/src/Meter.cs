@@ -233,7 +233,7 @@ namespace JalveVex.Win.Widgets
             // Steps from Minimum by smallTickFrequency, so ticks line up with multiples only when
             // Minimum itself is one; large ticks and numbers are chosen by k modulo their
             // frequency, not by offset from Minimum.
-            for (int k = Minimum; k <= Maximum; k += smallTickFrequency)
+            for (int k = Minimum; smallTickFrequency > 0 && k <= Maximum; k += smallTickFrequency)
             {
                 valuePart = (float) (k - Minimum)/(float) (Maximum - Minimum);
                 float angle1 = valuePart*totalAngle;
@@ -246,7 +246,7 @@ namespace JalveVex.Win.Widgets
                 double xs = center.X - Math.Sin((realangle/180f)*Math.PI)*r1;
                 double ys = center.Y - Math.Cos((realangle/180f)*Math.PI)*r1;
                 double radius = r2;
-                if (k%largeTickFrequency == 0)
+                if (largeTickFrequency != 0 && k%largeTickFrequency == 0)
                 {
                     radius = r3;
                 }
