@@ -111,13 +111,13 @@ namespace JalveVex.Windows.Forms.Magnetic {
 			f.HotkeyPrefix = System.Drawing.Text.HotkeyPrefix.Show;
 
 			// An Image takes precedence over ImageList; the index check skips drawing when
-			// ImageIndex is past the end of the list.
+			// ImageIndex is below zero or past the end of the list.
 			if( this.Image  != null) {
 				g.DrawImage(this.Image, x,  Height/2 -this.Image.Size.Height/2);
 				// Each image shifts the text right by its width plus a 2-pixel gap.
 				x += this.Image.Size.Width + 2;
 			}
-			else if(this.ImageList != null && this.ImageIndex < ImageList.Images.Count) {
+			else if(this.ImageList != null && this.ImageIndex >= 0 && this.ImageIndex < ImageList.Images.Count) {
 				this.ImageList.Draw(g, x, Height/2 -this.ImageList.ImageSize.Height/2, ImageIndex);
 				x += this.ImageList.ImageSize.Width + 2;
 			}
