@@ -228,5 +228,61 @@ namespace WidgetsTests
 			Assert.False(g.IsCollapsed);
 			Assert.Equal(150, g.Height);
 		}
+
+		[Fact]
+		public void ClickRaisesCheckedChangedForCheckBoxAndRadioButtons()
+		{
+			using (Form f = new Form())
+			{
+				Switch check = new Switch();
+				Switch radioA = new Switch();
+				Switch radioB = new Switch();
+				radioA.Behaviour = ButtonBehaviour.RadioButton;
+				radioB.Behaviour = ButtonBehaviour.RadioButton;
+				f.Controls.AddRange(new Control[] { check, radioA, radioB });
+				int changes = 0;
+				foreach (Switch s in new[] { check, radioA, radioB })
+					s.CheckedChanged += (o, e) => changes++;
+				check.PerformClick();
+				Assert.True(check.Checked);
+				Assert.Equal(1, changes);
+				radioA.PerformClick();
+				radioB.PerformClick();
+				// radioA checked, then radioB checked and check and radioA unchecked.
+				Assert.Equal(5, changes);
+				Assert.True(radioB.Checked && !radioA.Checked && !check.Checked);
+			}
+		}
+
+		[Fact]
+		public void MasterButtonRefusesAChainBackToItself()
+		{
+			SkinButton a = new SkinButton();
+			SkinButton b = new SkinButton();
+			a.MasterButton = b;
+			b.MasterButton = a;
+			Assert.Null(b.MasterButton);
+		}
+
+		[Fact]
+		public void ControlsPaintWithEdgeSettings()
+		{
+			ImageList images = new ImageList();
+			images.Images.Add(new Bitmap(8, 8));
+			Control[] controls =
+			{
+				new Knob { LargeTickFrequency = 0, Size = new Size(100, 100) },
+				new CircularGauge { LargeTickFrequency = 0, Size = new Size(100, 100) },
+				new Meter { LargeTickFrequency = 0, Size = new Size(100, 100) },
+				new Odometer { Value = -1, Size = new Size(100, 40) },
+				new JalveVex.Win.Widgets.Matrix { Text = "12", Size = new Size(2, 2) },
+				new SkinButton { ImageList = images, ImageIndex = -1, Text = "12", Size = new Size(100, 40) },
+				new JalveVex.Windows.Forms.Magnetic.RadioButton { ImageList = images, ImageIndex = -1, Text = "12", Size = new Size(100, 40) },
+			};
+			string failures = "";
+			foreach (Control c in controls)
+				try { Paint(c).Dispose(); } catch (Exception e) { failures += c.GetType().Name + ":" + e.GetType().Name + " "; }
+			Assert.True(failures == "", failures);
+		}
 	}
 }
