@@ -216,6 +216,7 @@ Public Class PatternLoadScreensMicsPerLoad
             If mPattern.Travel = 0 Then Return "The current pattern distance is invalid"
             ' Compared against this row's own start footage, not against the previous row's end.
             If loads = 0 AndAlso EndFootage <= Item(index).StartFootage Then Return "End footage must be greater than start footage"
+            If EndFootage > mPattern.Travel Then Return "You Entered a value that caused the oil pattern distance to be exceeded"
 
             Item(index).Start = startBoard
             Item(index).Stop = stopBoard
