@@ -242,13 +242,13 @@ Public Module MachineFunctions
 
     ''' <summary>
     ''' Keeps only the digits before "." and so truncates toward zero, for example 535.5 gives 535
-    ''' and -2.7 gives -2. This only cuts the fraction when the current culture formats decimals
-    ''' with ".".
+    ''' and -2.7 gives -2. The number is formatted with the invariant culture, so "." is always
+    ''' the decimal separator.
     ''' </summary>
     Public Function ReturnWholeNumberFromDecimal(ByVal number As Decimal) As Integer
         'this routine will get rid of truncation that rounds in VB.NET, Lops decimals above
         Dim temp As String
-        temp = number.ToString()
+        temp = number.ToString(Globalization.CultureInfo.InvariantCulture)
         Dim sp As String() = temp.ToString().Split(New Char() {"."c})
         Dim num As Decimal = CDec(sp(0))
         Return Convert.ToInt32(num)
@@ -277,13 +277,13 @@ Public Module MachineFunctions
     End Function
 
     ''' <summary>
-    ''' Codes 1 through 200 count as Walker, codes above 200 count as FLEX, and 0 or negative codes
+    ''' Codes 1 through 199 count as Walker, codes 200 and above count as FLEX, and 0 or negative codes
     ''' give None.
     ''' </summary>
     Public Function GetMachine(ByVal laneMachine As Integer) As Machine
-        If laneMachine > 0 And laneMachine <= 200 Then
+        If laneMachine > 0 And laneMachine < 200 Then
             Return Machine.Walker
-        ElseIf laneMachine > 200 Then
+        ElseIf laneMachine >= 200 Then
             Return Machine.FLEX
         Else
             Return Machine.None
