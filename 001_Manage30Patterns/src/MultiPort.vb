@@ -140,6 +140,8 @@ Public Class MultiPort
                 ' This runs on a thread-pool callback thread, so UI handlers must marshal to the
                 ' form.
                 RaiseEvent DataReceived()
+            Else
+                tcpClient.Client.Close()
             End If
         Catch e As ObjectDisposedException
             Exit Sub
@@ -155,7 +157,9 @@ Public Class MultiPort
                 If bytesRead > 0 AndAlso tcpClient.Client IsNot Nothing And tcpClient.Connected Then
                     tcpClient.Client.BeginReceive(buffer, 0, buffer.Length, SocketFlags.None, New AsyncCallback(AddressOf tcp_Receive), Me)
                 End If
+            Catch e As ObjectDisposedException
             Catch ex As Exception
+                RaiseEvent ErrorReceived(ex.ToString())
             End Try
         End Try
     End Sub
