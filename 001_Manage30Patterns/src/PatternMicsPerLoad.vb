@@ -868,7 +868,7 @@ Public Class PatternMicsPerLoad
             Next
             For cnt2 = 0 To mReverse.Count - 1
                 fields(341 + cnt2) = mReverse.Item(cnt2).Tank.ToString
-                fields(370 + cnt2) = mReverse.Item(cnt2).TankText
+                fields(371 + cnt2) = mReverse.Item(cnt2).TankText
             Next
 
             ' Path is updated before the file is written, so it holds the new path even when
@@ -877,14 +877,16 @@ Public Class PatternMicsPerLoad
             Dim writer As System.IO.StreamWriter
             ' False overwrites an existing file instead of appending to it.
             writer = New System.IO.StreamWriter(mFilePath, False)
-            cnt = 0
+            Try
+                cnt = 0
 
-            Do
-                writer.WriteLine(fields(cnt))
-                cnt += 1
-            Loop While cnt <= 385
-
-            writer.Close()
+                Do
+                    writer.WriteLine(fields(cnt))
+                    cnt += 1
+                Loop While cnt <= 385
+            Finally
+                writer.Close()
+            End Try
 
         Catch ex As Exception
             ' The message is shown to the user and the exception still reaches the caller.
@@ -1260,9 +1262,9 @@ Public Class PatternMicsPerLoad
                     ReDim Preserve area(1, i2)
                     area(0, i2) = fH
                     If fL <= rL Then
-                        area(1, i2) = rL
+                        area(1, i2) = fH - rL
                     Else
-                        area(1, i2) = fL
+                        area(1, i2) = fH - fL
                     End If
                     i2 += 1
                 End If
@@ -1294,7 +1296,7 @@ Public Class PatternMicsPerLoad
 
         Next
         For cnt = 0 To mReverse.Count - 1
-            If Reverses.Item(cnt).Loads And Math.Round(Reverses.Item(cnt).StartFootage) >= feet Then
+            If Reverses.Item(cnt).Loads And Math.Round(Reverses.Item(cnt).StartFootage) >= feet And Math.Round(Reverses.Item(cnt).EndFootage) <= feet Then
                 If board >= Reverses.Item(cnt).Start And board <= Reverses.Item(cnt).Stop Then
                     i += 2
                     Exit For
