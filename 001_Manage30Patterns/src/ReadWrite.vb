@@ -169,8 +169,8 @@ Public Class ReadWrite
     End Function
     ''' <summary>
     ''' The name is cut to letters, digits and whitespace, then truncated or padded with spaces to
-    ''' 40 characters and converted to hex. Only the first 40 hex digits are kept, split into
-    ''' CInt(40 / 4) = 10 four-digit words.
+    ''' 40 characters and converted to hex. The first 80 hex digits are kept, split into
+    ''' CInt(80 / 4) = 20 four-digit words.
     ''' </summary>
     Private Sub WrtitePatternName(ByVal DM As String, ByVal PatternName As String)
         Dim CheckedString As String = CheckForLettersNumberSpaces(PatternName)
@@ -189,7 +189,7 @@ Public Class ReadWrite
         ' padding into spaces.
         PatternName = PatternName.Replace("_", " ")
         Dim tempS As String = StringToHex(PatternName)
-        While tempS.Length > 40
+        While tempS.Length > 80
             tempS = tempS.Remove(tempS.Length - 1, 1)
         End While
         Dim CountOfWordsInMachine As Integer = CInt(tempS.Length / 4)
@@ -1227,7 +1227,7 @@ Public Class ReadWrite
 
             mPLCTC.Read(PLCTC.MemoryType.DM, mPatternName.ToString, 20)
         Catch ex As Exception
-
+            RaiseEvent GotError(ex.Message)
         End Try
 
     End Sub
@@ -1530,7 +1530,7 @@ Public Class ReadWrite
                 End If
             End If
         Catch ex As Exception
-
+            RaiseEvent GotError(ex.Message)
         End Try
     End Sub
     Dim PatternVals(385) As String
@@ -1656,7 +1656,7 @@ Public Class ReadWrite
         Next
         For I As Integer = 0 To mPattern.Reverses.Count - 1
             PatternVals(341 + I) = mPattern.Reverses(I).Tank.ToString
-            PatternVals(370 + I) = mPattern.Reverses(I).TankText
+            PatternVals(371 + I) = mPattern.Reverses(I).TankText
         Next
     End Sub
 
@@ -1745,7 +1745,7 @@ Public Class ReadWrite
         Next
         For I As Integer = 0 To 14
             ItemName(341 + I) = "Reverse(" & I + 1 & " ).Tank"
-            ItemName(370 + I) = "Reverse(" & I + 1 & " ).TankText"
+            ItemName(371 + I) = "Reverse(" & I + 1 & " ).TankText"
         Next
     End Sub
     ''' <summary>
