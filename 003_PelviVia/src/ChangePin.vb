@@ -5,6 +5,7 @@
 Public Class ChangePin
     Private WithEvents SerialPort As IO.Ports.SerialPort
     Private _mAction As CurrentAction
+    Private _mReply As String = ""
     Private posX, posY As Integer
     Private drag As Boolean
 
@@ -91,18 +92,19 @@ Public Class ChangePin
         Dim input As New InputBox("Enter 4 Digit PIN")
         input.ShowDialog()
         If input.InputResult = "" Then Exit Sub
-        If input.InputResult.Length <> 4 Then
+        If input.InputResult.Length <> 4 OrElse Not input.InputResult Like "####" Then
             Common.doBalloon("Must Enter a 4 Digit Number", 4)
             Exit Sub
         End If
-        ' The port must already be open from Read Current PIN. Writing mode keeps the reply to the
-        ' set command out of ReadResult.
+        ' The port is opened here if Read Current PIN has not opened it. Writing mode keeps the
+        ' reply to the set command out of ReadResult.
+        If Not SerialPort.IsOpen Then SerialPort.Open()
         _mAction = CurrentAction.Writing
         SerialPort.Write("PIN=" + input.InputResult + vbCr)
 
         Application.DoEvents()
-        ' Queries again so the result shows the PIN the adapter now holds.
-        _mAction = CurrentAction.Reading
+        ' Queries again so the result shows the PIN the adapter now holds. The handler returns to
+        ' Reading mode once the reply to the set command is complete.
         SerialPort.Write("PIN=?" + vbCr)
     End Sub
 
@@ -112,21 +114,34 @@ Public Class ChangePin
     Private Sub SerialPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
         Dim str As String = ""
         Dim numBytesIn As Integer = SerialPort.BytesToRead
-        str = SerialPort.ReadExisting
+        _mReply += SerialPort.ReadExisting
+        Dim lineEnd As Integer = _mReply.IndexOf(vbCr)
 
-        ' A reply of "PIN=1234" followed by a carriage return becomes "1234". Replies with no
-        ' digits change nothing.
-        Dim FilteredOutput = CheckForNumber(str)
+        Do While lineEnd >= 0
+            str = _mReply.Substring(0, lineEnd)
+            _mReply = _mReply.Substring(lineEnd + 1)
+            lineEnd = _mReply.IndexOf(vbCr)
 
-        If _mAction = CurrentAction.Reading AndAlso FilteredOutput <> "" Then
-            For i = 0 To FilteredOutput.Length - 1
-                If Char.IsLetter(FilteredOutput(i)) Then
-                    Exit Sub
-                End If
-            Next
+            ' The first complete reply after the set command belongs to that command.
+            If _mAction = CurrentAction.Writing Then
+                _mAction = CurrentAction.Reading
+                Continue Do
+            End If
 
-            Invoke(Sub() ReadResult.Text = FilteredOutput)
-        End If
+            ' A reply of "PIN=1234" followed by a carriage return becomes "1234". Replies with no
+            ' digits change nothing.
+            Dim FilteredOutput = CheckForNumber(str)
+
+            If _mAction = CurrentAction.Reading AndAlso FilteredOutput <> "" Then
+                For i = 0 To FilteredOutput.Length - 1
+                    If Char.IsLetter(FilteredOutput(i)) Then
+                        Exit Sub
+                    End If
+                Next
+
+                Invoke(Sub() ReadResult.Text = FilteredOutput)
+            End If
+        Loop
 
     End Sub
 
