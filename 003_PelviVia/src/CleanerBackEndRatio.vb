@@ -216,7 +216,7 @@ Public Class CleanerBackEndRatio
         Dim btn As LabelControl = DirectCast(sender, LabelControl)
         ' The designer font is 15.75 pt, so after the first hover and leave these labels stay at
         ' 20 pt.
-        Dim bottomFont As New Font(btn.Font.FontFamily, 24)
+        Dim bottomFont As Font = HoverFont(btn.Font.FontFamily, 24)
         btn.Font = bottomFont
     End Sub
 
@@ -224,7 +224,7 @@ Public Class CleanerBackEndRatio
         btnCancel.MouseLeave, lbl4.MouseLeave, lbl5.MouseLeave, lbl6.MouseLeave, lbl7.MouseLeave, lbl8.MouseLeave, lbl10.MouseLeave, lbl19.MouseLeave, lbl24.MouseLeave, _
         lbl33.MouseLeave, lbl36.MouseLeave, lbl40.MouseLeave, lbl50.MouseLeave
         Dim btn As LabelControl = DirectCast(sender, LabelControl)
-        Dim bottomFont As New Font(btn.Font.FontFamily, 20)
+        Dim bottomFont As Font = HoverFont(btn.Font.FontFamily, 20)
         btn.Font = bottomFont
     End Sub
 
@@ -258,13 +258,13 @@ Public Class CleanerBackEndRatio
     Private Sub btnMinus_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMinus.MouseEnter, btnPlus.MouseEnter
         Dim btn As LabelControl = DirectCast(sender, LabelControl)
         ' 36 pt on leave matches the designer size of the plus and minus labels.
-        Dim bottomFont As New Font(btn.Font.FontFamily, 48)
+        Dim bottomFont As Font = HoverFont(btn.Font.FontFamily, 48)
         btn.Font = bottomFont
     End Sub
 
     Private Sub btnMinus_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMinus.MouseLeave, btnPlus.MouseLeave
         Dim btn As LabelControl = DirectCast(sender, LabelControl)
-        Dim bottomFont As New Font(btn.Font.FontFamily, 36)
+        Dim bottomFont As Font = HoverFont(btn.Font.FontFamily, 36)
         btn.Font = bottomFont
     End Sub
 End Class

@@ -239,6 +239,17 @@ Public Module Common
         Return q.ShowDialog
     End Function
 
+    ''' <summary>
+    ''' Hover fonts are made once per family, size and style and then reused.
+    ''' </summary>
+    Private hoverFonts As New Dictionary(Of String, Font)
+
+    Public Function HoverFont(ByVal family As FontFamily, ByVal size As Single, Optional ByVal style As FontStyle = FontStyle.Regular) As Font
+        Dim key As String = family.Name & "|" & size.ToString() & "|" & style.ToString()
+        If Not hoverFonts.ContainsKey(key) Then hoverFonts.Add(key, New Font(family, size, style))
+        Return hoverFonts(key)
+    End Function
+
     Public Function DoPatternQuestionBalloon(ByVal msg As String, ByVal OKText As String, ByVal Slot As String) As DialogResult
         Dim q As New MyPatternMessageBox(msg, OKText, -1, Slot)
         Return q.ShowDialog
