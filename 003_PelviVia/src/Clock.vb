@@ -120,56 +120,57 @@ Public Class Clock
         Dim vValue(0 To 3) As String
 
         Dim oa As OmronPlcAddress
+        Dim dtNow As Date = System.DateTime.Now
 
         ' This keeps the last two digits of the four-digit year, so 2024 gives "24".
-        sYear = System.DateTime.Now.Year.ToString.Substring(2, 2)
+        sYear = dtNow.Year.ToString.Substring(2, 2)
 
-        If System.DateTime.Now.Month.ToString.Length = 2 Then
-            sMonth = System.DateTime.Now.Month.ToString
+        If dtNow.Month.ToString.Length = 2 Then
+            sMonth = dtNow.Month.ToString
         Else
             ' Single digits get a leading zero so every field fills exactly two characters.
-            sMonth = "0" & System.DateTime.Now.Month.ToString
+            sMonth = "0" & dtNow.Month.ToString
         End If
 
-        sMinute = System.DateTime.Now.Minute.ToString
+        sMinute = dtNow.Minute.ToString
 
 
-        If System.DateTime.Now.Minute.ToString.Length = 2 Then
-            sMinute = System.DateTime.Now.Minute.ToString
+        If dtNow.Minute.ToString.Length = 2 Then
+            sMinute = dtNow.Minute.ToString
         Else
-            sMinute = "0" & System.DateTime.Now.Minute.ToString
-        End If
-
-
-        sSecond = System.DateTime.Now.Second.ToString
-
-
-        If System.DateTime.Now.Second.ToString.Length = 2 Then
-            sSecond = System.DateTime.Now.Second.ToString
-        Else
-            sSecond = "0" & System.DateTime.Now.Second.ToString
+            sMinute = "0" & dtNow.Minute.ToString
         End If
 
 
-        If System.DateTime.Now.Day.ToString.Length = 2 Then
-            sDay = System.DateTime.Now.Day.ToString
+        sSecond = dtNow.Second.ToString
+
+
+        If dtNow.Second.ToString.Length = 2 Then
+            sSecond = dtNow.Second.ToString
         Else
-            sDay = "0" & System.DateTime.Now.Day.ToString
+            sSecond = "0" & dtNow.Second.ToString
         End If
 
-        sHour = System.DateTime.Now.Hour.ToString
 
-
-        If System.DateTime.Now.Hour.ToString.Length = 2 Then
-            sHour = System.DateTime.Now.Hour.ToString
+        If dtNow.Day.ToString.Length = 2 Then
+            sDay = dtNow.Day.ToString
         Else
-            sHour = "0" & System.DateTime.Now.Hour.ToString
+            sDay = "0" & dtNow.Day.ToString
+        End If
+
+        sHour = dtNow.Hour.ToString
+
+
+        If dtNow.Hour.ToString.Length = 2 Then
+            sHour = dtNow.Hour.ToString
+        Else
+            sHour = "0" & dtNow.Hour.ToString
         End If
 
 
         ' The enum names are fixed, so this maps Sunday=00 to Saturday=06 as the on-screen label
         ' states.
-        Select Case System.DateTime.Now.DayOfWeek.ToString
+        Select Case dtNow.DayOfWeek.ToString
             Case "Sunday"
                 sDayOfWeek = "00"
 
