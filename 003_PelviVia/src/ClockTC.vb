@@ -87,6 +87,7 @@ Public Class ClockTC
             ' btnWrite starts disabled, so the clock can only be set after one good read.
             SetButtonStates(btnWrite, True)
         End If
+        SetButtonStates(btnRead, True)
     End Sub
 
     Private Sub mPLC_ReadDone(ByVal type As PLCTC.MemoryType, ByVal Initial As String, ByVal message As String, ByVal values() As Integer, ByVal stringValue() As String) Handles mPLC.ReadDone
@@ -107,17 +108,17 @@ Public Class ClockTC
         mMinute = CInt(mClock.Substring(8, 2))
         mSecond = CInt(mClock.Substring(10, 2))
         ' Populate Text Boxes with the data
-        Me.Invoke(Sub() txtMinSec.Text = mMinute & mSecond)
-        ' Whole numbers are joined without padding, so day 3 and hour 14 show as "314".
-        Me.Invoke(Sub() txtDayHour.Text = mDay & mHour)
-        Me.Invoke(Sub() txtYearMonth.Text = mYear & mMonth)
+        Me.Invoke(Sub() txtMinSec.Text = mMinute.ToString("00") & mSecond.ToString("00"))
+        ' Each number is padded to two digits, so day 3 and hour 14 show as "0314".
+        Me.Invoke(Sub() txtDayHour.Text = mDay.ToString("00") & mHour.ToString("00"))
+        Me.Invoke(Sub() txtYearMonth.Text = mYear.ToString("00") & mMonth.ToString("00"))
 
         ' Day of The Week Text Box is tough. Need to calculate that in code.
         Dim Day As String = ""
         Try
-            ' An impossible date such as month 13 makes CDate throw. DateError then stops
-            ' AfterReadDone from building mMachineDate.
-            Day = GetDayOfWeekNumber(CDate(mMonth.ToString & "/" & mDay.ToString & "/" & mYear.ToString))
+            ' An impossible date such as month 13 makes the DateTime constructor throw. DateError
+            ' then stops AfterReadDone from building mMachineDate.
+            Day = GetDayOfWeekNumber(New DateTime(2000 + mYear, mMonth, mDay))
         Catch ex As Exception
             doBalloon(ex.Message.ToString, 5)
             DateError = True
@@ -136,7 +137,7 @@ Public Class ClockTC
     Private Function GetDayOfWeekNumber(ByVal dateVal As Date) As Integer
         Dim dayNumber As Integer
         ' Any abbreviation not listed leaves dayNumber at 0, the Sunday code.
-        Dim mDay As String = dateVal.ToString("ddd")
+        Dim mDay As String = dateVal.ToString("ddd", System.Globalization.CultureInfo.InvariantCulture)
         Select Case mDay
             Case "Sun"
                 dayNumber = 0
@@ -177,11 +178,12 @@ Public Class ClockTC
     End Sub
 
     Private Sub btnRead_Click(sender As System.Object, e As System.EventArgs) Handles btnRead.Click
-        ' btnRead is turned back on only by mPLC_ReadError.
+        ' btnRead is turned back on when the read finishes, times out or fails to start.
         btnRead.Enabled = False
         Try
             mPLC.ReadWriteClock(0, "")
         Catch ex As Exception
+            btnRead.Enabled = True
             doBalloon("Possible Invalid Date in PLC, or Lost Connection.", 5)
         End Try
     End Sub
@@ -196,47 +198,48 @@ Public Class ClockTC
         Dim mDOW As String = ""
         ' The text sent is YYMMDDhhmmssWW, 14 digits. For example, Tuesday 5 March 2024 14:30:07
         ' becomes "24030514300702". Each field must be exactly two characters.
-        mClock = Date.Now.Year.ToString.Substring(2, 2)
+        Dim mNow As Date = Date.Now
+        mClock = mNow.Year.ToString.Substring(2, 2)
         ' Take care of cases where mMonth has a leading 0 to make it 2 characters. Otherwise, the data is unusable at the controller level
-        If Date.Now.Month.ToString.Length = 2 Then
-            mMonth = Date.Now.Month.ToString
+        If mNow.Month.ToString.Length = 2 Then
+            mMonth = mNow.Month.ToString
         Else
-            mMonth = "0" & Date.Now.Month.ToString
+            mMonth = "0" & mNow.Month.ToString
         End If
         mClock = mClock & mMonth
         ' Take care of cases where mDay has a leading 0 to make it 2 characters. Otherwise, the data is unusable at the controller level
-        If Date.Now.Day.ToString.Length = 2 Then
-            mDay = Date.Now.Day.ToString
+        If mNow.Day.ToString.Length = 2 Then
+            mDay = mNow.Day.ToString
         Else
-            mDay = "0" & Date.Now.Day.ToString
+            mDay = "0" & mNow.Day.ToString
         End If
         mClock = mClock & mDay
-        mHour = Date.Now.Hour.ToString
+        mHour = mNow.Hour.ToString
         ' Take care of cases where mHour has a leading 0 to make it 2 characters. Otherwise, the data is unusable at the controller level
-        If Date.Now.Hour.ToString.Length = 2 Then
-            mHour = Date.Now.Hour.ToString
+        If mNow.Hour.ToString.Length = 2 Then
+            mHour = mNow.Hour.ToString
         Else
-            mHour = "0" & Date.Now.Hour.ToString
+            mHour = "0" & mNow.Hour.ToString
         End If
         mClock = mClock & mHour
         ' Take care of cases where mMinute has a leading 0 to make it 2 characters. Otherwise, the data is unusable at the controller level
-        mMinute = Date.Now.Minute.ToString
-        If Date.Now.Minute.ToString.Length = 2 Then
-            mMinute = Date.Now.Minute.ToString
+        mMinute = mNow.Minute.ToString
+        If mNow.Minute.ToString.Length = 2 Then
+            mMinute = mNow.Minute.ToString
         Else
-            mMinute = "0" & Date.Now.Minute.ToString
+            mMinute = "0" & mNow.Minute.ToString
         End If
         mClock = mClock & mMinute
         ' Take care of cases where mSecond has a leading 0 to make it 2 characters. Otherwise, the data is unusable at the controller level
-        mSecond = Date.Now.Second.ToString
-        If Date.Now.Second.ToString.Length = 2 Then
-            mSecond = Date.Now.Second.ToString
+        mSecond = mNow.Second.ToString
+        If mNow.Second.ToString.Length = 2 Then
+            mSecond = mNow.Second.ToString
         Else
-            mSecond = "0" & Date.Now.Second.ToString
+            mSecond = "0" & mNow.Second.ToString
         End If
         mClock = mClock & mSecond
         ' Take care of Day Of Week cases. Otherwise, the data is unusable at the controller level
-        Select Case Date.Now.DayOfWeek.ToString
+        Select Case mNow.DayOfWeek.ToString
             Case "Sunday"
                 mDOW = "00"
             Case "Monday"
