@@ -82,6 +82,7 @@ Handles Title.MouseDown
         Dim ValueToWrite As String
         Try
             ValueToWrite = txtValue.Text
+            Dim ValueCheck As Integer = Convert.ToInt32(ValueToWrite, 16)
         Catch ex As Exception
             doBalloon("Write Value must be a number", 4)
             Exit Sub
