@@ -16,7 +16,9 @@ Public Class FlashLabel
     ' blink rate
     Dim mBlinkRate As Int32 = 500
 
-    Dim WithEvents mTimer1 As New Timer
+    Dim WithEvents mTimer1 As New Timer With {.Interval = mBlinkRate}
+    ' Back colour in place before the mouse entered
+    Dim mHoverSavedColor As Color
     '''<summary>
     ''' Blink rate
     '''</summary>
@@ -91,11 +93,17 @@ Public Class FlashLabel
     End Sub
 
     Private Sub FlashLabel_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
+        mHoverSavedColor = Me.BackColor
         Me.BackColor = Color.Lime
     End Sub
 
     Private Sub FlashLabel_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
-        ' Flashing resumes only if Red is a blink colour, as the default Blink1Color is.
-        Me.BackColor = Color.Red
+        ' Restores the back colour from before the hover, so flashing resumes.
+        Me.BackColor = mHoverSavedColor
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then mTimer1.Dispose()
+        MyBase.Dispose(disposing)
     End Sub
 End Class
