@@ -206,6 +206,7 @@ Public Class HR_Modifier
             ' CInt accepts "12.10" and rounds it, so this only rejects text that is not numeric.
             ' The write uses the text as typed.
             Dim writeAddress As Integer = CInt(txtWriteAddress.Text)
+            If Not GetCorrectFormat(txtWriteAddress.Text) Then doBalloon("Incorrect Format of HR address", 3) : Exit Sub
         Catch ex As Exception
             doBalloon("Write Address Must Be A Number", 4)
             Exit Sub
