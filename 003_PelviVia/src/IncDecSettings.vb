@@ -83,7 +83,7 @@ Public Class IncDecSettings
                     ValueList.Add(i)
                 Next
             Case 1 ' NormalSpeed 10 - 55
-                For i = 20 To 55
+                For i = 10 To 55
                     ValueList.Add(i)
                 Next
             Case 4 '10-10mm, Step: 10mm
