@@ -265,9 +265,10 @@ Public Class PatternGlobalSettingsReadWriteFlex
         mPatternName = 15000 + (mSlot - 1) * 20
         Try
             ' The name occupies 20 words starting at the slot's base, for example D15040 for slot
-            ' 3. An exception thrown here is swallowed, and no event is raised.
+            ' 3. An exception thrown here is reported through GotError.
             mOmron.ReadAny("D" & mPatternName.ToString, 20)
         Catch ex As Exception
+            RaiseEvent GotError(ex.Message)
         End Try
     End Sub
 
@@ -514,7 +515,7 @@ Public Class PatternGlobalSettingsReadWriteFlex
             If SettingDM = 1956 Then
                 Dim msg As String = ""
                 ' A non-numeric Val throws here after all 30 writes have been issued. The
-                ' exception is caught below, so the writes stand but no notice is shown.
+                ' exception is caught below and reported through GotError, so the writes stand.
                 Select Case CInt(Val)
                     Case 1
                         msg = "Tank A Forward Tank B Reverse"
@@ -544,17 +545,17 @@ Public Class PatternGlobalSettingsReadWriteFlex
                     Case 10
                         msg = "7:1"
                     Case 20
-                        msg = "10:1"
+                        msg = "8:1"
                     Case 80
-                        msg = "20:1"
+                        msg = "19:1"
                     Case 100
-                        msg = "25:1"
+                        msg = "24:1"
                     Case 200
                         msg = "33:1"
                     Case 400
-                        msg = "50:1"
+                        msg = "36.5:1"
                     Case 800
-                        msg = "100:1"
+                        msg = "40:1"
 
                 End Select
                 Common.doBalloon(msg & " Written To All 30 Patterns", 4)
@@ -562,7 +563,7 @@ Public Class PatternGlobalSettingsReadWriteFlex
             End If
             Common.doBalloon(Val & " Written To All 30 Patterns", 4)
         Catch ex As Exception
-
+            RaiseEvent GotError(ex.Message)
         End Try
 
     End Sub
