@@ -188,10 +188,10 @@ Public Class PatternGlobalSettingsReadWriteWalker
         mPatternName = 15000 + (mSlot - 1) * 20
 
         Try
-            ' Exceptions are swallowed here, so a failure to start shows only if ComError fires.
+            ' A failure to start is passed on through GotError.
             mOmron.ReadAny("D" & mPatternName.ToString, 20)
         Catch ex As Exception
-
+            RaiseEvent GotError(ex.Message)
         End Try
 
     End Sub
@@ -472,7 +472,7 @@ Public Class PatternGlobalSettingsReadWriteWalker
             If SettingDM = 1956 Then
                 Dim sel As String = ""
                 ' If Val is not a whole number, all 30 writes have already run when CInt throws;
-                ' the catch hides it and no balloon shows.
+                ' the catch raises GotError and no balloon shows.
                 Select Case CInt(Val)
                     Case 1
                         sel = "Tank A Forward Tank B Reverse"
@@ -519,7 +519,7 @@ Public Class PatternGlobalSettingsReadWriteWalker
                 doBalloon(Val & " Written To All 30 Patterns", 4)
             End If
         Catch ex As Exception
-
+            RaiseEvent GotError(ex.Message)
         End Try
     End Sub
     Public Sub SendSleanerPercentToAll30(SettingDM As Integer, Val As String)
