@@ -1030,24 +1030,27 @@ Public Class PatternMicsPerLoad
             line(324) = mTankAConditioner
             line(325) = mTankBConditioner
             ' Tank numbers and tank texts get their own blocks: forward at 326 and 356, reverse at
-            ' 341 and 370.
+            ' 341 and 371.
             For index = 0 To (mForward.Count - 1)
                 line(326 + index) = mForward(index).Tank.ToString
                 line(356 + index) = mForward(index).TankText
             Next
             For index = 0 To (mReverse.Count - 1)
                 line(341 + index) = mReverse(index).Tank.ToString
-                line(370 + index) = mReverse(index).TankText
+                line(371 + index) = mReverse(index).TankText
             Next
             ' The new path is recorded before the file is written, so Path changes even if the
             ' write then fails.
             mFilePath = path
             ' False overwrites an existing file rather than appending to it.
             writer = New StreamWriter(mFilePath, False)
-            For index = 0 To 385
-                writer.WriteLine((line(index)))
-            Next
-            writer.Close()
+            Try
+                For index = 0 To 385
+                    writer.WriteLine((line(index)))
+                Next
+            Finally
+                writer.Close()
+            End Try
         Catch ex As Exception
             ' The message box shows first, then the exception is rethrown so the caller still sees
             ' the failure.
@@ -1124,7 +1127,7 @@ Public Class PatternMicsPerLoad
                 Else
                     startBoard = CInt(file.ForwardStartBoard(index))
                 End If
-                If file.ForwardStartBoard(index) = "" Then
+                If file.ForwardStopBoard(index) = "" Then
                     stopBoard = 38
                 Else
                     stopBoard = CInt(file.ForwardStopBoard(index))
@@ -1173,7 +1176,7 @@ Public Class PatternMicsPerLoad
                 Else
                     startBoard = CInt(file.ReverseStartBoard(index))
                 End If
-                If file.ReverseStartBoard(index) = "" Then
+                If file.ReverseStopBoard(index) = "" Then
                     stopBoard = 38
                 Else
                     stopBoard = CInt(file.ReverseStopBoard(index))
@@ -1405,9 +1408,9 @@ Public Class PatternMicsPerLoad
                         t(0, indexT) = fOne
                         If fTwo <= rTwo Then
 
-                            t(1, indexT) = (rTwo)
+                            t(1, indexT) = fOne - rTwo
                         Else
-                            t(1, indexT) = fTwo
+                            t(1, indexT) = fOne - fTwo
                         End If
                         indexT += 1
                     End If
@@ -1439,11 +1442,11 @@ Public Class PatternMicsPerLoad
                 Exit For
             End If
         Next
-        ' Reverse lines run from high footage down. A line counts while its rounded start footage
-        ' is at or above feet, and the scan stops at the first line whose rounded end footage is
-        ' below feet.
+        ' Reverse lines run from high footage down. A line counts while feet lies between its
+        ' rounded end and start footage, and the scan stops at the first line whose rounded end
+        ' footage is below feet.
         For line = 0 To mReverse.Count - 1
-            If Reverses(line).Loads <> 0 And Math.Round(Reverses(line).StartFootage) >= feet Then
+            If Reverses(line).Loads <> 0 And Math.Round(Reverses(line).StartFootage) >= feet And Math.Round(Reverses(line).EndFootage) <= feet Then
                 If board >= Reverses(line).Start And board <= Reverses(line).Stop Then
                     tot += 2
                     Exit For
