@@ -249,12 +249,12 @@ Public Class PatternReadWrite
         End While
         PatternName = PatternName.Replace("_", " ")
         Dim Str = StringToHex(PatternName)
-        While Str.Length > 40
+        While Str.Length > 80
             Str = Str.Remove(Str.Length - 1, 1)
         End While
 
-        ' Str is cut to 40 characters above and split into four-character groups, one per word, so
-        ' at most ten words are written from the name address. Str.Length has to be a multiple of
+        ' Str is cut to 80 characters above and split into four-character groups, one per word, so
+        ' at most twenty words are written from the name address. Str.Length has to be a multiple of
         ' four for the Substring calls below.
         Dim AsciString(CInt(Str.Length / 4) - 1) As String
 
@@ -437,8 +437,8 @@ Public Class PatternReadWrite
         If Array.BinarySearch(PumpSettingList, Pumpsetting) <= -1 Then
             doBalloon("Pump Setting in PLC is Invalid. Rounded Value will be stored in BRADATIX", 4)
         End If
-        ' Anything at or below 30, including 30 itself, returns 40. 55 and above return 55.
-        If Pumpsetting <= 30 Then
+        ' Anything below 30 returns 40. 55 and above return 55.
+        If Pumpsetting < 30 Then
             Return 40
         ElseIf Pumpsetting >= 55 Then
             Return 55
@@ -551,6 +551,7 @@ Public Class PatternReadWrite
                     mOmron.ReadAny("D" & mSRLeft, 2)
                 Else
                     mPattern.Loading = False
+                    mAction = CurrentAction.None
                     RaiseEvent GotPattern(mPattern, mSlot)
 
                 End If
@@ -630,6 +631,8 @@ Public Class PatternReadWrite
         ElseIf Initial = (4715 + (mSlot - 1) * 30).ToString Then
             Dim Val As Integer = e.Values(0) / 10
             RaiseEvent GotRTravel(Val)
+        ElseIf Initial = "4.05" Then
+            RaiseEvent GotLaneMachineType(CInt(e.Values(0)))
         ElseIf Initial = "12000" Then
             Dim val As String = e.Values(0)
             Connected = True
