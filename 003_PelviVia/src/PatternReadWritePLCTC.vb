@@ -177,6 +177,7 @@ Public Class PatternReadWritePLCTC
     Public Sub ReadPatternName(ByVal slot As Integer)
         Try
             mSlot = slot
+            mAction = CurrentAction.None
             mPatternName = 15000 + (mSlot - 1) * 20
             mPattern = New PatternMicsPerLoad
             mPLC.Read(PLCTC.MemoryType.DM, mPatternName.ToString, 20)
@@ -210,11 +211,12 @@ Public Class PatternReadWritePLCTC
         End While
         Dim newStr As String = Common.StringToHex(PatternName)
 
-        ' The hex text is cut to 40 digits and split into 4-digit groups, one per word, so at most
-        ' 10 words are written.
-        While newStr.Length > 40
+        ' The hex text is cut to 80 digits and split into 4-digit groups, one per word, so at most
+        ' 20 words are written. NUL padding gives one digit per character, so zeros fill it to 80.
+        While newStr.Length > 80
             newStr = newStr.Remove(newStr.Length - 1, 1)
         End While
+        newStr = newStr.PadRight(80, "0"c)
         Dim ints As Integer = newStr.Length / 4
         Dim vals(ints - 1) As String
         Dim IndexofVals As Integer = 0
@@ -380,7 +382,7 @@ Public Class PatternReadWritePLCTC
 #Region "Correct Pump Setting"
     ''' <summary>
     ''' Rounds a pump setting to a multiple of 5. A balloon is shown when the value is not one of
-    ''' 30, 35, ... 55; BinarySearch on the sorted list returns a negative number then. Values at or
+    ''' 30, 35, ... 55; BinarySearch on the sorted list returns a negative number then. Values
     ''' below 30 give 40, and values at or above 55 give 55.
     ''' </summary>
     Private Function CorrectPumnpSetting(ByVal Pumpsetting As Integer) As Integer
@@ -396,7 +398,7 @@ Public Class PatternReadWritePLCTC
             Common.doBalloon("Pump Setting in PLC is Invalid. Rounded Value will be stored in BRADATIX", 4)
         End If
 
-        If Pumpsetting <= 30 Then
+        If Pumpsetting < 30 Then
             newPump = 40
         ElseIf Pumpsetting >= 55 Then
             newPump = 55
@@ -465,7 +467,11 @@ Public Class PatternReadWritePLCTC
                     Common.doBalloon("PLC version set in BRADATIX and PLC Version in Lane Machine do not match", 5)
                 End If
             ElseIf initialDBL = mPatternName Then
-                mPLC.Read(PLCTC.MemoryType.DM, mInitialSettingsGrid.ToString, 20)
+                If mAction = CurrentAction.None Then
+                    RaiseEvent GotPatternName(mPattern, mSlot)
+                Else
+                    mPLC.Read(PLCTC.MemoryType.DM, mInitialSettingsGrid.ToString, 20)
+                End If
 
             ElseIf initialDBL = mInitialSettingsGrid Then
                 mPLC.Read(PLCTC.MemoryType.DM, mMicsPerLoadOnOff, 1)
