@@ -476,6 +476,9 @@ Public Class PatternValsFromFileMicsPerLoad
         Else
             DropDuster = FutureUse(243)
         End If
+        If FutureUse(244) = "" Then
+            FutureUse(244) = 0
+        End If
         Open1 = FutureUse(244)
         If FutureUse(245) = "" Then
             FutureUse(245) = 50
