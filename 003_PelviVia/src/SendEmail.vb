@@ -59,7 +59,12 @@ Public Class SendEmail
         oServer.User = "pattern.sender@mailer.example"
         oServer.Password = "YOUR-SMTP-PASSWORD"
 
-        oMail.AddAttachment(FilePath)
+        Try
+            oMail.AddAttachment(FilePath)
+        Catch ep As Exception
+            doBalloon("Cannot attach pattern file " & ep.Message, 4)
+            Exit Sub
+        End Try
 
         oMail.Subject = "DO NOT REPLY " & txtSubject.Text
         ' The entered From address appears only in the body; the message sender is always the
