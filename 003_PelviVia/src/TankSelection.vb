@@ -46,8 +46,8 @@ Public Class TankSelection
         ' This call is required by the designer.
         InitializeComponent()
 
-        ' This runs before Load, so btns is still empty here. It only highlights the stored choice
-        ' and leaves gh at 0, so OK still needs a click.
+        ' This runs before Load, so btns is still empty here. It highlights the stored choice
+        ' and keeps it in gh, so OK accepts it without a click.
         SetOriginalTankSelection(TankSelectionValue)
         ' Add any initialization after the InitializeComponent() call.
     End Sub
@@ -101,7 +101,10 @@ Public Class TankSelection
             Case 20
                 btnAlternateTanks.BackColor = Color.LightYellow
                 btnAlternateTanks.ForeColor = Color.Black
+            Case Else
+                Exit Sub
         End Select
+        gh = Tank
     End Sub
 
     Private Sub btnTankAForwardBReverse_Click(sender As Object, e As EventArgs) Handles btnTankAForwardBReverse.Click, btnTankBForwardAReverse.Click, btnOnlyTankA.Click, btnOnlyTankB.Click, btnBothTanks.Click, btnAlternateTanks.Click
@@ -155,7 +158,16 @@ Public Class TankSelection
     End Sub
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnTankAForwardBReverse.MouseEnter, btnTankBForwardAReverse.MouseEnter, btnOnlyTankA.MouseEnter, btnOnlyTankB.MouseEnter, btnBothTanks.MouseEnter, btnAlternateTanks.MouseEnter, btnOK.MouseEnter, btnCancel.MouseEnter
         Dim lbl As LabelControl = DirectCast(sender, LabelControl)
-        lbl.Font = New Font(lbl.Font.FontFamily, 24)
+        SetHoverFont(lbl, 24)
+    End Sub
+
+    Private ReadOnly madeFonts As New List(Of Font)
+    Private Sub SetHoverFont(lbl As LabelControl, size As Single)
+        Dim old As Font = lbl.Font
+        Dim nf As New Font(old.FontFamily, size)
+        lbl.Font = nf
+        madeFonts.Add(nf)
+        If madeFonts.RemoveAll(Function(f) f Is old) > 0 Then old.Dispose()
     End Sub
 
     ''' <summary>
@@ -163,6 +175,6 @@ Public Class TankSelection
     ''' </summary>
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnTankAForwardBReverse.MouseLeave, btnTankBForwardAReverse.MouseLeave, btnOnlyTankA.MouseLeave, btnOnlyTankB.MouseLeave, btnBothTanks.MouseLeave, btnAlternateTanks.MouseLeave, btnOK.MouseLeave, btnCancel.MouseLeave
         Dim lbl As LabelControl = DirectCast(sender, LabelControl)
-        lbl.Font = New Font(lbl.Font.FontFamily, 20)
+        SetHoverFont(lbl, 20)
     End Sub
 End Class
