@@ -60,6 +60,9 @@ Public Class mMain
     ''' </summary>
     Private state_Renamed As States
 
+    ' The page on screen when LoadPage built it fresh for that visit; otherwise Nothing.
+    Private freshPage_Renamed As Control
+
     Private myStartForm_Renamed As pMain
     Private myOilPatterns_Renamed As pOilPatterns
     Private myPatternDesign_Renamed As pPatternDesign
@@ -599,12 +602,25 @@ Public Class mMain
 
         If Not (page Is Nothing) Then
             ' Clear removes every control on the form, not only oldPage, and does not dispose
-            ' them. Cached pages survive to be added again on a later visit. Pages built fresh
-            ' stay referenced by nothing once they are removed here.
+            ' them. Cached pages survive to be added again on a later visit. A page built fresh
+            ' is disposed once the next page replaces it.
+            Dim oldFresh As Control = freshPage_Renamed
             Me.Controls.Clear()
             Me.Controls.Add(page)
+            freshPage_Renamed = If(IsCachedPage(page), Nothing, page)
+            If oldFresh IsNot Nothing AndAlso oldFresh IsNot page Then oldFresh.Dispose()
         End If
     End Sub
+
+    Private Function IsCachedPage(ByVal page As Control) As Boolean
+        Return page Is myStartForm_Renamed OrElse page Is myOilPatterns_Renamed OrElse
+            page Is myBradatixSettings_Renamed OrElse page Is mySettings_Renamed OrElse
+            page Is myPatternLibrary_Renamed OrElse page Is myDownloadHistory_Renamed OrElse
+            page Is myWalkSettings_Renamed OrElse page Is myHistoryMonitor_Renamed OrElse
+            page Is myLibrary_Renamed OrElse page Is myTools_Renamed OrElse
+            page Is myMachineAdjustments_Renamed OrElse page Is myPLCData_Renamed OrElse
+            page Is myProductCalculator_Renamed OrElse page Is mySettings_Report_Renamed
+    End Function
 
 
     Public Sub LoadReportPage(ByVal state As States, ByVal pattern As PatternMicsPerLoad, ByVal Overhead As Boolean, ByVal wait As Threading.Thread, ByVal Notes As String, ByVal index As Integer)
