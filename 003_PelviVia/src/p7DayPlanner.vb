@@ -559,7 +559,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24061"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24061"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -573,7 +573,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24073"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24073"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -587,7 +587,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24085"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24085"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -601,7 +601,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24097"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24097"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -615,7 +615,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24109"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24109"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -629,7 +629,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24121"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24121"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -643,7 +643,7 @@ Public Class p7DayPlanner
                         SendCommand = "D24133"
                         mOmron.ReadAny(SendCommand, 12)
                         Exit Sub
-                    Case Else
+                    Case "D24133"
                         Common.doBalloon("Read Successful", 4)
                         Exit Sub
                 End Select
@@ -895,6 +895,14 @@ Public Class p7DayPlanner
     ''' and the rest follow from p7DayPlanner_AfterWriteDone. An empty selection does nothing.
     ''' </summary>
     Private Sub btnSendAllDays_Click(sender As Object, e As EventArgs) Handles btnSendAllDays.Click
+        If Not PLC_Matches_Bradatix() Then
+            Common.doBalloon("PLC version set in BRADATIX and PLC Version in Lane Machine do not match", 5)
+            Exit Sub
+        End If
+        If LaneCountMatches = False Then
+            Common.doBalloon("Lane set in Bradatix and Lanes set in Lane Machine do not Match, or Bradatix is not connected to Lane machine.", 5)
+            Exit Sub
+        End If
         Dim frmSelectDays As New SelectDays
         frmSelectDays.ShowDialog()
         If frmSelectDays.arrDays.Count = 0 Then
@@ -967,7 +975,7 @@ Public Class p7DayPlanner
             End Select
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -1237,6 +1245,7 @@ Public Class p7DayPlanner
                     grd.Save(Common.AppPath() & "PlannerFiles\Sunday\" & "Sunday" & ".xml", False)
             End Select
         Catch ex As Exception
+            Common.doBalloon("Could Not Save " & GetDay(mDay) & ": " & ex.Message, 5)
 
         End Try
     End Sub
