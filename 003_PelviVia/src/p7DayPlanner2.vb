@@ -417,7 +417,6 @@ Public Class p7DayPlanner2
 
         ' Invoke runs SetGridDatasource on the control's UI thread.
         Invoke(mSetGridDatasource)
-        grd.DataSource = ds.Tables("AutoPS")
 
     End Sub
 
@@ -581,6 +580,20 @@ Public Class p7DayPlanner2
             Exit Sub
         End If
 
+        If IsNothing(mPLC) = True Then
+            Try
+                mPLC = New PLCTC(PortName, PortStatus)
+            Catch ex As Exception
+                doBalloon("Check Connections", 5)
+                Exit Sub
+            End Try
+        End If
+
+        If Not LaneCountMatches Then
+            doBalloon("Lane set in Bradatix and Lanes set in Lane Machine do not Match, or Bradatix is not connected to Lane machine.", 5)
+            Exit Sub
+        End If
+
         arrDays.Clear()
         arrDays = sDays.arrDays
         ' DayInc indexes arrDays in mPLC_AfterWriteDone, so it must start at 0 before the first
@@ -625,6 +638,7 @@ Public Class p7DayPlanner2
                     mPLC.Write(PLCTC.MemoryType.DM, "24287", 6, arrPrograms)
             End Select
         Catch ex As Exception
+            Throw
 
         End Try
         
@@ -833,6 +847,7 @@ Public Class p7DayPlanner2
                     grd.Save(AppPath() & "PlannerFiles\Sunday\Sunday.xml", False)
             End Select
         Catch ex As Exception
+            doBalloon("Save Failed", 4)
 
         End Try
 
@@ -933,24 +948,31 @@ Public Class p7DayPlanner2
                 Case Is = "24251"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24061", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24257"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24073", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24263"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24085", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24269"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24097", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24275"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24109", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24281"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24121", 12, arrStartEndLanes)
+                    Exit Sub
                 Case Is = "24287"
 
                     writeDM.Invoke(PLCTC.MemoryType.DM, "24133", 12, arrStartEndLanes)
+                    Exit Sub
 
 
             End Select
@@ -962,7 +984,7 @@ Public Class p7DayPlanner2
                 doBalloon(GetDay(mDay) & " Updated", 4)
 
             Else
-                ' For Send To All Days, each completed write advances DayInc. When it reaches the
+                ' For Send To All Days, each completed lane write advances DayInc. When it reaches the
                 ' number of chosen days, a summary lists them. Otherwise the next chosen day is
                 ' written, so days go out one at a time.
                 DayInc += 1
