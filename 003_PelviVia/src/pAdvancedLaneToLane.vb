@@ -234,6 +234,14 @@ Public Class pAdvancedLaneToLane
     End Sub
 
     ''' <summary>
+    ''' Reads and writes only queue their requests, so a port that can't be opened or a request
+    ''' that fails is reported here.
+    ''' </summary>
+    Private Sub mOmron_ComError(sender As Object, e As PlcComErrorEventArgs) Handles mOmron.ComError
+        doBalloon("Check Connections.", 3)
+    End Sub
+
+    ''' <summary>
     ''' The results of ReadAny are handled here. D23291 holds two words, the start lane and then the
     ''' end lane. D23111 holds eight words, steps 1 to 8 in order, so Values(0..7) only fill every
     ''' label when the request count stays 8.
