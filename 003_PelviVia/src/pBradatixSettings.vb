@@ -505,6 +505,7 @@ Public Class pBradatixSettings
     Private Sub btnSetBufferSpeeds_Click(sender As Object, e As EventArgs) Handles btnSetBufferSpeeds.Click
         Dim BSpeed As New BufferSpeeds
         BSpeed.ShowDialog()
+        BSpeed.Dispose()
         ' Speeds are reread from settings after the dialog closes, so the labels show any change
         ' made in it.
         GetBefferSpeeds()
