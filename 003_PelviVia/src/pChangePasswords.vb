@@ -244,14 +244,14 @@ Public Class pChangePasswords
 
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles lblAdvancedLaneToLane.MouseEnter, lblChangePattern.MouseEnter, lblMachineSetup.MouseEnter, lblM1.MouseEnter, lblM2.MouseEnter, lblOilCalibration.MouseEnter, lblPatternOverride.MouseEnter, lblUser1.MouseEnter, lblUser2.MouseEnter, lblUser3.MouseEnter, lbl7DayPlanner.MouseEnter
         Dim OBC As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        OBC.Font = New Font(OBC.Font.FontFamily, 20)
+        OBC.Font = HoverFont(OBC.Font.FontFamily, 20)
 
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles lblAdvancedLaneToLane.MouseLeave, lblChangePattern.MouseLeave, lblMachineSetup.MouseLeave, lblM1.MouseLeave, lblM2.MouseLeave, lblOilCalibration.MouseLeave, lblPatternOverride.MouseLeave, lblUser1.MouseLeave, lblUser2.MouseLeave, lblUser3.MouseLeave, lbl7DayPlanner.MouseLeave
         Dim OBC As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
         ' 16 matches the designer font, so the label returns to its original size after the hover
         ' enlargement to 20.
-        OBC.Font = New Font(OBC.Font.FontFamily, 16)
+        OBC.Font = HoverFont(OBC.Font.FontFamily, 16)
 
     End Sub
 
