@@ -160,9 +160,9 @@ Public Class pDataMemories
             grd.Sheets(0).RowHeader.Rows(I).Label = "D" & trueLabel & trueStart
             trueStart = trueStart + 10
         Next
-        ' Requests 100 words from the address as typed. DataReceived lays them out ten per row
+        ' Requests 100 words from the rounded-down address. DataReceived lays them out ten per row
         ' from the top-left cell.
-        mOmron.ReadAny("D" & txtStartAddress.Text, 100)
+        mOmron.ReadAny("D" & ((Start \ 10) * 10), 100)
     End Sub
 
     Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
@@ -197,6 +197,7 @@ Public Class pDataMemories
         Dim Data As String
         Try
             Data = txtValue.Text
+            Integer.Parse(Data, Globalization.NumberStyles.HexNumber)
         Catch ex As Exception
             doBalloon("Write Value must be a number", 4)
             Exit Sub
@@ -260,6 +261,7 @@ Public Class pDataMemories
 
     Private ds As New DataSet
     Private Sub HRList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles HRList.SelectedIndexChanged
+        If HRList.SelectedIndex < 0 Then Exit Sub
         ' Column 1 is DESCRIPTION. The row index lines up with the list because the list is bound
         ' to this same table.
         lblHRDescription.Text = ds.Tables(0).Rows(HRList.SelectedIndex)(1)
