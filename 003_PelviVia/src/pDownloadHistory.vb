@@ -78,8 +78,14 @@ Public Class pDownloadHistory
     ' The export takes the grid's colors, so switch to white and black for it, then restore the
     ' on-screen black theme.
     SetColorForPrinting(True)
-    Me.grd.SaveExcel(AppPath() & spath, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered)
-    SetColorForPrinting(False)
+    Try
+      Me.grd.SaveExcel(AppPath() & spath, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered)
+    Catch ex As Exception
+      doBalloon(ex.Message, 3)
+      Return
+    Finally
+      SetColorForPrinting(False)
+    End Try
     FromWhere = "DownLoadHistory"
     mMain.LoadPage(mMain.States.Settings_Report, Me)
   End Sub
@@ -111,12 +117,12 @@ Public Class pDownloadHistory
   Private Sub MenuButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnClear.MouseEnter, btnPrint.MouseEnter
     Dim btn As LabelControl = CType(sender, LabelControl)
     ' Hover enlarges to 18 pt; leaving restores the designer's 14 pt.
-    btn.Font = New Font(btn.Font.FontFamily, 18, FontStyle.Bold)
+    btn.Font = HoverFont(btn.Font.FontFamily, 18, FontStyle.Bold)
   End Sub
 
   Private Sub MenuButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnClear.MouseLeave, btnPrint.MouseLeave
     Dim btn As LabelControl = CType(sender, LabelControl)
-    btn.Font = New Font(btn.Font.FontFamily, 14, FontStyle.Bold)
+    btn.Font = HoverFont(btn.Font.FontFamily, 14, FontStyle.Bold)
   End Sub
 
 End Class
