@@ -103,7 +103,12 @@ Public Class pLanesMilesHours
 
     Private Sub btnReport_LabelClicked() Handles btnReport.LabelClicked
         ' The file is fully saved before FromWhere is set and the report page loads.
-        DoReport()
+        Try
+            DoReport()
+        Catch ex As Exception
+            doBalloon("Report Failed. " & ex.Message, 3)
+            Exit Sub
+        End Try
         FromWhere = "LanesMilesHours"
         mMain.LoadPage(mMain.States.Settings_Report, Me)
 
@@ -119,8 +124,9 @@ Public Class pLanesMilesHours
         Dim Excel As New Syncfusion.XlsIO.ExcelEngine
         Dim ExcelApplication As Syncfusion.XlsIO.IApplication = Excel.Excel
         ExcelApplication.DefaultVersion = Syncfusion.XlsIO.ExcelVersion.Excel2007
-        Dim Workbook As Syncfusion.XlsIO.IWorkbook
+        Dim Workbook As Syncfusion.XlsIO.IWorkbook = Nothing
         Dim Filename As String = AppPath() & "SettingsTemplate.xlsx"
+        Try
         Workbook = ExcelApplication.Workbooks.Open(Filename)
         Dim SheetView As Syncfusion.XlsIO.IWorksheet = Workbook.Worksheets("Report")
         ' The short date follows the current culture.
@@ -177,11 +183,13 @@ Public Class pLanesMilesHours
             IO.File.Delete(AppPath() & "LanesMilesHours" & ".xlsx")
         End If
         Workbook.SaveAs(AppPath() & "LanesMilesHours" & ".xlsx")
-        Workbook.Close()
+        Finally
+        If Workbook IsNot Nothing Then Workbook.Close()
 
         ' The template itself is never saved, so the engine is told not to throw on dispose.
         Excel.ThrowNotSavedOnDestroy = False
         Excel.Dispose()
+        End Try
 
     End Sub
 
