@@ -70,7 +70,7 @@ Public Class pLibrary
         Try
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/white-papers-articles/")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 
@@ -82,7 +82,7 @@ Public Class pLibrary
         Try
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/the-inside-line/")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 
@@ -94,7 +94,7 @@ Public Class pLibrary
         Try
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/tech-tips-and-tricks/")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 
@@ -108,7 +108,7 @@ Public Class pLibrary
             ' in the anchor.
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/downloads#lanemachinemanuals")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 
@@ -120,7 +120,7 @@ Public Class pLibrary
         Try
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/downloads#sds")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 
@@ -132,7 +132,7 @@ Public Class pLibrary
         Try
             System.Diagnostics.Process.Start("http://www.lanesupplier.example/downloads#productcatalogs")
         Catch ex As Exception
-
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 End Class
