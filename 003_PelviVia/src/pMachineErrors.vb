@@ -107,6 +107,7 @@ Public Class pMachineErrors
     ''' </summary>
     Private Sub DoReport()
         Dim x As ExcelEngine = New ExcelEngine()
+        Try
         Dim app As IApplication = x.Excel
         app.DefaultVersion = ExcelVersion.Excel2007
 
@@ -184,11 +185,13 @@ Public Class pMachineErrors
 
         'Close the workbook
         workbook.Close()
+        Finally
         ' Lets the engine be disposed without throwing over a workbook left unsaved.
         x.ThrowNotSavedOnDestroy = False
 
         'Dispose the engine
         x.Dispose()
+        End Try
 
     End Sub
 
@@ -310,7 +313,7 @@ Public Class pMachineErrors
 
     ''' <summary>
     ''' Starts the read chain. Only the first read is sent here; each later read is sent from
-    ''' ReadDone. The button stays disabled until the chain finishes or ComError re-enables it.
+    ''' ReadDone. The button stays disabled until the chain finishes, a read throws, or ComError re-enables it.
     ''' </summary>
     Private Sub btnRead_Click(sender As Object, e As EventArgs) Handles btnRead.Click
         btnRead.Enabled = False
@@ -323,13 +326,14 @@ Public Class pMachineErrors
             DMValue(i) = grd.Sheets(0).GetText(i, 1)
         Next
 
-        ' If this read throws, no reply follows and nothing restarts the chain. Only ComError
-        ' re-enables the button.
+        ' If this read throws, no reply follows and nothing restarts the chain, so the user is
+        ' told and the button is re-enabled. A failed link has already done both in ComError.
         Try
             mOmron.ReadAny("D" & DMValue(0))
 
         Catch ex As Exception
-
+            If Not btnRead.Enabled Then doBalloon("Read Failed Check Connections", 4)
+            btnRead.Enabled = True
         End Try
     End Sub
 
@@ -353,7 +357,8 @@ Public Class pMachineErrors
         Try
             mOmron.ReadAny("D" & DMValue(DMIndex))
         Catch ex As Exception
-
+            If Not btnRead.Enabled Then doBalloon("Read Failed Check Connections", 4)
+            btnRead.Enabled = True
         End Try
     End Sub
 
