@@ -134,6 +134,7 @@ Public Class pMain
         Try
             Process.Start("http://patternlibrary.example/PatternLibrary.aspx")
         Catch ex As Exception
+            Common.doBalloon("Unable to open the pattern library: " & ex.Message, 3)
         End Try
     End Sub
 
