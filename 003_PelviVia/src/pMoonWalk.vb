@@ -15,6 +15,10 @@ Public Class pMoonWalk
     ''' ChangeLabelColor.
     ''' </summary>
     Dim btn As New ArrayList
+    ''' <summary>
+    ''' Block replies still to come from step clicks; only the last one refreshes the value labels.
+    ''' </summary>
+    Dim mBlockRepliesDue As Integer
 
     '================ HEADER EVENTS ================================
     Private Sub Header_BackRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles Header.BackRequest
@@ -197,6 +201,8 @@ Public Class pMoonWalk
                 ' No bounds are checked: a label showing 7 writes -3.
                 number -= 10
                 mOmron.WriteData("D10100", number.ToString())
+                lblLeftRightPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 ' Reading the whole block after the write refreshes all four labels, not just the
                 ' one changed.
                 mOmron.ReadAny("D10100", 4)
@@ -207,6 +213,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll1Value.Text
                 number -= 10
                 mOmron.WriteData("D10101", number.ToString())
+                lblRightLeftPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -215,6 +223,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll2Value.Text
                 number -= 10
                 mOmron.WriteData("D10102", number.ToString())
+                lblLeftRightPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -223,6 +233,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll2Value.Text
                 number -= 10
                 mOmron.WriteData("D10103", number.ToString())
+                lblRightLeftPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -241,6 +253,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll1Value.Text
                 number -= 1
                 mOmron.WriteData("D10100", number.ToString())
+                lblLeftRightPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -249,6 +263,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll1Value.Text
                 number -= 1
                 mOmron.WriteData("D10101", number.ToString())
+                lblRightLeftPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -257,6 +273,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll2Value.Text
                 number -= 1
                 mOmron.WriteData("D10102", number.ToString())
+                lblLeftRightPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -265,6 +283,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll2Value.Text
                 number -= 1
                 mOmron.WriteData("D10103", number.ToString())
+                lblRightLeftPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -283,6 +303,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll1Value.Text
                 number += 1
                 mOmron.WriteData("D10100", number.ToString())
+                lblLeftRightPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -291,6 +313,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll1Value.Text
                 number += 1
                 mOmron.WriteData("D10101", number.ToString())
+                lblRightLeftPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -299,6 +323,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll2Value.Text
                 number += 1
                 mOmron.WriteData("D10102", number.ToString())
+                lblLeftRightPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -307,6 +333,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll2Value.Text
                 number += 1
                 mOmron.WriteData("D10103", number.ToString())
+                lblRightLeftPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -325,6 +353,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll1Value.Text
                 number += 10
                 mOmron.WriteData("D10100", number.ToString())
+                lblLeftRightPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -333,6 +363,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll1Value.Text
                 number += 10
                 mOmron.WriteData("D10101", number.ToString())
+                lblRightLeftPoll1Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -341,6 +373,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblLeftRightPoll2Value.Text
                 number += 10
                 mOmron.WriteData("D10102", number.ToString())
+                lblLeftRightPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -349,6 +383,8 @@ Public Class pMoonWalk
                 Dim number As Integer = lblRightLeftPoll2Value.Text
                 number += 10
                 mOmron.WriteData("D10103", number.ToString())
+                lblRightLeftPoll2Value.Text = number.ToString()
+                mBlockRepliesDue += 2
                 mOmron.ReadAny("D10100", 4)
             End If
 
@@ -357,11 +393,20 @@ Public Class pMoonWalk
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A failed request sends no reply, so no block replies are awaited any more.
+    ''' </summary>
+    Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
+        mBlockRepliesDue = 0
+    End Sub
+
     Private Sub mOmron_DataReceived(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComEventArgs) Handles mOmron.DataReceived
         ' The cases must match the address strings given to ReadAny exactly, or the reply is
         ' ignored.
         Select Case e.PlcAddress
             Case "D10100"
+                If mBlockRepliesDue > 0 Then mBlockRepliesDue -= 1
+                If mBlockRepliesDue > 0 Then Exit Sub
                 lblLeftRightPoll1Value.Text = CInt(e.Values(0)).ToString()
                 lblRightLeftPoll1Value.Text = CInt(e.Values(1)).ToString()
                 lblLeftRightPoll2Value.Text = CInt(e.Values(2)).ToString()
