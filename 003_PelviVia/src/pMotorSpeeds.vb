@@ -47,6 +47,7 @@ Public Class pMotorSpeeds
         Catch ex As Exception
 
         End Try
+        SubAllMotorSpeeds = 0
 
         ' This is outside the Try block, so Back always goes to the Tools page even if shutting
         ' down the link fails.
@@ -144,7 +145,9 @@ Public Class pMotorSpeeds
             ' forward and reverse for each speed: D01880 is forward 10, D01881 is reverse 10,
             ' D01882 is forward 14, and so on up to D01891 for reverse 30. The handle is kept so
             ' Back can unsubscribe it.
-            SubAllMotorSpeeds = mOmron.Subscribe("D01880", 12, 250, AddressOf MultipleSubscribeDataReceived)
+            If SubAllMotorSpeeds = 0 Then
+                SubAllMotorSpeeds = mOmron.Subscribe("D01880", 12, 250, AddressOf MultipleSubscribeDataReceived)
+            End If
         Catch ex As Exception
 
         End Try
