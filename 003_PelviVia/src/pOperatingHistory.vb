@@ -218,7 +218,8 @@ Public Class pOperatingHistory
         xls.DefaultVersion = ExcelVersion.Excel2007
 
 
-        Dim wb As IWorkbook
+        Dim wb As IWorkbook = Nothing
+        Try
         Dim xlFile As String = AppPath() & "SettingsTemplate.xlsx"
         wb = xls.Workbooks.Open(xlFile)
 
@@ -264,11 +265,13 @@ Public Class pOperatingHistory
         End If
 
         wb.SaveAs(AppPath() & "OperatingHistory.xlsx")
-        wb.Close()
+        Finally
+        If wb IsNot Nothing Then wb.Close()
 
         ' Stops Dispose from raising an error about unsaved workbooks.
         xe.ThrowNotSavedOnDestroy = False
         xe.Dispose()
+        End Try
 
     End Sub
 #End Region
