@@ -387,19 +387,25 @@ Partial Public Class pPatternDesign
 
         Thread.Sleep(100)
 
-        Hardcopy.CreateBitmap(tbOverhead).Save(AppPath() & "lane.jpg")
+        Using bmp = Hardcopy.CreateBitmap(tbOverhead)
+            bmp.Save(AppPath() & "lane.jpg")
+        End Using
 
         Application.DoEvents()
 
         Thread.Sleep(100)
 
-        Hardcopy.CreateBitmap(fpForward).Save(AppPath() & "fpForward.jpg")
+        Using bmp = Hardcopy.CreateBitmap(fpForward)
+            bmp.Save(AppPath() & "fpForward.jpg")
+        End Using
 
         Application.DoEvents()
 
         Thread.Sleep(100)
 
-        Hardcopy.CreateBitmap(FpReverse).Save(AppPath() & "fpReverse.jpg")
+        Using bmp = Hardcopy.CreateBitmap(FpReverse)
+            bmp.Save(AppPath() & "fpReverse.jpg")
+        End Using
 
         UndoGridStyleForReport(fpForward)
 
@@ -412,7 +418,9 @@ Partial Public Class pPatternDesign
 
         Application.DoEvents()
 
-        Hardcopy.CreateBitmap(Chart).Save(AppPath() & "comp.jpg")
+        Using bmp = Hardcopy.CreateBitmap(Chart)
+            bmp.Save(AppPath() & "comp.jpg")
+        End Using
 
         Thread.Sleep(100)
 
@@ -422,7 +430,9 @@ Partial Public Class pPatternDesign
 
         Application.DoEvents()
 
-        Hardcopy.CreateBitmap(grdTrackZone).Save(AppPath() & "Track.jpg")
+        Using bmp = Hardcopy.CreateBitmap(grdTrackZone)
+            bmp.Save(AppPath() & "Track.jpg")
+        End Using
 
         Thread.Sleep(100)
 
@@ -557,6 +567,9 @@ Partial Public Class pPatternDesign
         ' written the workbook.
         img.Dispose()
 
+        workbook.Close()
+        xlEngine.Dispose()
+
         Dim pdfConverter As Syncfusion.ExcelToPdfConverter.ExcelToPdfConverter
         pdfConverter = New Syncfusion.ExcelToPdfConverter.ExcelToPdfConverter(AppPath() & "MyReport.xlsx")
 
@@ -581,10 +594,14 @@ Partial Public Class pPatternDesign
 
         Catch ex As Exception
             Common.doBalloon("A report with this name is Open, Please close report and try again", 5)
+            pdfDocument.Close(True)
+            pdfConverter.Dispose()
             Exit Sub
         End Try
 
         pdfDocument.Save(AppPath() & "Reports\MyReport.pdf")
+        pdfDocument.Close(True)
+        pdfConverter.Dispose()
 
         ' The finished PDF opens in the application associated with .pdf files, when there is one.
         Try

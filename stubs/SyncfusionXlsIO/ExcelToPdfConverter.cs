@@ -20,7 +20,7 @@ namespace Syncfusion.ExcelToPdfConverter
         public bool ExportQualityImage { get; set; }
     }
 
-    public class ExcelToPdfConverter
+    public class ExcelToPdfConverter : IDisposable
     {
         readonly string path;
 
@@ -37,6 +37,9 @@ namespace Syncfusion.ExcelToPdfConverter
                 SheetStandIn.PdfSheetWriter.Write(wb.Worksheet(1), doc.Inner, false, null);
             return doc;
         }
+
+        /// <summary>Convert reads the workbook and closes it again, so nothing is held here.</summary>
+        public void Dispose() { }
     }
 }
 
@@ -47,5 +50,7 @@ namespace Syncfusion.Pdf
         internal readonly PdfSharp.Pdf.PdfDocument Inner = new PdfSharp.Pdf.PdfDocument();
 
         public void Save(string path) => Inner.Save(path);
+
+        public void Close(bool completely) => Inner.Dispose();
     }
 }
