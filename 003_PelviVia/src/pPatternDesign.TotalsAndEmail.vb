@@ -164,6 +164,7 @@ Partial Public Class pPatternDesign
         ' DialogResult is not checked. Whatever BufferSpeedSelected holds when the dialog closes
         ' becomes the button text.
         btnFBufferSpeed.Text = bufferspeedform.BufferSpeedSelected.ToString
+        bufferspeedform.Dispose()
 
     End Sub
 
@@ -173,6 +174,7 @@ Partial Public Class pPatternDesign
         bufferspeedform.ShowDialog()
 
         btnRBufferSpeed.Text = bufferspeedform.BufferSpeedSelected.ToString
+        bufferspeedform.Dispose()
     End Sub
 
     Private Sub btnFTank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFTank.Click
@@ -230,6 +232,7 @@ Partial Public Class pPatternDesign
 
             Dim SendEmailF As New SendEmail(mPattern.Path)
             SendEmailF.ShowDialog()
+            SendEmailF.Dispose()
         End If
 
     End Sub
