@@ -17,8 +17,9 @@ Partial Public Class pPatternDesign
    ''' ShowDialog is modal, so this call blocks until the wait form is closed.
    ''' </summary>
    Private Sub DoWait()
-      Dim wi As WaitForm1 = New WaitForm1()
-      wi.ShowDialog()
+      Using wi As WaitForm1 = New WaitForm1()
+         wi.ShowDialog()
+      End Using
    End Sub
    Sub New(ByVal Path As String)
       MyBase.New()
