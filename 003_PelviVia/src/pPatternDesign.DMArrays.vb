@@ -10,7 +10,7 @@ Partial Public Class pPatternDesign
         ' above 15, no early return is taken, so all 15 segments are read and 0 is returned. Any
         ' exception is swallowed, which leaves the table partly written and returns 0.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FStartStop, 0, 29)
+        Array.Clear(CommonData.FStartStop, 0, 30)
         Try
             'forward only starting with Start and stop
             '-------------------------------------------   
@@ -158,7 +158,7 @@ Partial Public Class pPatternDesign
         ' Same pair layout, 40 minus Stop rule and padding with 2 as the forward table, built from
         ' Reverses into RStartStop.
         Dim x As Integer = 0
-        Array.Clear(CommonData.RStartStop, 0, 29)
+        Array.Clear(CommonData.RStartStop, 0, 30)
         Try
             CommonData.RStartStop(0) = mPattern.Reverses(0).Start
             CommonData.RStartStop(1) = 40 - (mPattern.Reverses(0).Stop)
@@ -303,7 +303,7 @@ Partial Public Class pPatternDesign
         ' ScreensUsed exactly, so a negative value keeps going until an exception stops it. The
         ' catch swallows every exception, which leaves the table partly written and returns 0.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FLoads, 0, 14)
+        Array.Clear(CommonData.FLoads, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FLoads(x) = mPattern.Forwards(x).Loads
@@ -321,7 +321,7 @@ Partial Public Class pPatternDesign
     Private Function ReverseLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Same rules as the forward loads, built from Reverses into RLoads.
         Dim x As Integer = 0
-        Array.Clear(CommonData.RLoads, 0, 14)
+        Array.Clear(CommonData.RLoads, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RLoads(x) = mPattern.Reverses(x).Loads
@@ -339,7 +339,7 @@ Partial Public Class pPatternDesign
     Private Function ForwardMicsPerLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Same fill, padding and return rules as the load tables, using MicsPerLoad.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FMicsPerLoad, 0, 14)
+        Array.Clear(CommonData.FMicsPerLoad, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FMicsPerLoad(x) = mPattern.Forwards(x).MicsPerLoad
@@ -356,7 +356,7 @@ Partial Public Class pPatternDesign
     Private Function ReverseMicsPerLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Reverse counterpart of the forward amount-per-load table.
         Dim x As Integer = 0
-        Array.Clear(CommonData.RMicsPerLoad, 0, 14)
+        Array.Clear(CommonData.RMicsPerLoad, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RMicsPerLoad(x) = mPattern.Reverses(x).MicsPerLoad
@@ -375,7 +375,7 @@ Partial Public Class pPatternDesign
         ' Same fill, padding and return rules as the load tables, using BufferSpeed. Zeros left
         ' here become 3 once AddBufferSpeedArrays runs.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FBufferSpeed, 0, 14)
+        Array.Clear(CommonData.FBufferSpeed, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FBufferSpeed(x) = mPattern.Forwards(x).BufferSpeed
@@ -391,7 +391,7 @@ Partial Public Class pPatternDesign
     End Function
     Private Function ReverseBufferSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RBufferSpeed, 0, 14)
+        Array.Clear(CommonData.RBufferSpeed, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RBufferSpeed(x) = mPattern.Reverses(x).BufferSpeed
@@ -409,7 +409,7 @@ Partial Public Class pPatternDesign
     Private Function ForwardTankDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Same fill, padding and return rules as the load tables, using Tank.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FTank, 0, 14)
+        Array.Clear(CommonData.FTank, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FTank(x) = mPattern.Forwards(x).Tank
@@ -425,7 +425,7 @@ Partial Public Class pPatternDesign
     End Function
     Private Function ReverseTankDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RTank, 0, 14)
+        Array.Clear(CommonData.RTank, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RTank(x) = mPattern.Reverses(x).Tank
@@ -443,7 +443,7 @@ Partial Public Class pPatternDesign
     Private Function ForwardSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Same fill and return rules as the load tables, except that the padding uses 10.
         Dim x As Integer = 0
-        Array.Clear(CommonData.FSpeeds, 0, 14)
+        Array.Clear(CommonData.FSpeeds, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FSpeeds(x) = mPattern.Forwards(x).Speed
@@ -462,7 +462,7 @@ Partial Public Class pPatternDesign
     Private Function ReverseSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         ' Reverse counterpart of the forward speed table, also padded with 10.
         Dim x As Integer = 0
-        Array.Clear(CommonData.RSpeeds, 0, 14)
+        Array.Clear(CommonData.RSpeeds, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RSpeeds(x) = mPattern.Reverses(x).Speed
@@ -479,7 +479,7 @@ Partial Public Class pPatternDesign
 
     Private Function ForwardEndFootageDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FEndFootage, 0, 14)
+        Array.Clear(CommonData.FEndFootage, 0, 15)
         Try
             While x <> ScreensUsed
                 ' Footage is scaled by 10 before it goes into the table. Example: an end footage
@@ -499,7 +499,7 @@ Partial Public Class pPatternDesign
     End Function
     Private Function ReverseEndFootageDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.REndFootage, 0, 14)
+        Array.Clear(CommonData.REndFootage, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.REndFootage(x) = mPattern.Reverses(x).EndFootage * 10
@@ -615,10 +615,10 @@ Partial Public Class pPatternDesign
         ' Volumes are sent as hundredths without a decimal point. Example: label text "12.5"
         ' formats to "12.50" and is stored as "1250". Text that is not numeric makes FormatNumber
         ' throw, and nothing here catches it.
-        Dim strTankAVoume As String = FormatNumber(lblTankAVol.Text, 2)
-        Dim strTankBVoume As String = FormatNumber(lblTankBVol.Text, 2)
-        CommonData.TankA_Volume = strTankAVoume.Replace(".", "")
-        CommonData.TankB_Volume = strTankBVoume.Replace(".", "")
+        Dim strTankAVoume As String = FormatNumber(lblTankAVol.Text, 2, , , TriState.False)
+        Dim strTankBVoume As String = FormatNumber(lblTankBVol.Text, 2, , , TriState.False)
+        CommonData.TankA_Volume = strTankAVoume.Replace(System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, "")
+        CommonData.TankB_Volume = strTankBVoume.Replace(System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, "")
     End Sub
 
 End Class
