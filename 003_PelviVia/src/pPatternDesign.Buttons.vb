@@ -581,6 +581,8 @@ Partial Public Class pPatternDesign
             mSender.OmronWritePattern(slot, mPattern)
         Catch ex As Exception
             Common.doBalloon("No Connection, Check Settings", 5)
+            Invoke(New MethodInvoker(Sub() Header.Title = "PATTERN DESIGN"))
+            Invoke(New MethodInvoker(Sub() Header.HeaderForeColor = Color.White))
         End Try
 
     End Sub
