@@ -552,7 +552,7 @@ Partial Public Class pPatternDesign
                     Exit Sub
                 End If
 
-                If tempADBD > tempEndFoot Then grdSettings.ActiveSheet.SetText(2, 1, tempEndFoot.ToString)
+                If tempADBD > tempEndFoot Then grdSettings.ActiveSheet.SetText(2, 1, tempEndFoot.ToString) : tempADBD = tempEndFoot
 
                 If tempADBD = -1 Then Exit Sub
 
@@ -611,7 +611,7 @@ Partial Public Class pPatternDesign
             Select Case rowIndex
                 'NOTE: Change Value links here to the New value listings.
                 Case 3, 5, 6, 7, 8, 9, 10
-                    grdSettings.ActiveSheet.Cells(10, 1).ForeColor = System.Drawing.Color.DimGray
+                    grdSettings.ActiveSheet.Cells(rowIndex, 1).ForeColor = System.Drawing.Color.DimGray
             End Select
         Next
     End Sub
