@@ -388,9 +388,10 @@ Partial Public Class pPatternDesign
 
     'Fix 1 Save Pattern After Changing Name
     Private Function SetPatternName() As String
-        Dim p As New InputBox("Enter Name For Pattern")
-        p.ShowDialog()
-        Return p.InputResult
+        Using p As New InputBox("Enter Name For Pattern")
+            p.ShowDialog()
+            Return p.InputResult
+        End Using
     End Function
 
 
