@@ -15,6 +15,8 @@ Partial Public Class pPatternDesign
         ' AppPath.
         If My.Settings.InitialDirectory = "" Then
             dlg.InitialDirectory = AppPath() & "Patterns"
+        Else
+            dlg.InitialDirectory = My.Settings.InitialDirectory
         End If
         dlg.Filter = "Pattern Files (*.txt)|*.*|All Files|*.*"
         dlg.DefaultExt = "*.*"
@@ -91,7 +93,7 @@ Partial Public Class pPatternDesign
                 .SetText(10, 3, SetTankSelectionText(mPattern.TankSelection))
                 ' TankSelection 10 marks both tanks. In the non-F graph branch this doubles every
                 ' row's amount.
-                If mPattern.TankSelection = 10 Then IsBothTanks = True
+                IsBothTanks = (mPattern.TankSelection = 10)
                 .SetText(11, 1, mPattern.TankACondioner)
                 .SetText(12, 1, mPattern.TankBCondioner)
             End With
