@@ -144,7 +144,7 @@ Partial Public Class pPatternDesign
                 ' back toward the foul line.
                 For i6 As Single = LastEndFootage To EndFootage Step -1
                     For i9 As Integer = StartCoordinate To EndCoordinate
-                        Units(i9, i6) += CSng(Units(i9, i6) + 339 / Speed)
+                        Units(i9, i6) += CSng(339 / Speed)
                         Lane3D.ChartGroups.Group0.ChartData.SetGrid.SetValue(i9, i6, Units(i9, i6))
                     Next
                 Next
@@ -154,7 +154,7 @@ Partial Public Class pPatternDesign
                 For i6 As Single = LastEndFootage To EndFootage Step -1
 
                     For i9 As Integer = StartCoordinate To EndCoordinate
-                        Units(i9, i6) += CSng(Units(i9, i6) + 339 / Speed)
+                        Units(i9, i6) += CSng(339 / Speed)
                         Lane3D.ChartGroups.Group0.ChartData.SetGrid.SetValue(i9, i6, Units(i9, i6))
                     Next
                 Next
