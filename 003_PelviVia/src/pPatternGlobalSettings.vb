@@ -301,6 +301,7 @@ Public Class pPatternGlobalSettings
     Private Sub ToggleListValuesION()
         Dim row As Integer = grd.Sheets(0).ActiveRowIndex
         If row = -1 Then Exit Sub 'crap if you click outside grid
+        SelectedDM = 0
         Dim Value As Integer = CInt(grd.ActiveSheet.GetText(row, 1))
         HelpTextION(row)
         lblSetting.Text = grd.Sheets(0).GetText(row, 0)
@@ -400,6 +401,7 @@ Public Class pPatternGlobalSettings
     Private Sub ToggleListValuesWalker()
         Dim row As Integer = grd.Sheets(0).ActiveRowIndex
         If row = -1 Then Exit Sub 'crap if you click outside grid
+        SelectedDM = 0
         HelpTextWalker(row)
         lblSetting.Text = grd.Sheets(0).GetText(row, 0)
         Dim Value As Integer = CInt(grd.ActiveSheet.GetText(row, 1))
@@ -733,7 +735,7 @@ Public Class pPatternGlobalSettings
         Return Nothing
     End Function
     Private Sub SendAll30Walker()
-        If grd.ActiveSheet.ActiveRowIndex = -1 Then Exit Sub
+        If grd.ActiveSheet.ActiveRowIndex = -1 OrElse SelectedDM = 0 Then Exit Sub
         Dim RowIndex As Integer = grd.ActiveSheet.ActiveRowIndex
         Dim Value As String = grd.ActiveSheet.GetText(RowIndex, 1)
         Try
@@ -765,10 +767,11 @@ Public Class pPatternGlobalSettings
                     mAllSettingsWalker.WriteValueToAll30(SelectedDM, Value)
             End Select
         Catch ex As Exception
+            doBalloon(ex.Message, 4)
         End Try
     End Sub
     Private Sub SendAll30Flex()
-        If grd.ActiveSheet.ActiveRowIndex = -1 Then Exit Sub
+        If grd.ActiveSheet.ActiveRowIndex = -1 OrElse SelectedDM = 0 Then Exit Sub
         Dim RowIndex As Integer = grd.ActiveSheet.ActiveRowIndex
         Dim Value As String = grd.ActiveSheet.GetText(RowIndex, 1)
         Try
@@ -798,6 +801,7 @@ Public Class pPatternGlobalSettings
                     mAllSettingsFlex.WriteValueToAll30(SelectedDM, Value)
             End Select
         Catch ex As Exception
+            doBalloon(ex.Message, 4)
         End Try
     End Sub
     Private Sub btnRead_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRead.Click
