@@ -59,6 +59,7 @@ Public Class pPatternLibrary
 
     Private Sub PatList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PatList.SelectedIndexChanged
         Dim p As JalmeriaWebService.Pattern = CType(PatList.SelectedItem, JalmeriaWebService.Pattern)
+        If p Is Nothing Then Exit Sub
         lblName.Text = p.Name
         lblForwardDistanceValue.Text = p.ForwardDistance.ToString
         lblReverseDistanceValue.Text = p.ReverseDistance.ToString
@@ -72,6 +73,7 @@ Public Class pPatternLibrary
     End Sub
     Private Sub btnDownloadTxtFile_Click() Handles btnDownloadTxtFile.LabelClicked
         Dim p As JalmeriaWebService.Pattern = CType(PatList.SelectedItem, JalmeriaWebService.Pattern)
+        If p Is Nothing Then Exit Sub
         Dim fileName As String = p.BRADATIXFileName
         Dim pName As String = p.Name
         Dim uri As String = "http://www.lanepatterns.example/v3/desen/" & fileName
@@ -95,6 +97,7 @@ Public Class pPatternLibrary
     End Sub
     Private Sub btnDownloadPDF_Click() Handles btnDownloadPDF.LabelClicked
         Dim p As JalmeriaWebService.Pattern = CType(PatList.SelectedItem, JalmeriaWebService.Pattern)
+        If p Is Nothing Then Exit Sub
         Dim fileName As String = p.PDFFileName
         Dim pName As String = p.Name
         Dim uri As String = "http://www.lanepatterns.example/v3/desen/" & fileName
