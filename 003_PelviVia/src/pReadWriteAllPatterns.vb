@@ -103,8 +103,8 @@ Public Class pReadWriteAllPatterns
     ''' </summary>
     Dim Thoughtware As Integer = 16100
     ''' <summary>
-    ''' Set only by the version reply and never cleared before a new check. A check that gets no
-    ''' reply in time therefore returns the previous result, which starts as False.
+    ''' Cleared before each check and set by the version reply. A check that gets no reply in
+    ''' time therefore returns False.
     ''' </summary>
     Dim PLC_MatchesBradatix As Boolean
 
@@ -188,14 +188,19 @@ Public Class pReadWriteAllPatterns
 
     ''' <summary>
     ''' The reply is handled in mOmron_DataReceived, which sets PLC_MatchesBradatix. This method only
-    ''' sleeps 350 ms and then reads the flag, so the result depends on the reply arriving within
-    ''' that time.
+    ''' processes messages for 350 ms and then reads the flag, so the result depends on the reply
+    ''' arriving within that time.
     ''' </summary>
     Private Function PLC_Matches_Bradatix() As Boolean
+        PLC_MatchesBradatix = False
         ReadThoughtware()
 
-        'thread sleep in order to wait for return before grabbing the bool value from return
-        Threading.Thread.Sleep(350)
+        'process messages in order to receive the return before grabbing the bool value from return
+        Dim sw As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < 350
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
 
         If PLC_MatchesBradatix Then
             Return True
