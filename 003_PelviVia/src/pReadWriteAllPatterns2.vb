@@ -80,8 +80,8 @@ Public Class pReadWriteAllPatterns2
     End Sub
 
     ''' <summary>
-    ''' Writes mDS, which only mSender_GotPatternDataset sets, so the saved file is the last data
-    ''' read from the controller.
+    ''' Writes mDS, which mSender_GotPatternDataset and btnOpen_Click set, so the saved file is the
+    ''' last data read from the controller or opened from a file.
     ''' </summary>
     Private Sub SaveFile()
         Dim SaveFile1 As New SaveFileDialog()
@@ -200,6 +200,7 @@ Public Class pReadWriteAllPatterns2
             ds = Nothing
             ds = New DataSet
             ds.ReadXml(openFileDialog1.FileName)
+            mDS = ds
             grd.Sheets(0).DataSource = ds.Tables("Data")
             SetColWidth()
             btnWrite.Enabled = True
