@@ -60,8 +60,9 @@ Public Class pSettings
 
     Private Sub btnClock_LabelClicked() Handles btnClock.LabelClicked
         Try
-            Dim form = New ClockTC
-            form.ShowDialog()
+            Using form = New ClockTC
+                form.ShowDialog()
+            End Using
 
         Catch ex As Exception
             ' Shows the inner exception when there is one, otherwise the caught exception, with
