@@ -127,6 +127,10 @@ Public Class pSettings_Report
             link.Print(DefaultPrinterName())
         Catch ex As Exception
             doBalloon(ex.Message, 3)
+        Finally
+            link.Dispose()
+            Printer.Dispose()
+            printControl1.Dispose()
         End Try
     End Sub
 
@@ -147,11 +151,11 @@ Public Class pSettings_Report
 
     Private Sub PlusMinusButtons_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.MouseEnter, btnPDF.MouseEnter
         Dim LC As DevExpress.XtraEditors.LabelControl = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
-        LC.Font = New Font(LC.Font.FontFamily, 24)
+        LC.Font = HoverFont(LC.Font.FontFamily, 24)
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.MouseLeave, btnPDF.MouseLeave
         Dim LC As DevExpress.XtraEditors.LabelControl = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
         ' This sets 20pt, not the designer's 20.25pt.
-        LC.Font = New Font(LC.Font.FontFamily, 20)
+        LC.Font = HoverFont(LC.Font.FontFamily, 20)
     End Sub
 End Class

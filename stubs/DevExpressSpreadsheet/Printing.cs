@@ -27,12 +27,12 @@ namespace DevExpress.XtraPrinting
         }
     }
 
-    public class PrintingSystem
+    public class PrintingSystem : System.ComponentModel.Component
     {
         public List<PrintableComponentLink> Links { get; } = new List<PrintableComponentLink>();
     }
 
-    public class PrintableComponentLink
+    public class PrintableComponentLink : System.ComponentModel.Component
     {
         /// <summary>The spreadsheet workbook to print.</summary>
         public object Component { get; set; }
