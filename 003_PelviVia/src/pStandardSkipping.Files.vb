@@ -9,8 +9,8 @@ Partial Public Class pStandardSkipping
 
     Private Sub mnuOpenRightToLeftFile_Click(sender As Object, e As EventArgs) Handles mnuOpenRightToLeftFile.Click
 
-        ' If a read or a grid call fails, the handler ends here without a message. Anything
-        ' already changed before the failure stays changed.
+        ' If a read or a grid call fails, the handler shows the error and disables right-to-left
+        ' send and save. Anything else already changed before the failure stays changed.
         Try
 
             ' This folder is the one SaveRightToLeft writes to, so saved right-to-left patterns
@@ -50,6 +50,10 @@ Partial Public Class pStandardSkipping
             grdRightToLeft.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Top)
 
         Catch ex As Exception
+
+            mnuSendRightToLeft.Enabled = False
+            mnuSaveRightToLeft.Enabled = False
+            doBalloon(ex.Message, 3)
 
         End Try
     End Sub
