@@ -58,10 +58,12 @@ Public Class pTools
     Private Sub btnDataMemories_LabelClicked() Handles btnDataMemories.LabelClicked
         Dim frmdm As New DataMemoryModifier
         frmdm.ShowDialog()
+        frmdm.Dispose()
     End Sub
     Private Sub btnHR_LabelClicked() Handles btnHR.LabelClicked
         Dim frmHR As New HR_Modifier
         frmHR.ShowDialog()
+        frmHR.Dispose()
     End Sub
 
     Private Sub btnProcuctCalculator_LabelClicked() Handles btnProcuctCalculator.LabelClicked
@@ -148,11 +150,13 @@ Public Class pTools
     Private Sub btnChangePIN_LabelClicked() Handles btnChangePIN.LabelClicked
         Dim frmCP As New ChangePin
         frmCP.ShowDialog()
+        frmCP.Dispose()
     End Sub
 
     Private Sub btnClothSettings_LabelClicked() Handles btnClothSettings.LabelClicked
         Dim frmClothSettings As New ClothSettings
         frmClothSettings.ShowDialog()
+        frmClothSettings.Dispose()
     End Sub
 
     Private Sub btnProductCalculatorOnline_LabelClicked() Handles btnProductCalculatorOnline.LabelClicked
