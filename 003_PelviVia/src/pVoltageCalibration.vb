@@ -26,6 +26,7 @@ Partial Public Class pVoltageCalibration
             mOmron.Unsubscribe(SubscriptionIDCRVVoltNumber2)
             mOmron.Dispose()
             mOmron = Nothing
+            SubsStarted = False
         Catch ex As Exception
 
         End Try
@@ -76,6 +77,7 @@ Partial Public Class pVoltageCalibration
     Private SubscriptionIDBatVoltNumber2 As Integer
     Private SubscriptionIDCRVVoltNumber1 As Integer
     Private SubscriptionIDCRVVoltNumber2 As Integer
+    Private SubsStarted As Boolean = False
     Dim BatVolt1 As String = "1"
     Dim BatVolt2 As String = "1"
     Dim CRVVolt1 As String = "1"
@@ -174,19 +176,22 @@ Partial Public Class pVoltageCalibration
         End If
     End Sub
     ''' <summary>
-    ''' This runs on every selection click. The driver is built only on the first call, but
-    ''' Subscribe runs each time, and the six ID fields keep only the latest IDs.
+    ''' This runs on every selection click. The driver is built only on the first call, and the
+    ''' six subscriptions are added only once until the page is left.
     ''' </summary>
     Private Sub StartSubs()
         IntilizeOmronDriver()
 
         Try
-            SubscriptionIDCRVVolts = mOmron.Subscribe("D20143", 1, 250, AddressOf SubscriptionDataReceived)
-            SubscriptionIDBatVolts = mOmron.Subscribe("D20144", 1, 250, AddressOf SubscriptionDataReceived)
-            SubscriptionIDBatVoltNumber1 = mOmron.Subscribe("D22006", 1, 250, AddressOf SubscriptionDataReceived)
-            SubscriptionIDBatVoltNumber2 = mOmron.Subscribe("D22008", 1, 250, AddressOf SubscriptionDataReceived)
-            SubscriptionIDCRVVoltNumber1 = mOmron.Subscribe("D22016", 1, 250, AddressOf SubscriptionDataReceived)
-            SubscriptionIDCRVVoltNumber2 = mOmron.Subscribe("D22018", 1, 250, AddressOf SubscriptionDataReceived)
+            If Not SubsStarted Then
+                SubscriptionIDCRVVolts = mOmron.Subscribe("D20143", 1, 250, AddressOf SubscriptionDataReceived)
+                SubscriptionIDBatVolts = mOmron.Subscribe("D20144", 1, 250, AddressOf SubscriptionDataReceived)
+                SubscriptionIDBatVoltNumber1 = mOmron.Subscribe("D22006", 1, 250, AddressOf SubscriptionDataReceived)
+                SubscriptionIDBatVoltNumber2 = mOmron.Subscribe("D22008", 1, 250, AddressOf SubscriptionDataReceived)
+                SubscriptionIDCRVVoltNumber1 = mOmron.Subscribe("D22016", 1, 250, AddressOf SubscriptionDataReceived)
+                SubscriptionIDCRVVoltNumber2 = mOmron.Subscribe("D22018", 1, 250, AddressOf SubscriptionDataReceived)
+                SubsStarted = True
+            End If
 
             Dim str1 As String() = New String(0) {}
             Dim str2 As String() = New String(0) {}
@@ -427,6 +432,9 @@ Partial Public Class pVoltageCalibration
             End If
 
         Catch ex As Exception
+            Dim logfile As New StreamWriter("BradatixErrorLog.log", True)
+            logfile.WriteLine(Format$(Now, "MM/dd/yyyy hh:mm:ss") & " " & ex.Message)
+            logfile.Close()
 
         End Try
     End Sub
@@ -449,6 +457,9 @@ Partial Public Class pVoltageCalibration
             End If
 
         Catch ex As Exception
+            Dim logfile As New StreamWriter("BradatixErrorLog.log", True)
+            logfile.WriteLine(Format$(Now, "MM/dd/yyyy hh:mm:ss") & " " & ex.Message)
+            logfile.Close()
 
         End Try
     End Sub
