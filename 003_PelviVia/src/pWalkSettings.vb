@@ -191,13 +191,13 @@ Public Class pWalkSettings
             Case "D16020"
                 ReadMaster2Password()
             Case "D16022"
-                ' -1 means the user level was never read and is treated as disconnected. Levels 1
-                ' to 5 must enter a password, and level 6 goes straight in.
+                ' -1 means the user level was never read and is treated as disconnected. Level 6
+                ' goes straight in, and every other level must enter a password.
                 Select Case mUser
                     Case -1
                         doBalloon("Disconnected Check Connections", 3)
                         Exit Sub
-                    Case 1, 2, 3, 4, 5
+                    Case 1, 2, 3, 4, 5, Is < 1, Is > 6
                         Dim PWresult As String = DoPassword("Enter Master Password")
                         ' An empty entry ends the attempt without an "Invalid Password" balloon.
                         If PWresult = "" Then Exit Sub
