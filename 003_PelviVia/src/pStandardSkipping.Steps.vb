@@ -168,6 +168,10 @@ Partial Public Class pStandardSkipping
             grdLeftToRight.ShowRow(0, 0, FarPoint.Win.Spread.VerticalPosition.Top)
         Catch ex As Exception
 
+            mnuSendLeftToRight.Enabled = False
+            mnuSaveLeftToRight.Enabled = False
+            doBalloon(ex.Message, 3)
+
         End Try
     End Sub
 
