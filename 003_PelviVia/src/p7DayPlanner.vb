@@ -1043,7 +1043,7 @@ Public Class p7DayPlanner
             End If
 
         Catch ex As Exception
-
+            lblConnectionStatus.Text = "Disconnected Mode"
         End Try
     End Sub
 

@@ -1017,7 +1017,7 @@ Public Class p7DayPlanner2
 
             End If
         Catch ex As Exception
-
+            lblConnectionStatus.Text = "Disconnected Mode"
         End Try
         
     End Sub
