@@ -201,6 +201,10 @@ Public Class pChangePasswords
     ''' and the click handlers. Remove(0, 1) drops the first character of the returned text, and it
     ''' throws if that text is empty.
     ''' </summary>
+    Private Sub mOmron_ComError(sender As Object, e As PlcComErrorEventArgs) Handles mOmron.ComError
+        doBalloon("Check Connections.", 3)
+    End Sub
+
     Private Sub mOmron_DataReceived(sender As Object, e As PlcComEventArgs) Handles mOmron.DataReceived
 
         Select Case e.PlcAddress

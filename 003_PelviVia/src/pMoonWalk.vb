@@ -102,8 +102,8 @@ Public Class pMoonWalk
         HelpText()
         IntilizeOmronDriver()
         Try
-            ' Results fill the labels through DataReceived; if the port fails, the error is
-            ' swallowed and the value labels stay blank.
+            ' Results fill the labels through DataReceived; if the port fails, ComError says so and
+            ' the value labels stay blank.
             mOmron.ReadAny("D10100", 4)
             mOmron.ReadAny("H4.08", 1)
         Catch ex As Exception
@@ -398,6 +398,7 @@ Public Class pMoonWalk
     ''' </summary>
     Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
         mBlockRepliesDue = 0
+        doBalloon("Check Connections.", 3)
     End Sub
 
     Private Sub mOmron_DataReceived(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComEventArgs) Handles mOmron.DataReceived
