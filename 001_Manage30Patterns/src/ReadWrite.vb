@@ -456,7 +456,7 @@ Public Class ReadWrite
         ' 3. After the last used screen every remaining word is 2, which reads back as Start 2 and
         ' Stop 38. With more than 15 screens, x never equals ScreensUsed, so all 15 pairs are
         ' filled and 0 is returned. The return value is only the last word.
-        Array.Clear(CommonData.FStartStop, 0, 29)
+        Array.Clear(CommonData.FStartStop, 0, 30)
 
 
         Try
@@ -606,7 +606,7 @@ Public Class ReadWrite
     Private Function ReverseStartStopDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
 
-        Array.Clear(CommonData.RStartStop, 0, 29)
+        Array.Clear(CommonData.RStartStop, 0, 30)
 
         Try
             CommonData.RStartStop(0) = mPattern.Reverses(0).Start
@@ -769,7 +769,7 @@ Public Class ReadWrite
     ''' </summary>
     Private Function ForwardLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FLoads, 0, 14)
+        Array.Clear(CommonData.FLoads, 0, 15)
 
 
         Try
@@ -791,7 +791,7 @@ Public Class ReadWrite
     End Function
     Private Function ReverseLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RLoads, 0, 14)
+        Array.Clear(CommonData.RLoads, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RLoads(x) = mPattern.Reverses(x).Loads
@@ -811,7 +811,7 @@ Public Class ReadWrite
     End Function
     Private Function ForwardMicsPerLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FMicsPerLoad, 0, 14)
+        Array.Clear(CommonData.FMicsPerLoad, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FMicsPerLoad(x) = mPattern.Forwards(x).MicsPerLoad
@@ -831,7 +831,7 @@ Public Class ReadWrite
     End Function
     Private Function ReverseMicsPerLoadDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RMicsPerLoad, 0, 14)
+        Array.Clear(CommonData.RMicsPerLoad, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RMicsPerLoad(x) = mPattern.Reverses(x).MicsPerLoad
@@ -851,7 +851,7 @@ Public Class ReadWrite
     End Function
     Private Function ForwardBufferSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FBufferSpeed, 0, 14)
+        Array.Clear(CommonData.FBufferSpeed, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FBufferSpeed(x) = mPattern.Forwards(x).BufferSpeed
@@ -871,7 +871,7 @@ Public Class ReadWrite
     End Function
     Private Function ReverseBufferSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RBufferSpeed, 0, 14)
+        Array.Clear(CommonData.RBufferSpeed, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RBufferSpeed(x) = mPattern.Reverses(x).BufferSpeed
@@ -891,7 +891,7 @@ Public Class ReadWrite
     End Function
     Private Function ForwardTankDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FTank, 0, 14)
+        Array.Clear(CommonData.FTank, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FTank(x) = mPattern.Forwards(x).Tank
@@ -911,7 +911,7 @@ Public Class ReadWrite
     End Function
     Private Function ReverseTankDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RTank, 0, 14)
+        Array.Clear(CommonData.RTank, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RTank(x) = mPattern.Reverses(x).Tank
@@ -934,7 +934,7 @@ Public Class ReadWrite
     ''' </summary>
     Private Function ForwardSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.FSpeeds, 0, 14)
+        Array.Clear(CommonData.FSpeeds, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FSpeeds(x) = mPattern.Forwards(x).Speed
@@ -954,7 +954,7 @@ Public Class ReadWrite
     End Function
     Private Function ReverseSpeedDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
-        Array.Clear(CommonData.RSpeeds, 0, 14)
+        Array.Clear(CommonData.RSpeeds, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.RSpeeds(x) = mPattern.Reverses(x).Speed
@@ -979,7 +979,7 @@ Public Class ReadWrite
     Private Function ForwardEndFootageDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
 
-        Array.Clear(CommonData.FEndFootage, 0, 14)
+        Array.Clear(CommonData.FEndFootage, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.FEndFootage(x) = CInt(mPattern.Forwards(x).EndFootage * 10)
@@ -1004,7 +1004,7 @@ Public Class ReadWrite
     Private Function ReverseEndFootageDMValueArray(ByVal ScreensUsed As Integer) As Integer
         Dim x As Integer = 0
 
-        Array.Clear(CommonData.REndFootage, 0, 14)
+        Array.Clear(CommonData.REndFootage, 0, 15)
         Try
             While x <> ScreensUsed
                 CommonData.REndFootage(x) = CInt(mPattern.Reverses(x).EndFootage * 10)
