@@ -200,7 +200,12 @@ Public Class pMachineErrors
     ''' tells that page which screen it came from.
     ''' </summary>
     Private Sub btnReport_Click(sender As Object, e As EventArgs) Handles btnReport.Click
-        DoReport()
+        Try
+            DoReport()
+        Catch ex As Exception
+            doBalloon("Report Failed. " & ex.Message, 3)
+            Exit Sub
+        End Try
         FromWhere = "MachineErrors"
         mMain.LoadPage(mMain.States.Settings_Report, Me)
     End Sub
