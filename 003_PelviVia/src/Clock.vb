@@ -235,10 +235,10 @@ Public Class Clock
 
             mDayOfWeek = CInt(e.Values(3))
 
-            ' The integers are joined without padding, so minute 5 and second 7 show as "57".
-            txtMinSec.Text = mMinute & mSecond
-            txtDayHour.Text = mDay & mHour
-            txtYearMonth.Text = mYear & mMonth
+            ' Each integer is padded to two digits, so minute 5 and second 7 show as "0507".
+            txtMinSec.Text = mMinute.ToString("00") & mSecond.ToString("00")
+            txtDayHour.Text = mDay.ToString("00") & mHour.ToString("00")
+            txtYearMonth.Text = mYear.ToString("00") & mMonth.ToString("00")
             txtDayOfWeek.Text = mDayOfWeek.ToString
 
         End If
