@@ -240,6 +240,7 @@ Namespace Jalmeria
             If loads = 0 Then
                 If EndFootage <= Item(index).StartFootage Then Return "End footage must be greater than start footage"
             End If
+            If EndFootage > mPattern.Travel Then Return "You Entered a value that caused the oil pattern distance to be exceeded"
 
             Item(index).Start = startBoard
             Item(index).Stop = stopBoard
