@@ -95,11 +95,11 @@ Public Module Common
     End Function
     ''' <summary>
     ''' This truncates toward zero by keeping only the text before the first ".". For example,
-    ''' 10.504 becomes 10 and -3.7 becomes -3. It depends on "." being the decimal separator of the
-    ''' current culture, which IsComma sets.
+    ''' 10.504 becomes 10 and -3.7 becomes -3. The number is formatted with the invariant culture,
+    ''' so "." is always the decimal separator.
     ''' </summary>
     Public Function ReturnWholeNumberFromDecimal(ByVal number As Decimal) As Integer
-        Dim tmpStrA As String = number.ToString()
+        Dim tmpStrA As String = number.ToString(Globalization.CultureInfo.InvariantCulture)
         Dim tmpStrB As String = tmpStrA.ToString().Split("."c)(0)
         ReturnWholeNumberFromDecimal = System.Convert.ToInt32(CDec(tmpStrB))
     End Function
