@@ -502,17 +502,17 @@ Public Class PatternGlobalSettingsReadWriteWalker
                     Case 10
                         sel = "7:1"
                     Case 20
-                        sel = "10:1"
+                        sel = "8:1"
                     Case 80
-                        sel = "20:1"
+                        sel = "19:1"
                     Case 100
-                        sel = "25:1"
+                        sel = "24:1"
                     Case 200
                         sel = "33:1"
                     Case 400
-                        sel = "50:1"
+                        sel = "36.5:1"
                     Case 800
-                        sel = "100:1"
+                        sel = "40:1"
                 End Select
                 doBalloon(sel & " Written To All 30 Patterns", 4)
             Else
