@@ -1750,8 +1750,8 @@ Public Class ReadWrite
     End Sub
     ''' <summary>
     ''' Snaps a stored pump setting to a multiple of 5. 31 and 32 go down to 30, 33 and 34 go up to
-    ''' 35, 47 becomes 45 and 48 becomes 50. Values ending in 0 or 5 are unchanged. Anything at or
-    ''' below 30, including 30 itself, returns 40, and 55 or above returns 55.
+    ''' 35, 47 becomes 45 and 48 becomes 50. Values ending in 0 or 5 are unchanged. Anything below
+    ''' 30 returns 40, and 55 or above returns 55.
     ''' </summary>
     Private Function CorrectPumnpSetting(ByVal Pumpsetting As Integer) As Integer
         Dim myArray As Integer() = New Integer(5) {}
@@ -1760,7 +1760,7 @@ Public Class ReadWrite
             myArray(Counter) = i
             Counter += 1
         Next
-        If Pumpsetting <= 30 Then Return 40
+        If Pumpsetting < 30 Then Return 40
         If Pumpsetting >= 55 Then Return 55
 
         Select Case CInt(Pumpsetting.ToString.Substring(Pumpsetting.ToString.Length - 1))
