@@ -962,14 +962,14 @@ Public Class PatternMicsPerLoad
                 ' read.
                 If pValsFile.ForwardSpeed(cnt) <> "" Then
                     Dim start As Integer
-                    ' When the start board is blank, the line defaults to boards 2 through 38.
+                    ' A blank start board reads as 2 and a blank stop board as 38.
                     If pValsFile.ForwardStartBoard(cnt) = "" Then
                         start = 2
                     Else
                         start = CInt(pValsFile.ForwardStartBoard(cnt))
                     End If
                     Dim stop_ As Integer
-                    If pValsFile.ForwardStartBoard(cnt) = "" Then
+                    If pValsFile.ForwardStopBoard(cnt) = "" Then
                         stop_ = 38
                     Else
                         stop_ = CInt(pValsFile.ForwardStopBoard(cnt))
@@ -1026,7 +1026,7 @@ Public Class PatternMicsPerLoad
                         start = CInt(pValsFile.ReverseStartBoard(cnt))
                     End If
                     Dim stop_ As Integer
-                    If pValsFile.ReverseStartBoard(cnt) = "" Then
+                    If pValsFile.ReverseStopBoard(cnt) = "" Then
                         stop_ = 38
                     Else
                         stop_ = CInt(pValsFile.ReverseStopBoard(cnt))
