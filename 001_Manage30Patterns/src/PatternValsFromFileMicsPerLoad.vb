@@ -520,8 +520,11 @@ Public Class PatternValsFromFileMicsPerLoad
             DropDuster = patternArray(243)
         End If
 
-        ' Index 244 is taken without a default, so it must hold a number. The same holds for
-        ' indices 253, 254 and 316.
+        ' A blank index 244 reads as 0. Indices 253, 254 and 316 are taken without a default, so
+        ' they must hold a number.
+        If patternArray(244) = "" Then
+            patternArray(244) = 0
+        End If
         Open1 = patternArray(244)
         If patternArray(245) = "" Then
             patternArray(245) = 50
