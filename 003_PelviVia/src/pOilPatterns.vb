@@ -46,12 +46,11 @@ Public Class pOilPatterns
         If Not Common.GotInternet() Then
             Common.doBalloon("Requires an Internet connection", 3)
         Else
-            ' If the browser cannot be started, the error is swallowed; the tile then does nothing
-            ' and shows no message.
+            ' If the browser cannot be started, the tile says so.
             Try
                 System.Diagnostics.Process.Start("http://patternlibrary.example/PatternLibrary.aspx")
             Catch ex As Exception
-                Exit Sub
+                Common.doBalloon("Unable to open the pattern library: " & ex.Message, 3)
             End Try
         End If
     End Sub

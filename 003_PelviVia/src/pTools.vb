@@ -163,6 +163,7 @@ Public Class pTools
         Try
             System.Diagnostics.Process.Start("http://www.vendor.example/productcalculator")
         Catch ex As Exception
+            doBalloon("Unable to open the web browser", 3)
         End Try
     End Sub
 End Class
