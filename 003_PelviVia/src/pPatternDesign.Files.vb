@@ -641,11 +641,7 @@ Partial Public Class pPatternDesign
                 .SetText(9, 1, mPattern.CleanerRatioBackEndDistance.ToString)
                 .SetText(10, 1, mPattern.TankSelection.ToString)
                 .SetText(10, 3, SetTankSelectionText(mPattern.TankSelection))
-                ' This only ever sets the flag; a pattern with another tank selection leaves it as
-                ' it was.
-                If mPattern.TankSelection = 10 Then
-                    IsBothTanks = True
-                End If
+                IsBothTanks = (mPattern.TankSelection = 10)
                 .SetText(11, 1, mPattern.TankACondioner)
                 .SetText(12, 1, mPattern.TankBCondioner)
             End With

@@ -350,7 +350,7 @@ Partial Public Class pPatternDesign
             .SetText(10, 1, mPattern.TankSelection.ToString)
             .SetText(10, 3, SetTankSelectionText(mPattern.TankSelection))
 
-            If mPattern.TankSelection = 10 Then IsBothTanks = True
+            IsBothTanks = (mPattern.TankSelection = 10)
 
             ' The conditioner names always come from the application settings, replacing whatever
             ' the pattern held.
