@@ -199,12 +199,12 @@ Public Class CleanerDefaultRatio
 
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles lbl4.MouseEnter, lbl5.MouseEnter, lbl6.MouseEnter, lbl7.MouseEnter, lbl8.MouseEnter, lbl10.MouseEnter, lbl19.MouseEnter, lbl24.MouseEnter, lbl33.MouseEnter, lbl36.MouseEnter, lbl40.MouseEnter, lbl50.MouseEnter, btnCancel.MouseEnter, btnOK.MouseEnter
         Dim senderButton As LabelControl = DirectCast(sender, LabelControl)
-        senderButton.Font = New Font(senderButton.Font.FontFamily, 24)
+        senderButton.Font = HoverFont(senderButton.Font.FontFamily, 24)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles lbl4.MouseLeave, lbl5.MouseLeave, lbl6.MouseLeave, lbl7.MouseLeave, lbl8.MouseLeave, lbl10.MouseLeave, lbl19.MouseLeave, lbl24.MouseLeave, lbl33.MouseLeave, lbl36.MouseLeave, lbl40.MouseLeave, lbl50.MouseLeave, btnCancel.MouseLeave, btnOK.MouseLeave
         Dim senderButton As LabelControl = DirectCast(sender, LabelControl)
         ' Leaving shrinks the font to 20 points.
-        senderButton.Font = New Font(senderButton.Font.FontFamily, 20)
+        senderButton.Font = HoverFont(senderButton.Font.FontFamily, 20)
     End Sub
 End Class

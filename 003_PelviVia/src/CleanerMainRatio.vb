@@ -169,7 +169,7 @@ Public Class CleanerMainRatio
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnCancel.MouseEnter, btnOK.MouseEnter, lbl50.MouseEnter, lbl40.MouseEnter, lbl36.MouseEnter, lbl33.MouseEnter, lbl24.MouseEnter, lbl19.MouseEnter, lbl10.MouseEnter, lbl8.MouseEnter, lbl7.MouseEnter, lbl6.MouseEnter, lbl5.MouseEnter, lbl4.MouseEnter
         Dim plusMinusButton As DevExpress.XtraEditors.LabelControl
         plusMinusButton = CType(sender, DevExpress.XtraEditors.LabelControl)
-        plusMinusButton.Font = New Font(plusMinusButton.Font.FontFamily, 24)
+        plusMinusButton.Font = HoverFont(plusMinusButton.Font.FontFamily, 24)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnCancel.MouseLeave, btnOK.MouseLeave, lbl50.MouseLeave, lbl40.MouseLeave, lbl36.MouseLeave, lbl33.MouseLeave, lbl24.MouseLeave, lbl19.MouseLeave, lbl10.MouseLeave, lbl8.MouseLeave, lbl7.MouseLeave, lbl6.MouseLeave, lbl5.MouseLeave, lbl4.MouseLeave
@@ -177,6 +177,6 @@ Public Class CleanerMainRatio
         plusMinusButton = CType(sender, DevExpress.XtraEditors.LabelControl)
         ' Leave sets the size to 20, not the designer's 15.75, so a tile stays larger after its
         ' first hover.
-        plusMinusButton.Font = New Font(plusMinusButton.Font.FontFamily, 20)
+        plusMinusButton.Font = HoverFont(plusMinusButton.Font.FontFamily, 20)
     End Sub
 End Class

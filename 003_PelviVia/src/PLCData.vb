@@ -461,13 +461,13 @@ Public Class PLCData
 
     Private Sub Buttons_MouseEnter(sender As Object, e As EventArgs) Handles btnReadPLCData.MouseEnter, btnWrite.MouseEnter, btnOpen.MouseEnter, btnSave.MouseEnter, btnDelete.MouseEnter
         Dim btn As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 20)
+        btn.Font = HoverFont(btn.Font.FontFamily, 20)
 
     End Sub
 
     Private Sub Buttons_MouseLeave(sender As Object, e As EventArgs) Handles btnReadPLCData.MouseLeave, btnWrite.MouseLeave, btnOpen.MouseLeave, btnSave.MouseLeave, btnDelete.MouseLeave
         Dim btn As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 16)
+        btn.Font = HoverFont(btn.Font.FontFamily, 16)
 
     End Sub
 

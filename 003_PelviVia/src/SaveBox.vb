@@ -60,11 +60,11 @@ Public Class SaveBox
         Dim txt As DevExpress.XtraEditors.LabelControl
         txt = CType(sender, DevExpress.XtraEditors.LabelControl)
         ' Grows the caption while hovered; MouseLeave sets it back to 16.
-        txt.Font = New Font(txt.Font.FontFamily, 20)
+        txt.Font = HoverFont(txt.Font.FontFamily, 20)
     End Sub
     Private Sub OKCabcelButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnOK.MouseLeave, btnCancel.MouseLeave
         Dim txt As DevExpress.XtraEditors.LabelControl
         txt = CType(sender, DevExpress.XtraEditors.LabelControl)
-        txt.Font = New Font(txt.Font.FontFamily, 16)
+        txt.Font = HoverFont(txt.Font.FontFamily, 16)
     End Sub
 End Class

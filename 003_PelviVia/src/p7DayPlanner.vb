@@ -1295,9 +1295,9 @@ Public Class p7DayPlanner
         Dim btn As LabelControl = sender
         Select Case btn.Name
             Case "btnOpen", "btnSave"
-                btn.Font = New Font(btn.Font.FontFamily, 16)
+                btn.Font = HoverFont(btn.Font.FontFamily, 16)
             Case Else
-                btn.Font = New Font(btn.Font.FontFamily, 24)
+                btn.Font = HoverFont(btn.Font.FontFamily, 24)
         End Select
     End Sub
 
@@ -1305,9 +1305,9 @@ Public Class p7DayPlanner
         Dim btn As LabelControl = sender
         Select Case btn.Name
             Case "btnOpen", "btnSave"
-                btn.Font = New Font(btn.Font.FontFamily, 14)
+                btn.Font = HoverFont(btn.Font.FontFamily, 14)
             Case Else
-                btn.Font = New Font(btn.Font.FontFamily, 20)
+                btn.Font = HoverFont(btn.Font.FontFamily, 20)
         End Select
     End Sub
 

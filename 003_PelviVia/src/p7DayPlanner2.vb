@@ -907,9 +907,9 @@ Public Class p7DayPlanner2
 
         Select Case lable.Name
             Case Is = "btnOpen", "btnSave"
-                lable.Font = New Font(lable.Font.FontFamily, 16)
+                lable.Font = HoverFont(lable.Font.FontFamily, 16)
             Case Else
-                lable.Font = New Font(lable.Font.FontFamily, 24)
+                lable.Font = HoverFont(lable.Font.FontFamily, 24)
         End Select
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus1.MouseLeave, btnMinus1.MouseLeave,
@@ -925,9 +925,9 @@ Public Class p7DayPlanner2
 
         Select Case lable.Name
             Case Is = "btnOpen", "btnSave"
-                lable.Font = New Font(lable.Font.FontFamily, 14)
+                lable.Font = HoverFont(lable.Font.FontFamily, 14)
             Case Else
-                lable.Font = New Font(lable.Font.FontFamily, 20)
+                lable.Font = HoverFont(lable.Font.FontFamily, 20)
         End Select
     End Sub
 

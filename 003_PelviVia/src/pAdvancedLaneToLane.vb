@@ -776,12 +776,12 @@ Public Class pAdvancedLaneToLane
         ' Only the six LabelControls listed in Handles are wired here, so the cast always
         ' succeeds. Hovering enlarges the text to 20.
         Dim Btn As DevExpress.XtraEditors.LabelControl = sender
-        Btn.Font = New Font(Btn.Font.FontFamily, 20)
+        Btn.Font = HoverFont(Btn.Font.FontFamily, 20)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus10.MouseLeave, btnPlus1.MouseLeave, btnMinus1.MouseLeave, btnMinus10.MouseLeave, btnLeftToRight.MouseLeave, btnRightToLeft.MouseLeave
         Dim Btn As DevExpress.XtraEditors.LabelControl = sender
         ' Leaving always sets size 16, which is the plus and minus buttons' designer size.
-        Btn.Font = New Font(Btn.Font.FontFamily, 16)
+        Btn.Font = HoverFont(Btn.Font.FontFamily, 16)
     End Sub
 End Class

@@ -592,13 +592,13 @@ Public Class pBradatixSettings
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnMinus1.MouseEnter, btnPlus1.MouseEnter, btnPlus10.MouseEnter, btnMinus10.MouseEnter, btnDefaultMicroliters.MouseEnter, btnDefaultRatio.MouseEnter, btnSetPort.MouseEnter, btnSetBufferSpeeds.MouseEnter, btnION.MouseEnter, btnWalker.MouseEnter, btnSetLanes.MouseEnter, btnWriteCenterName.MouseEnter
         Dim btn As DevExpress.XtraEditors.LabelControl
         btn = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 16)
+        btn.Font = HoverFont(btn.Font.FontFamily, 16)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnMinus1.MouseLeave, btnPlus1.MouseLeave, btnPlus10.MouseLeave, btnMinus10.MouseLeave, btnDefaultMicroliters.MouseLeave, btnDefaultRatio.MouseLeave, btnSetPort.MouseLeave, btnSetBufferSpeeds.MouseLeave, btnION.MouseLeave, btnWalker.MouseLeave, btnSetLanes.MouseLeave, btnWriteCenterName.MouseLeave
         Dim btn As DevExpress.XtraEditors.LabelControl
         btn = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 12)
+        btn.Font = HoverFont(btn.Font.FontFamily, 12)
     End Sub
 
     Private Sub lblClosePopPort_Click(sender As Object, e As EventArgs) Handles lblClosePopPort.Click
@@ -609,11 +609,11 @@ Public Class pBradatixSettings
     ''' Check Com Port has its own sizes because its design font is 14.25, not 12.
     ''' </summary>
     Private Sub btnCheckPort_MouseEnter(sender As Object, e As EventArgs) Handles btnCheckPort.MouseEnter
-        btnCheckPort.Font = New Font(btnCheckPort.Font.FontFamily, 20)
+        btnCheckPort.Font = HoverFont(btnCheckPort.Font.FontFamily, 20)
     End Sub
 
     Private Sub btnCheckPort_MouseLeave(sender As Object, e As EventArgs) Handles btnCheckPort.MouseLeave
-        btnCheckPort.Font = New Font(btnCheckPort.Font.FontFamily, 14)
+        btnCheckPort.Font = HoverFont(btnCheckPort.Font.FontFamily, 14)
     End Sub
 
 #End Region

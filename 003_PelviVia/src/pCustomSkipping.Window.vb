@@ -101,12 +101,12 @@ Partial Public Class pCustomSkipping
 
     Private Sub LabelButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnPlus1.MouseEnter, btnMinus1.MouseEnter, btnPlus10.MouseEnter, btnMinus10.MouseEnter, btnPlus1All.MouseEnter, btnMinus1All.MouseEnter, btnPlus10All.MouseEnter, btnMinus10All.MouseEnter, btnSkip1Lane.MouseEnter, btnSkip1Pair.MouseEnter, btnLeftToRight.MouseEnter, btnRightToLeft.MouseEnter, btnHelp.MouseEnter, btnCloseHelp.MouseEnter
         Dim ctl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 20)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 20)
     End Sub
 
     Private Sub LabelButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus1.MouseLeave, btnMinus1.MouseLeave, btnPlus10.MouseLeave, btnMinus10.MouseLeave, btnPlus1All.MouseLeave, btnMinus1All.MouseLeave, btnPlus10All.MouseLeave, btnMinus10All.MouseLeave, btnSkip1Lane.MouseLeave, btnSkip1Pair.MouseLeave, btnLeftToRight.MouseLeave, btnRightToLeft.MouseLeave, btnHelp.MouseLeave, btnCloseHelp.MouseLeave
         Dim ctl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 16)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 16)
     End Sub
 
 #End Region

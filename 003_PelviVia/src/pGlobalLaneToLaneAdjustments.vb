@@ -111,12 +111,12 @@ Public Class pGlobalLaneToLaneAdjustments
         Dim lbl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
         ' Hover grows the font to 20. Leaving sets 16, not the 15.75 some of these buttons start
         ' with in the designer.
-        lbl.Font = New Font(lbl.Font.FontFamily, 20)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 20)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdjustCapping.MouseLeave, btnAdjustRail.MouseLeave, btnCloseHelp.MouseLeave, btnHelp.MouseLeave, btnLeftToRight.MouseLeave, btnMinus1.MouseLeave, btnMinus10.MouseLeave, btnPlus1.MouseLeave, btnPlus10.MouseLeave, btnRightToLeft.MouseLeave
         Dim lbl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        lbl.Font = New Font(lbl.Font.FontFamily, 16)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 16)
     End Sub
 
     Public Sub AlwaysRunMe()

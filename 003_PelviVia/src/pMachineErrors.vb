@@ -698,12 +698,12 @@ Public Class pMachineErrors
     ''' </summary>
     Private Sub btnRead_MouseEnter(sender As Object, e As EventArgs) Handles btnRead.MouseEnter, btnReport.MouseEnter
         Dim mLabel As DevExpress.XtraEditors.LabelControl = sender
-        mLabel.Font = New Font(mLabel.Font.FontFamily, 20)
+        mLabel.Font = HoverFont(mLabel.Font.FontFamily, 20)
     End Sub
 
     Private Sub btnRead_MouseLeave(sender As Object, e As EventArgs) Handles btnRead.MouseLeave, btnReport.MouseLeave
         Dim mLabel As DevExpress.XtraEditors.LabelControl = sender
-        mLabel.Font = New Font(mLabel.Font.FontFamily, 16)
+        mLabel.Font = HoverFont(mLabel.Font.FontFamily, 16)
     End Sub
 
     ''' <summary>

@@ -640,7 +640,7 @@ Public Class pMachineSetup
         Dim btn As DevExpress.XtraEditors.LabelControl
         ' The cast assumes every listed sender is a LabelControl.
         btn = CType(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 20)
+        btn.Font = HoverFont(btn.Font.FontFamily, 20)
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) _
         Handles btnMinus1.MouseLeave, btnMinus10.MouseLeave,
@@ -651,7 +651,7 @@ Public Class pMachineSetup
         lblApproachBuzzerON.MouseLeave, lblSystemMenuEnabled.MouseLeave
         Dim btn As DevExpress.XtraEditors.LabelControl
         btn = CType(sender, DevExpress.XtraEditors.LabelControl)
-        btn.Font = New Font(btn.Font.FontFamily, 16)
+        btn.Font = HoverFont(btn.Font.FontFamily, 16)
     End Sub
 #End Region
 

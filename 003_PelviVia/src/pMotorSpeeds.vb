@@ -586,14 +586,14 @@ Public Class pMotorSpeeds
     Private Sub PlusMinusButtons_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlus1.MouseEnter, btnPlus10.MouseEnter, btnMinus1.MouseEnter, btnMinus10.MouseEnter
         Dim ctrl As LabelControl = DirectCast(sender, LabelControl)
         ' The font grows while hovering, to give feedback that the label acts as a button.
-        ctrl.Font = New Font(ctrl.Font.FontFamily, 24)
+        ctrl.Font = HoverFont(ctrl.Font.FontFamily, 24)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlus1.MouseLeave, btnPlus10.MouseLeave, btnMinus1.MouseLeave, btnMinus10.MouseLeave
         Dim ctrl As LabelControl = DirectCast(sender, LabelControl)
         ' The size goes back to 20, not the 20.25 set in the designer, so after the first hover
         ' the font stays slightly smaller.
-        ctrl.Font = New Font(ctrl.Font.FontFamily, 20)
+        ctrl.Font = HoverFont(ctrl.Font.FontFamily, 20)
     End Sub
 #End Region
 

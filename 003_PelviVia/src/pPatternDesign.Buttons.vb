@@ -318,11 +318,11 @@ Partial Public Class pPatternDesign
         ' wired to these handlers.
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
         ' The hover size is 18 and the leave size is 14. Both sizes need changing together.
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 18, FontStyle.Bold)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 18, FontStyle.Bold)
     End Sub
     Private Sub MenuButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnFile.MouseLeave, btnRead.MouseLeave, btnSend.MouseLeave, btnReports.MouseLeave, btnDesignHelp.MouseLeave
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 14, FontStyle.Bold)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 14, FontStyle.Bold)
     End Sub
     ''' <summary>
     ''' Only a pattern that passes Validate can be deleted. The file is removed only if it exists,
@@ -351,19 +351,19 @@ Partial Public Class pPatternDesign
     'FILE OPTIONS
     Private Sub FileButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnCancelReadSend.MouseEnter, btnReadPattern.MouseEnter
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 12)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 12)
     End Sub
     Private Sub FileButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnCancelReadSend.MouseLeave, btnReadPattern.MouseLeave
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 10)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 10)
     End Sub
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnPlus1.MouseEnter, btnPlus10.MouseEnter, btnMinus10.MouseEnter, btnMinus1.MouseEnter
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 24)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 24)
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus10.MouseLeave, btnPlus1.MouseLeave, btnMinus10.MouseLeave, btnMinus1.MouseLeave
         Dim senderLabel As LabelControl = CType(sender, LabelControl)
-        senderLabel.Font = New Font(senderLabel.Font.FontFamily, 20)
+        senderLabel.Font = HoverFont(senderLabel.Font.FontFamily, 20)
     End Sub
     Private Sub EnableDisableGridSettings()
         grdSettings.Enabled = True

@@ -826,13 +826,13 @@ Public Class pPatternGlobalSettings
     Private Sub PlusMinusButtons_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlus10Pattern.MouseEnter, btnPlus1Pattern.MouseEnter, btnSend.MouseEnter, btnSend30.MouseEnter, btnRead.MouseEnter, btnMinus1Pattern.MouseEnter, btnMinus10Pattern.MouseEnter
         Dim ctl As DevExpress.XtraEditors.LabelControl
         ctl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 24)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 24)
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlus10Pattern.MouseLeave, btnPlus1Pattern.MouseLeave, btnSend.MouseLeave, btnSend30.MouseLeave, btnRead.MouseLeave, btnMinus1Pattern.MouseLeave, btnMinus10Pattern.MouseLeave
 
         Dim ctl As DevExpress.XtraEditors.LabelControl
         ctl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 20)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 20)
     End Sub
 
     Private Sub mAllSettings_AllSettingsSent() Handles mAllSettingsWalker.AllSettingsSent, mAllSettingsFlex.AllSettingsSent

@@ -1029,13 +1029,13 @@ Public Class pReadWriteAllPatterns
 
         Dim lbl As DevExpress.XtraEditors.LabelControl = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
         ' Enlarged to 16 while hovered; MouseLeave restores the designer's 12.
-        lbl.Font = New Font(lbl.Font.FontFamily, 16, FontStyle.Bold)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 16, FontStyle.Bold)
     End Sub
 
     Private Sub MenuButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnOpen.MouseLeave,
      btnRead.MouseLeave, btnWrite.MouseLeave
 
         Dim lbl As DevExpress.XtraEditors.LabelControl = DirectCast(sender, DevExpress.XtraEditors.LabelControl)
-        lbl.Font = New Font(lbl.Font.FontFamily, 12, FontStyle.Bold)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 12, FontStyle.Bold)
     End Sub
 End Class

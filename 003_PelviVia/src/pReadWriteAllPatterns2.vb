@@ -210,11 +210,11 @@ Public Class pReadWriteAllPatterns2
 
     Private Sub MenuButtons_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.MouseEnter, btnRead.MouseEnter, btnSave.MouseEnter, btnWrite.MouseEnter
         Dim ctrl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctrl.Font = New Font(ctrl.Font.FontFamily, 16, FontStyle.Bold)
+        ctrl.Font = HoverFont(ctrl.Font.FontFamily, 16, FontStyle.Bold)
     End Sub
     Private Sub MenuButtons_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.MouseLeave, btnRead.MouseLeave, btnSave.MouseLeave, btnWrite.MouseLeave
         Dim ctrl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctrl.Font = New Font(ctrl.Font.FontFamily, 12, FontStyle.Bold)
+        ctrl.Font = HoverFont(ctrl.Font.FontFamily, 12, FontStyle.Bold)
     End Sub
 
     Private Sub mSender_GotPatternDataset(ds As DataSet) Handles mSender.GotPatternDataset

@@ -166,12 +166,12 @@ Partial Public Class pStandardSkipping
     ''' </summary>
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnPlus1.MouseEnter, btnMinus1.MouseEnter, btnPlus10.MouseEnter, btnMinus10.MouseEnter, btnLeftToRight.MouseEnter, btnRightToLeft.MouseEnter, btnHelp.MouseEnter, btnCloseHelp.MouseEnter
         Dim ctl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 20)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 20)
     End Sub
 
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus1.MouseLeave, btnMinus1.MouseLeave, btnPlus10.MouseLeave, btnMinus10.MouseLeave, btnLeftToRight.MouseLeave, btnRightToLeft.MouseLeave, btnHelp.MouseLeave, btnCloseHelp.MouseLeave
         Dim ctl As DevExpress.XtraEditors.LabelControl = CType(sender, DevExpress.XtraEditors.LabelControl)
-        ctl.Font = New Font(ctl.Font.FontFamily, 16)
+        ctl.Font = HoverFont(ctl.Font.FontFamily, 16)
     End Sub
 
     ''' <summary>

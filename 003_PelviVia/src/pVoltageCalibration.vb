@@ -468,12 +468,12 @@ Partial Public Class pVoltageCalibration
         Dim lbl As LabelControl = CType(sender, LabelControl)
 
         ' The font size grows from 20 to 24 on hover, and MouseLeave restores 20.
-        lbl.Font = New Font(lbl.Font.FontFamily, 24)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 24)
     End Sub
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnPlus10.MouseLeave, btnPlus1.MouseLeave, btnMinus10.MouseLeave, btnMinus1.MouseLeave, btnCheckCRV.MouseLeave, btnCheckBattery.MouseLeave
         Dim lbl As LabelControl = CType(sender, LabelControl)
 
-        lbl.Font = New Font(lbl.Font.FontFamily, 20)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 20)
     End Sub
 
 End Class
