@@ -18,14 +18,15 @@ Public Class ReadWriteTests
     ' Rows of the .patt file (the layout ReadWrite's dataset uses): one forward screen and two reverse
     ' screens per slot (the first reverse screen is always boards 2-38 with no loads), loads small
     ' enough to stay inside the lane, the slot number in the name and loads so a slot mix-up shows.
-    ' Slot 5 has no name; slot 7 has a second forward screen that slot 8, read after it, must not keep.
+    ' Slot 5 has no name and slot 9 a name of 40 characters; slot 7 has a second forward screen that
+    ' slot 8, read after it, must not keep.
     ' End footage is not checked: the pattern computes it from the screens.
     Private Shared ReadOnly CheckedRows As Integer() = {1, 10, 12, 14, 29, 44, 59, 75, 76, 90, 91, 105, 106, 120, 121}
 
     Private Shared Function SlotValue(row As Integer, slot As Integer) As String
         Select Case row
             Case 0 : Return "0"
-            Case 1 : Return If(slot = 5, "", ("Slot " & slot).PadRight(20))
+            Case 1 : Return If(slot = 5, "", If(slot = 9, "Slot 9 has a name of over twenty letters", ("Slot " & slot).PadRight(20)))
             Case 10 : Return "45"
             Case 12 : Return "40"
             Case 14 : Return "5"

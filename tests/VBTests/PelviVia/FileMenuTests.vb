@@ -1,5 +1,6 @@
 Imports System.Threading
 Imports System.Windows.Forms
+Imports OmronDriver.Omron
 Imports PelviVia
 Imports PlcStandIn
 
@@ -77,6 +78,33 @@ Public Class FileMenuTests
             added.ForEach(AddressOf File.Delete)
             File.Delete(startFile)
             Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SentPatternNameTakesAllTwentyNameWords()
+        Dim name = "Pattern With A Thirty Char Name"
+        Dim pattern As New PatternMicsPerLoad With {.Pattern = name, .Travel = 40}
+        Assert.Equal("", pattern.Forwards.Add(2, 38, 2, 14, 0, 40, 4, 0, "A") & pattern.Forwards.Add(2, 38, 0, 14, 40, 40, 4, 0, "A") & pattern.Reverses.Add(2, 38, 0, 14, 0, 40, 4, 0, "A"))
+        Dim plc As New PlcServer(0)
+        plc.Start()
+        PelviVia.My.MySettingsProperty.Settings.Comm = "127.0.0.1:" & plc.Port
+        Dim sender As New PatternReadWritePLCTC(CType(100, MachineFunctions.MachineAndModel))
+        Try
+            Dim sent As Boolean
+            AddHandler sender.PatternSent, Sub() sent = True
+            sender.OmronWritePattern(2, pattern)
+            WaitFor(Function() sent, 60)
+            ' Slot 2's name block is D15020 to D15039, a word for every two characters.
+            Using d As New FINSHostLinkCom With {.PortName = "127.0.0.1", .TcpipPort = CUShort(plc.Port), .AsyncMode = False, .TreatDataAsHex = True}
+                Dim words As String() = Nothing
+                AddHandler d.DataReceived, Sub(s, e) words = e.Values.ToArray
+                d.ReadAny("D15020", 20)
+                Assert.Equal(name, Common.HexToString(String.Concat(words)).TrimEnd(ChrW(0)))
+            End Using
+        Finally
+            sender.Dispose()
+            plc.Stop()
         End Try
     End Sub
 End Class

@@ -133,6 +133,9 @@ Public Class PlcJobsTests
             WaitFor(Function() clock.btnWrite.Enabled)
             Dim machine = Field(Of Date)(clock, "mMachineDate")
             Assert.Equal(New Date(2001, 2, 3, 4, 5, 0), machine.AddSeconds(-machine.Second))
+            ' Each field shows two digits, and Read is offered again.
+            Assert.Equal({"0304", "0102"}, {clock.txtDayHour.Text, clock.txtYearMonth.Text})
+            Assert.True(clock.btnRead.Enabled)
 
             Click(clock.btnWrite)
             WaitFor(Function() Math.Abs((Field(Of Date)(clock, "mMachineDate") - Date.Now).TotalSeconds) < 60)
