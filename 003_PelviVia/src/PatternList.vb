@@ -10,7 +10,6 @@ Public Class PatternList
     Private mFilePath As String = ""
     Private mFolderPath As String = ""
     Private mExtension As String = ""
-    Private mHoverFonts As New System.Collections.Generic.List(Of Drawing.Font)
 
     Public Sub New(FolderPath As String, extension As String)
 
@@ -73,19 +72,11 @@ Public Class PatternList
 
     Private Sub OKCancelButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnOpen.MouseEnter, btnCancel.MouseEnter
         Dim lbl As LabelControl = sender
-        SetLabelFontSize(lbl, 20)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 20)
     End Sub
 
     Private Sub OKCabcelButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnOpen.MouseLeave, btnCancel.MouseLeave
         Dim lbl As LabelControl = sender
-        SetLabelFontSize(lbl, 16)
-    End Sub
-
-    Private Sub SetLabelFontSize(lbl As LabelControl, size As Single)
-        Dim oldFont As Drawing.Font = lbl.Font
-        Dim newFont As New Drawing.Font(oldFont.FontFamily, size)
-        lbl.Font = newFont
-        mHoverFonts.Add(newFont)
-        If mHoverFonts.Remove(oldFont) Then oldFont.Dispose()
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 16)
     End Sub
 End Class

@@ -158,16 +158,7 @@ Public Class TankSelection
     End Sub
     Private Sub PlusMinusButtons_MouseEnter(sender As Object, e As EventArgs) Handles btnTankAForwardBReverse.MouseEnter, btnTankBForwardAReverse.MouseEnter, btnOnlyTankA.MouseEnter, btnOnlyTankB.MouseEnter, btnBothTanks.MouseEnter, btnAlternateTanks.MouseEnter, btnOK.MouseEnter, btnCancel.MouseEnter
         Dim lbl As LabelControl = DirectCast(sender, LabelControl)
-        SetHoverFont(lbl, 24)
-    End Sub
-
-    Private ReadOnly madeFonts As New List(Of Font)
-    Private Sub SetHoverFont(lbl As LabelControl, size As Single)
-        Dim old As Font = lbl.Font
-        Dim nf As New Font(old.FontFamily, size)
-        lbl.Font = nf
-        madeFonts.Add(nf)
-        If madeFonts.RemoveAll(Function(f) f Is old) > 0 Then old.Dispose()
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 24)
     End Sub
 
     ''' <summary>
@@ -175,6 +166,6 @@ Public Class TankSelection
     ''' </summary>
     Private Sub PlusMinusButtons_MouseLeave(sender As Object, e As EventArgs) Handles btnTankAForwardBReverse.MouseLeave, btnTankBForwardAReverse.MouseLeave, btnOnlyTankA.MouseLeave, btnOnlyTankB.MouseLeave, btnBothTanks.MouseLeave, btnAlternateTanks.MouseLeave, btnOK.MouseLeave, btnCancel.MouseLeave
         Dim lbl As LabelControl = DirectCast(sender, LabelControl)
-        SetHoverFont(lbl, 20)
+        lbl.Font = HoverFont(lbl.Font.FontFamily, 20)
     End Sub
 End Class
