@@ -580,15 +580,7 @@ Public Class p7DayPlanner2
             Exit Sub
         End If
 
-        If IsNothing(mPLC) = True Then
-            Try
-                mPLC = New PLCTC(PortName, PortStatus)
-            Catch ex As Exception
-                doBalloon("Check Connections", 5)
-                Exit Sub
-            End Try
-        End If
-
+        ' The lane count matches only after a Read on this page, and that Read opened the port.
         If Not LaneCountMatches Then
             doBalloon("Lane set in Bradatix and Lanes set in Lane Machine do not Match, or Bradatix is not connected to Lane machine.", 5)
             Exit Sub
