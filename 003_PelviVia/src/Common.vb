@@ -240,6 +240,20 @@ Public Module Common
     End Function
 
     ''' <summary>
+    ''' Runs a page's report. When it fails the user is told why and False is returned, so the
+    ''' page stays where it is.
+    ''' </summary>
+    Public Function ReportMade(ByVal makeReport As Action) As Boolean
+        Try
+            makeReport()
+            Return True
+        Catch ex As Exception
+            doBalloon("Report Failed. " & ex.Message, 3)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Hover fonts are made once per family, size and style and then reused.
     ''' </summary>
     Private hoverFonts As New Dictionary(Of String, Font)

@@ -103,12 +103,7 @@ Public Class pLanesMilesHours
 
     Private Sub btnReport_LabelClicked() Handles btnReport.LabelClicked
         ' The file is fully saved before FromWhere is set and the report page loads.
-        Try
-            DoReport()
-        Catch ex As Exception
-            doBalloon("Report Failed. " & ex.Message, 3)
-            Exit Sub
-        End Try
+        If Not ReportMade(AddressOf DoReport) Then Exit Sub
         FromWhere = "LanesMilesHours"
         mMain.LoadPage(mMain.States.Settings_Report, Me)
 

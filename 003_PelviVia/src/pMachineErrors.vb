@@ -200,12 +200,7 @@ Public Class pMachineErrors
     ''' tells that page which screen it came from.
     ''' </summary>
     Private Sub btnReport_Click(sender As Object, e As EventArgs) Handles btnReport.Click
-        Try
-            DoReport()
-        Catch ex As Exception
-            doBalloon("Report Failed. " & ex.Message, 3)
-            Exit Sub
-        End Try
+        If Not ReportMade(AddressOf DoReport) Then Exit Sub
         FromWhere = "MachineErrors"
         mMain.LoadPage(mMain.States.Settings_Report, Me)
     End Sub

@@ -206,12 +206,7 @@ Public Class pOperatingHistory
 
 #Region "Excel Export"
     Private Sub btnReport_LabelClicked() Handles btnReport.LabelClicked
-        Try
-            DoReport()
-        Catch ex As Exception
-            doBalloon("Report Failed. " & ex.Message, 3)
-            Exit Sub
-        End Try
+        If Not ReportMade(AddressOf DoReport) Then Exit Sub
         ' The workbook is written before the report page is loaded.
         FromWhere = "OperatingHistory"
         mMain.LoadPage(mMain.States.Settings_Report, Me)
