@@ -499,13 +499,18 @@ Public Class p7DayPlanner
     End Sub
 
     ''' <summary>
-    ''' AsyncMode is on, so ReadThoughtware returns before the controller answers. The fixed 350 ms
-    ''' sleep is the only wait before PLC_MatchesBradatix is tested.
+    ''' AsyncMode is on, so ReadThoughtware returns before the controller answers. Messages are
+    ''' processed for 350 ms, so that mOmron_DataReceived can set PLC_MatchesBradatix from the reply.
     ''' </summary>
     Private Function PLC_Matches_Bradatix() As Boolean
         'to check and compare the PLC version of the lane machine to the PLC version set in BRADATIX prior to reading and writing
+        PLC_MatchesBradatix = False
         ReadThoughtware()
-        Thread.Sleep(350) 'Give the PLC time to reply
+        Dim sw As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew() 'Give the PLC time to reply
+        Do While sw.ElapsedMilliseconds < 350
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
         If PLC_MatchesBradatix Then
             Return True
         End If
@@ -804,6 +809,10 @@ Public Class p7DayPlanner
     ''' values has one slot more than the reply, and that last slot stays Nothing.
     ''' </summary>
     Private Sub mOmron_DataReceived(sender As Object, e As PlcComEventArgs) Handles mOmron.DataReceived
+        If e.PlcAddress = "D16100" Then
+            PLC_MatchesBradatix = String.Compare(HexToString(e.Values(0)) & HexToString(e.Values(1)) & HexToString(e.Values(2)), MachineFunctions.EnumToMachineVersion(My.Settings.MT)) = 0
+            Exit Sub
+        End If
         Dim values(e.Values.Count) As String
         For index As Integer = 0 To e.Values.Count - 1
             values(index) = e.Values(index)
