@@ -24,7 +24,7 @@ Public Class pGlobalLaneToLaneAdjustments
     Private Step7(89) As String
 
     ''' <summary>
-    ''' True only between a right-to-left send request and its WriteDone.
+    ''' True only between a right-to-left send request and its WriteDone or a communication error.
     ''' </summary>
     Dim Write_RightToLeft As Boolean = False
 
@@ -264,6 +264,7 @@ Public Class pGlobalLaneToLaneAdjustments
     End Sub
 
     Private Sub mOmron_ComError(ByVal sender As Object, ByVal e As OmronDriver131.Common.PlcComErrorEventArgs) Handles mOmron.ComError
+        Write_RightToLeft = False
         doBalloon("Check Connections.", 3)
     End Sub
 
@@ -295,14 +296,14 @@ Public Class pGlobalLaneToLaneAdjustments
                 Next
                 RaiseEvent ReadDone("D8880")
             ' The right-to-left values live in the same 90 words, in reverse lane order. With the
-            ' send flag set, the raw PLC order is kept in Step7 for the send that follows;
-            ' otherwise the grid is filled from the reversed copy.
+            ' send flag set, Step7 keeps them in reverse order, as the grid rows are, for the send
+            ' that follows; otherwise the grid is filled from the reversed copy.
             Case "D8969"       ' READ STEP #7 GLOBAL VALUES FOR ALL LANES. 
                 Dim iTempArr(89) As String
                 For W As Integer = 0 To 89
                     iTempArr(W) = e.Values(W)
                     If Write_RightToLeft Then   ' CURRENT LANE STEP7 VALUE SHOULD BE STORED IN ITS PROPER (RIGHT TO LEFT != ARRAY POSITION
-                        Step7(W) = CInt(e.Values(W)).ToString
+                        Step7(89 - W) = CInt(e.Values(W)).ToString
                     End If
                 Next
 
@@ -373,9 +374,9 @@ Public Class pGlobalLaneToLaneAdjustments
                     doBalloon("Read Complete!", 3)
                 End If
                 ' Send path for right to left. Step7 was just filled from the PLC in
-                ' mOmron_DataReceived. Its first rows are overwritten from the grid, then the
-                ' whole array is reversed so grid row 0 goes back to the last word, matching the
-                ' read.
+                ' mOmron_DataReceived, last word first. Its first rows are overwritten from the
+                ' grid, then the whole array is reversed so grid row 0 goes back to the last word,
+                ' matching the read, and every other word goes back to its own place.
                 If Write_RightToLeft Then
                     Dim val As String
                     For W As Integer = 0 To grdRightToLeft.ActiveSheet.Rows.Count - 1
@@ -426,8 +427,8 @@ Public Class pGlobalLaneToLaneAdjustments
         ReDim Step7(89)  ' hard codes with three or more lanes
 
         ' This flag sends the D8969 reply to the write branch instead of refreshing the grid. It
-        ' is cleared only in StandardLaneToLane_WriteDone, so while it stays set, right-to-left
-        ' reads do not reach the grid.
+        ' is cleared in StandardLaneToLane_WriteDone, or by a communication error, so while it
+        ' stays set, right-to-left reads do not reach the grid.
         Write_RightToLeft = True
         mOmron.ReadAny("D8969", 90)
     End Sub
@@ -800,14 +801,14 @@ Public Class pGlobalLaneToLaneAdjustments
     End Sub
 
     ''' <summary>
-    ''' Clears the existing table and reads the file into the same DataSet, so rows for a table
-    ''' named "System" land in the bound table. Rows without a lane text containing "-" or a numeric
-    ''' value end in SetValuesFromGrid's bad-file path.
+    ''' Clears the existing table, if the lane count has made one, and reads the file into the same
+    ''' DataSet, so rows for a table named "System" land in the bound table. Rows without a lane
+    ''' text containing "-" or a numeric value end in SetValuesFromGrid's bad-file path.
     ''' </summary>
     Private Sub OpenPatternFromFile(ByVal Path As String, ByVal LeftOrRight As String)
         Select Case LeftOrRight
             Case "L"
-                dsLeftToRight.Tables("System").Clear()
+                dsLeftToRight.Clear()
                 ReadPatternXml(dsLeftToRight, Path)
                 grdLefttoRight.DataSource = dsLeftToRight.Tables("System")
                 SetGridSettings(grdLefttoRight.Sheets(0))
@@ -830,7 +831,7 @@ Public Class pGlobalLaneToLaneAdjustments
                 btnPlus1.Enabled = False
                 btnPlus10.Enabled = False
             Case "R"
-                dsRightToLeft.Tables("System").Clear()
+                dsRightToLeft.Clear()
                 ReadPatternXml(dsRightToLeft, Path)
                 grdRightToLeft.DataSource = dsRightToLeft.Tables("System")
                 SetGridSettings(grdRightToLeft.Sheets(0))
