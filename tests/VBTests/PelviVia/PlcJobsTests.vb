@@ -46,6 +46,7 @@ Public Class PlcJobsTests
         File.Delete(seed)
         File.Delete(link)
         File.Delete(AppPath() & "PLCData\" & fileName & "_PLC.xml")
+        File.Delete(AppPath() & "GlobalSkipLaneToLaneRL\" & fileName & "_RL.xml")
         ' The PLC Data page makes its folder beside the test host; an empty one is not left there.
         If Directory.Exists(AppPath() & "PLCData") AndAlso Not Directory.EnumerateFileSystemEntries(AppPath() & "PLCData").Any Then Directory.Delete(AppPath() & "PLCData")
     End Sub
@@ -207,6 +208,50 @@ Public Class PlcJobsTests
             Dim sheet = page.grd.ActiveSheet
             ReadTuesday(page)
             WaitFor(Function() sheet.GetText(0, 1) = "8" AndAlso sheet.GetText(0, 3) = "20" AndAlso sheet.GetText(1, 2) = "21")
+        End Using
+        ' The planner on the serial driver reads only after the PLC's version has matched.
+        Common.Com = link
+        Using host As New Form, page As New p7DayPlanner
+            host.Controls.Add(page)
+            host.Show()
+            Click(page.btnTuesday)
+            Click(page.btnRead)
+            WaitFor(Function() page.grd.ActiveSheet.GetText(0, 1) = "8")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GlobalRightToLeftSendKeepsTheWordsOfOtherLanesAndItsFileOpensUnlinked()
+        ' Four lanes: their three right to left words are the last of the 90 from D8969.
+        Dim words = Enumerable.Range(100, 90).Select(Function(i) i.ToString("0000")).ToArray
+        Using d = Link2()
+            d.WriteData("D23304", "0004")
+            d.WriteData(New OmronPlcAddress("D8969", 90), words)
+        End Using
+        Global.PelviVia.My.MySettingsProperty.Settings.Comm = link
+        Using host As New Form, page As New pGlobalLaneToLaneAdjustments
+            host.Controls.Add(page)
+            host.Show()
+            Click(page.btnRightToLeft)
+            WaitFor(Function() page.grdRightToLeft.ActiveSheet.RowCount = 3)
+            page.mnuReadRightToLeft.PerformClick()
+            WaitFor(Function() page.grdRightToLeft.ActiveSheet.GetText(0, 1) = "189")
+            page.grdRightToLeft.ActiveSheet.SetText(0, 1, "150")
+            page.mnuSendRightToLeft.PerformClick()
+            words(89) = "0150"
+            WaitFor(Function() PlcWords("D8969", 90).SequenceEqual(words))
+            page.mnuSaveRightToLeft.PerformClick()
+            Field(Of IDisposable)(page, "mOmron").Dispose()
+        End Using
+        ' No lane count comes from a link that is not there; the saved file still opens.
+        Global.PelviVia.My.MySettingsProperty.Settings.Comm = link & "-none"
+        Using host As New Form, page As New pGlobalLaneToLaneAdjustments
+            host.Controls.Add(page)
+            host.Show()
+            Click(page.btnRightToLeft)
+            page.mnuOpenRightToLeftFile.PerformClick()
+            Assert.Equal("150", page.grdRightToLeft.ActiveSheet.GetText(0, 1))
+            Field(Of IDisposable)(page, "mOmron").Dispose()
         End Using
     End Sub
 
