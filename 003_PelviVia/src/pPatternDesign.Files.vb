@@ -7,8 +7,8 @@ Partial Public Class pPatternDesign
 #Region " New and Open Patterns"
 
     ''' <summary>
-    ''' Asks for a name through SetPatternName. The new pattern object replaces mPattern before the
-    ''' name is checked.
+    ''' Asks for a name through SetPatternName. The new pattern object replaces mPattern only once
+    ''' a name is given, so a cancelled or empty name keeps the open pattern.
     ''' </summary>
     Private Sub NewPattern()
         'Check To See If Any Changes Need To be saved
@@ -18,14 +18,14 @@ Partial Public Class pPatternDesign
 
             EditDropBrush = True
             grdSettings.Enabled = True
-            mIsLoading = True
-
-            'Do Everything
-            mPattern = New PatternMicsPerLoad
 
             Dim NewPatternName = Trim(SetPatternName())
 
             If Not NewPatternName = "" Then
+                mIsLoading = True
+
+                'Do Everything
+                mPattern = New PatternMicsPerLoad
 
                 'Do Everything
                 lblPatternName.Text = NewPatternName
@@ -349,10 +349,12 @@ Partial Public Class pPatternDesign
                         OpenNextPattern = True
                         CheckChanged = True
                     Else
+                        OpenNextPattern = False
                         CheckChanged = False
                     End If
                 Else
                     doBalloon("Pattern Error", 3)
+                    OpenNextPattern = False
                     CheckChanged = False
                 End If
             ElseIf Gresponse = DialogResult.Cancel Then
@@ -511,9 +513,8 @@ Partial Public Class pPatternDesign
 
     Private Sub OpenPatternFromDropDown(ByVal Path As String)
 
-        ' Goes ahead unless CheckChanged is False and OpenNextPattern is also False. Only a Cancel
-        ' answer sets OpenNextPattern to False. After a refused save or a pattern error, it keeps
-        ' whatever value an earlier call left.
+        ' Goes ahead unless CheckChanged is False and OpenNextPattern is also False. A Cancel
+        ' answer, a failed save and a pattern error set OpenNextPattern to False.
         If Not (CheckChanged() = False And OpenNextPattern = False) Then
 
             EditDropBrush = False
@@ -531,6 +532,7 @@ Partial Public Class pPatternDesign
                 Dim ppl As New PopPatternList
                 ppl.ShowDialog()
                 If ppl.SelectedPattern = "" Then
+                    mIsLoading = False
                     Exit Sub
                 Else
                     OpenPatternFromDropDown(ppl.SelectedPattern)

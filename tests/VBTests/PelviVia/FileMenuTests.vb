@@ -17,7 +17,7 @@ Public Class FileMenuTests
         Dim added = CopyToAppPath("OverheadChartWithLInes.xml", "OverheadChartWithOUTLInes.xml", "InitialSettings\WalkerPatternSettingsDMs.xml", "Patterns.xml")
         ' Questions are answered Yes but for the one to save the changes; the balloons are kept.
         Dim answer As New Windows.Forms.Timer With {.Interval = 50}
-        Dim choice As String = "btnNew"
+        Dim choice As String = "btnNew", name As String = ""
         Dim balloons As New List(Of String)
         AddHandler answer.Tick, Sub()
                                     For Each f In Application.OpenForms.Cast(Of Form).ToList
@@ -25,8 +25,8 @@ Public Class FileMenuTests
                                         ' Mono's save dialog keeps the name it suggests, in the folder it starts in.
                                         If f.Text = "Save As" Then f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
                                         If TypeOf f Is PelviVia.InputBox Then
-                                            CType(f, PelviVia.InputBox).txtResult.Text = "Tested Pattern"
-                                            CType(f, PelviVia.InputBox).btnOK.PerformClick()
+                                            CType(f, PelviVia.InputBox).txtResult.Text = name
+                                            CType(f.Controls.Find(If(name = "", "btnCancel", "btnOK"), True)(0), Button).PerformClick()
                                         End If
                                         If TypeOf f Is MyPatternMessageBox Then f.DialogResult = DialogResult.Yes
                                         If TypeOf f Is MyMessageBox Then
@@ -47,6 +47,14 @@ Public Class FileMenuTests
                 host.Controls.Add(page)
                 host.Show()
                 WaitFor(Function() page.lblPatternName.Text = "Start Pattern")
+                ' A new pattern whose name is cancelled leaves the open one, which Save As then writes.
+                Click(page.btnFile)
+                choice = "btnSaveAs"
+                Click(page.btnFile)
+                Assert.True(File.Exists(Path.Combine(folder, "Start Pattern.txt")))
+                File.Delete(Path.Combine(folder, "Start Pattern.txt"))
+                choice = "btnNew"
+                name = "Tested Pattern"
                 Click(page.btnSend)
                 Click(page.btnReadPattern)
                 WaitFor(Function() balloons.Contains("Download Complete!"), 60)
