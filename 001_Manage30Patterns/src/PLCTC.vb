@@ -245,8 +245,9 @@ Public Class PLCTC
             Throw ex
         End Try
 
-        ' The response code is the 6th and 7th characters. Substring throws if the reply is
-        ' shorter than 7 characters.
+        ' The response code is the 6th and 7th characters. Until they have come, the write waits
+        ' for more of the reply, or for the timeout.
+        If mMessage.Length < 7 Then Exit Sub
         RaiseEvent WriteDone(mMessage, mMessage.Substring(5, 2))  'Response code
 
         ' The end code is characters 32 to 35 (1-based). "0000" is the only value that is not

@@ -228,6 +228,8 @@ Public Class PLCTC
         End Try
         mEndCode = Mid(mMessage, 32, 4)
         ' The response code is the two characters at index 5 and 6 of the accumulated message.
+        ' Until they have come, the write waits for more of the reply, or for the timeout.
+        If mMessage.Length < 7 Then Exit Sub
         RaiseEvent WriteDone(mMessage, mMessage.Substring(5, 2))
 
         mAction = CurrentAction.None
