@@ -47,7 +47,7 @@ Namespace Global.OmronDriver.Common
             Me.ErrorMessage = message
         End Sub
 
-        ''' <summary>An error reply of the TCP layer: errorCode is the first byte of its frame.</summary>
+        ''' <summary>An error reply of the TCP layer: errorCode is the error code of its header.</summary>
         Friend Sub New(ByVal errorCode As Byte, ByVal message As String, ByVal transactionNumber As Byte)
             Me.ErrorId = errorCode
             Me.ErrorMessage = If(message, "FINS/TCP error reply")

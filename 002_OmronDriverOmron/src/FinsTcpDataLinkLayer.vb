@@ -27,10 +27,9 @@ Friend Class FinsTcpDataLinkLayer
         Set(ByVal value As String)
             If Me.TCPSocket IsNot Nothing Then
                 If Me.TCPSocket.Connected Then
-                    ' Both values must parse as IP addresses here while connected, because a
-                    ' host name makes Parse throw FormatException. The socket is only dropped
-                    ' when the address actually changes.
-                    If Not System.Net.IPAddress.Parse(m_IPAddress).Equals(System.Net.IPAddress.Parse(value)) Then 'Close the existing connection to init a new one
+                    ' The socket is only dropped when the address (an IP address or a host name)
+                    ' actually changes.
+                    If Not String.Equals(m_IPAddress, value, StringComparison.OrdinalIgnoreCase) Then 'Close the existing connection to init a new one
                         Me.TCPSocket.Close()
                         Me.TCPSocket = Nothing
                     End If
@@ -65,6 +64,7 @@ Friend Class FinsTcpDataLinkLayer
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        dispose(True)
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -92,7 +92,9 @@ Friend Class FinsTcpDataLinkLayer
     Public Function SendData(ByVal data() As Byte) As Integer
         If data IsNot Nothing Then
             If data.Length > 0 Then
-                SendQue.Enqueue(data)
+                SyncLock SendQue
+                    SendQue.Enqueue(data)
+                End SyncLock
                 Dim LoopCount As Integer
                 ' A thread can be started only once, so no start is tried after a stop. The
                 ' data stays queued even if the start never succeeds.
@@ -137,8 +139,11 @@ Friend Class FinsTcpDataLinkLayer
             End Try
         End If
         While Not StopThread
-            If SendQue.Count > 0 Then
-                Dim data = SendQue.Dequeue
+            Dim data As Byte() = Nothing
+            SyncLock SendQue
+                If SendQue.Count > 0 Then data = SendQue.Dequeue
+            End SyncLock
+            If data IsNot Nothing Then
                 Dim delayCount As Integer = 0
                 If InterPacketDelay IsNot Nothing Then
                     ' This waits for the previous reply or for the delay timer, for at most
@@ -343,7 +348,7 @@ Friend Class FinsTcpDataLinkLayer
 
         Else
             If responseFrame.Length > 0 Then
-                Dim pcea As New PlcComErrorEventArgs(responseFrame(0), Nothing, response.FINSFrame.Header.ServiceId)
+                Dim pcea As New PlcComErrorEventArgs(CByte(response.ErrorCode And &HFF), Nothing, If(response.FINSFrame Is Nothing, CByte(0), response.FINSFrame.Header.ServiceId))
                 RaiseEvent ComError(Me, pcea)
             End If
 
