@@ -1140,7 +1140,7 @@ Public Class p7DayPlanner
         If grd.Sheets.Item(0).GetText(r, 3) = "" Then Exit Sub 'if start lane group has not been filled, exit.
         If lblProgramNumber.BackColor = Color.Lime Then 'If 1 box is selected(by color) decrement the program
             ' Index 0 is program 1, the lowest allowed.
-            If cboProgram.SelectedIndex = 0 Then
+            If cboProgram.SelectedIndex <= 0 Then
                 Exit Sub
             End If
             Dim ProgVal As Integer = cboProgram.Text
@@ -1189,7 +1189,7 @@ Public Class p7DayPlanner
             If cboProgram.SelectedIndex = cboProgram.Items.Count - 1 Then
                 Exit Sub
             End If
-            Dim ProgVal As Integer = cboProgram.Text
+            Dim ProgVal As Integer = Val(cboProgram.Text) 'a row without a program (0) shows none, so it goes to 1
             ProgVal = ProgVal + 1
             cboProgram.Text = ProgVal.ToString
             lblProgramNumber.Text = ProgVal.ToString

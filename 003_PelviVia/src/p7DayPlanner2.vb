@@ -709,7 +709,7 @@ Public Class p7DayPlanner2
         If lblProgramNumber.BackColor = Color.Lime Then
             ' The bounds use SelectedIndex, which follows the Text assigned on this DropDownList
             ' combo, so the program stays between 1 and 30.
-            If cboProgram.SelectedIndex = 0 Then
+            If cboProgram.SelectedIndex <= 0 Then
                 Exit Sub
             End If
 
@@ -768,7 +768,7 @@ Public Class p7DayPlanner2
                 Exit Sub
             End If
 
-            Dim Program As Integer = cboProgram.Text
+            Dim Program As Integer = Val(cboProgram.Text) ' a row without a program (0) shows none, so it goes to 1
 
             Program = Program + 1
 

@@ -208,6 +208,13 @@ Public Class PlcJobsTests
             Dim sheet = page.grd.ActiveSheet
             ReadTuesday(page)
             WaitFor(Function() sheet.GetText(0, 1) = "8" AndAlso sheet.GetText(0, 3) = "20" AndAlso sheet.GetText(1, 2) = "21")
+            ' Monday has no programs yet: +1 gives its first row program 1.
+            Click(page.btnMonday)
+            Click(page.btnRead)
+            WaitFor(Function() sheet.GetText(0, 1) = "0")
+            Click(page.lblProgramNumber)
+            Click(page.btnPlus1)
+            Assert.Equal("1", sheet.GetText(0, 1))
         End Using
         ' The planner on the serial driver reads only after the PLC's version has matched.
         Common.Com = link
