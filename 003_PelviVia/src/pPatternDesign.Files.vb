@@ -23,8 +23,6 @@ Partial Public Class pPatternDesign
 
             If Not NewPatternName = "" Then
                 mIsLoading = True
-
-                'Do Everything
                 mPattern = New PatternMicsPerLoad
 
                 'Do Everything
